@@ -1,0 +1,332 @@
+Option Strict Off
+Option Explicit On
+
+Imports VB = Microsoft.VisualBasic
+Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
+Partial Friend Class frmAlarm
+    Inherits System.Windows.Forms.Form
+
+    'iniファイル
+    Private p As Integer
+
+    Private Sub cmdAlarmClr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAlarmClr.Click
+        Dim adrst As Short          'EEのスタートアドレス
+        Dim adred As Short          'EEのエンドアドレス
+        Dim i As Short              'ループインデックス
+        Dim s As String             '警告メッセージ
+
+        '消去の警告
+        If MsgQuestion(frmAlarmStr(44)) = MsgBoxResult.No Then Exit Sub
+
+        ' Both forms stay disabled during serial traffic to block a second click or other
+        ' commands. ExitHandler re-enables them on every path.
+        Me.Enabled = False     'コマンドボタンイベントの禁止
+        frmWarn.Enabled = False
+
+        '通信ポートＯＰＥＮ
+        If frmCommu.comOpen(gComPort) <> 0 Then GoTo ExitHandler
+
+        '単位情報要求
+        If CommHyb.getUnitInfo() = frmCommu.comResult.rcvack Then
+
+            '選択領域の判定
+            If giCommType <> 2 Then
+
+                '比較再生モデルより選択してください
+                s = MakeStr(frmAlarmStr(43), "Type:" + gsCrRomType + "-" + gsCrRevType, 0)
+                MsgInfomation(s)
+
+            Else
+                'モード設定(SPEモード)
+                If CommHyb.CommSetSpeMode(True) = frmCommu.comResult.rcvack Then
+                    'データ読込
+                    Select Case giCrAppNum
+                        Case BRAND_MODE.MODE_STD ' 標準モード
+                            adrst = stdOilCon.ADR_EE_ALARM_CODE0
+                            adred = stdOilCon.ADR_EE_ALARM_COMP_T
+                        Case BRAND_MODE.MODE_CNR  ' CNR20/508
+                            adrst = stdOilCon.ADR9_EE_ALARM_HISTORY_NO
+                            adred = stdOilCon.ADR9_EE_ERRREC_END
+
+                        Case BRAND_MODE.MODE_LNDS, BRAND_MODE.MODE_NRP1, BRAND_MODE.MODE_NRP2 'LNDSモード, タンク内圧モード
+                            adrst = stdOilCon.ADR10_EE_ALARM_HISTORY_NO
+                            adred = stdOilCon.ADR10_EE_ERRREC_END
+
+
+                    End Select
+
+                    ' The progress maximum is adred - adrst, and the loop below runs inclusive
+                    ' from adrst to adred, so the last SetProgress call equals the maximum.
+                    gWaitDlg.Initialize(frmAlarmStr(38), CShort(adred - adrst))
+                    gWaitDlg.cmdCancelVisible(False)
+                    gWaitDlg.Show()
+                    For i = adrst To adred
+                        ' Any non-ACK write aborts at once, so the remaining addresses, the
+                        ' checksum and the SPE-mode reset are all skipped.
+                        If CommHyb.CommSetParaData(i, 0) <> frmCommu.comResult.rcvack Then GoTo ExitHandler
+                        gWaitDlg.SetProgress(CShort(i - adrst))
+                    Next
+                    'チェックサム
+                    If giCrAppNum = BRAND_MODE.MODE_STD Then
+                        ' Only standard mode rewrites the checksum. It runs after every address is
+                        ' zeroed, so it covers the cleared data.
+                        If CommHyb.CommSetSum(adrst, giCrAppNum) <> frmCommu.comResult.rcvack Then GoTo ExitHandler
+                    End If
+                    '有効化
+                    If CommHyb.CommSetSpeMode(False) <> frmCommu.comResult.rcvack Then GoTo ExitHandler
+
+                    MsgInfomation(frmAlarmStr(37))        '消去完了
+                End If
+            End If
+
+        End If
+
+' This is reached on success, on every communication failure and when the port fails to open, so
+' cleanup must not assume the dialog was shown.
+ExitHandler:
+        gWaitDlg.CloseEx() : frmCommu.comClose()
+        Me.Enabled = True      'コマンド可能
+        frmWarn.Enabled = True
+        Me.Activate()
+    End Sub
+
+    Private Sub frmAlarm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+
+        'デフォルト色変更
+        Me.flxAlarmName.DefaultCellStyle.SelectionBackColor = Color.Transparent
+        Me.flxAlarmName.DefaultCellStyle.SelectionForeColor = Color.Black
+        Me.flxPresentInfo.DefaultCellStyle.SelectionBackColor = Color.Transparent
+        Me.flxPresentInfo.DefaultCellStyle.SelectionForeColor = Color.Black
+        Me.flxAlarmInfo.DefaultCellStyle.SelectionBackColor = Color.Transparent
+        Me.flxAlarmInfo.DefaultCellStyle.SelectionForeColor = Color.Black
+
+
+        ' 現在アラーム情報 
+        Me.flxPresentInfo.ColumnCount = 2
+        Me.flxPresentInfo.RowCount = 10
+        ' アラーム項目 
+        Me.flxAlarmName.ColumnCount = 2
+        Me.flxAlarmName.RowCount = 11
+        ' アラーム情報 
+
+        Me.flxAlarmInfo.ColumnCount = 13
+        Me.flxAlarmInfo.RowCount = ALM_NECOR_DC_EXCITAITION__SAFETY_TIME
+
+        'iniファイル処理
+
+        If prof.SetFilePath(My.Application.Info.DirectoryPath + INI_FILE_NAME) = False Then
+            ' End terminates the whole application, not just this form.
+            MsgFatalError(frmAlarmStr(41))
+            End  'iniファイルが正しくリードできない時は終了させる
+        End If
+
+        ' This must follow SetFilePath so the profile is read from the resolved ini path.
+        ReadProfile()
+
+        '画面内容の表示
+        'ファイル処理使用可能か検査
+        Call setCtrlDisp(False)
+
+        Call StrInit()
+
+        Call setInitFlexGrid()
+
+        ' The main form is hidden while this screen is open and shown again in FormClosed.
+        frmMain.Visible = False
+
+        ' Clearing the current cells leaves no cell highlighted when the form opens.
+        flxAlarmName.CurrentCell = Nothing
+        flxPresentInfo.CurrentCell = Nothing
+        flxAlarmInfo.CurrentCell = Nothing
+
+        'Excletインストールされてない?
+        If IsNothing(System.Type.GetTypeFromProgID("Excel.Application")) Then
+
+            ' If the Excel ProgID is not registered, option 0 is forced and option 1 is disabled.
+            _optExcel_0.Checked = True
+            _optExcel_1.Checked = False
+            _optExcel_1.Enabled = False
+
+        End If
+
+        msDelimiter = getDelimiter()
+
+    End Sub
+
+    Private Sub frmAlarm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        frmMain.Visible = True
+        frmWarn.Close()
+        WriteProfile()
+    End Sub
+
+    Private Function ReadDefFile(ByRef sFileName As String) As Object
+
+        Dim llang As String
+
+        llang = prof.ReadValue("user", "LanguageSetting")
+
+
+        ' "0" selects English, "1" selects Japanese, and any other value falls back to English.
+        If llang = "0" Then
+
+            ChDir(My.Application.Info.DirectoryPath + "\VLC\AlarmHistory\English")
+
+        ElseIf llang = "1" Then
+
+            ChDir(My.Application.Info.DirectoryPath + "\VLC\AlarmHistory\Japanese")
+        Else
+
+            ' English
+            ChDir(My.Application.Info.DirectoryPath + "\VLC\AlarmHistory\English")
+
+        End If
+
+        ' ChDir does not switch drives, so ChDrive makes the chosen folder current. A relative
+        ' sFileName is then resolved there.
+        ChDrive(VB.Left(My.Application.Info.DirectoryPath, 1))
+
+        'デフォルト項目をファイルより取得
+
+        If gbVlcMode Then
+
+            ' Results 1 and 2 are both fatal. Any other result is ignored, and the function always
+            ' returns Nothing.
+            Select Case (cMDI.ReadFileScaleDirect(sFileName, giSuperUser))
+                Case 1
+                    MsgFatalError(MakeStr(frmAlarmStr(63), gsCrRomType, 0))
+                Case 2
+                    MsgFatalError(MakeStr(frmAlarmStr(63), gsCrRomType, 0))
+            End Select
+        End If
+
+    End Function
+
+    '測定データの表示
+
+    Private Function cnvData2Str(ByRef lData() As Integer, ByRef pmi As TYPE_MeaInfo) As String()
+
+        Dim i As Short
+        Dim dBuf As Double
+        ' pmi.iItems must not exceed 100. Index 0 is never filled.
+        Dim sData(100) As String
+
+        For i = 1 To pmi.iItems
+            Select Case pmi.iSpe(i)
+                Case 3
+                    ' Spe type 3 shows the alarm name cut to its first 3 characters.
+                    sData(i) = Microsoft.VisualBasic.Left(cAlarmDef.getTypeAlarmAkz(giCrAppNum, gsCrRevType, CShort(lData(i))), 3)
+                Case Else
+                    ' Other types are scaled by their multiplier, so 250 with dMul 0.1 gives "25".
+                    dBuf = lData(i) * pmi.dMul(i)
+                    sData(i) = CStr(dBuf)
+            End Select
+        Next
+
+        Return CType(VB6.CopyArray(sData), String())
+    End Function
+
+    Private Sub VlcAkzData2AlarmHis(ByRef iNums(,) As Integer, ByRef sAlarmName() As String, ByVal tData() As typVLCdata)
+        Dim i, j, iResult As Integer
+        Dim lData(100) As Integer       'データ入れ
+        Dim sData() As String
+        Dim cn As Integer
+        Dim iAlmStatData(8) As Integer  'アラームステータス
+        '全アラーム分
+
+        Dim iAlarmDataNum As Integer
+
+        iAlarmDataNum = tData.GetUpperBound(0)
+        For i = 0 To iAlarmDataNum
+
+            '未使用の測定タイプを破棄
+            If tData(i).bFtype = miFtype And tData(i).sEcode = "    " Then
+
+                'PLC情報をデータに変換
+                cVlc.Vlc2DataSingle(tData(i), mi.iNum, mi.iScale, mi.iSpe, lData, iAlmStatData)
+
+                'データを文字列に変換
+                sData = cnvData2Str(lData, mi)
+
+                If iAlmStatData(0) = 0 Then
+                    ' p is a form field, so it keeps its value across records. A record without
+                    ' status 0 reuses the row set by an earlier record.
+                    p = lData(0)
+                    iNums(p, 0) = 1
+                End If
+
+                For j = 1 To 7
+                    '情報は更新されている ?
+                    If iAlmStatData(j) = 1 Or iAlmStatData(j) = 32 Then
+
+                        'アラームコードの上位を取得
+                        '現在データとアラームヒストリと異なります)
+                        If iAlmStatData(j) = 1 Then
+                            mlAlmCodeMain(p) = lData(1)      '最新コード
+                        ElseIf (iAlmStatData(j) = 32) And (tData(i).bFtype = 3) Then
+                            ' The history code is updated only for f-type 3 records.
+                            mlAlmCodeSub(p) = lData(32)      '履歴コード
+                        End If
+
+                        'コード型的には０であるかも知れないので、フラグにて行う
+
+                        lData(1) = CInt((mlAlmCodeSub(p) * 256 + mlAlmCodeMain(p)))
+                        sData(1) = CommGetAlarmName(lData(1))
+                        '文字制限
+                        sAlarmName(p) = sData(1)
+
+                        Select Case lData(1)
+                            Case 0
+                                If (tData(i).bFtype = 3) Then
+                                    'アラームは初期設定されていないが履歴と記録されています。
+                                    sData(iAlmStatData(j)) = sData(1)
+                                End If
+                            Case Else
+                                ' CNR names are cut to 2 characters, and LNDS and higher modes to
+                                ' 5.
+                                If giCrAppNum = BRAND_MODE.MODE_CNR Then
+                                    '2文字に制限
+                                    If (sData(1).Length >= 2) Then
+                                        sData(1) = sData(1).Substring(0, 2)
+                                    End If
+                                ElseIf giCrAppNum >= BRAND_MODE.MODE_LNDS Then
+                                    If (sData(1).Length >= 5) Then
+                                        sData(1) = sData(1).Substring(0, 5)
+                                    End If
+                                End If
+                        End Select
+
+                        'アラーム表示内容フォーマット
+                        flxAlarmInfo.Item(3 + p, 1).Value = sData(1)
+
+                    End If
+
+                    ' Writes happen only when the status fits the second dimension of iNums, so
+                    ' status 32 needs at least 33 columns.
+                    If iAlmStatData(j) > 0 And iAlmStatData(j) <= iNums.GetUpperBound(1) Then
+                        '内容フォーマット
+                        flxAlarmInfo.Item(3 + p, iAlmStatData(j)).Value = sData(iAlmStatData(j))
+                        iNums(p, iAlmStatData(j)) = 1
+                    End If
+                Next
+
+            End If   ' 未使われる測定単位タイプを破棄する
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' This counts cells flagged 1. iNums must be at least VLC_ALM_HIS_TOTAL by VLC_ALM_ITEM_TOTAL.
+    ''' </summary>
+    Private Function getReadAlarmCount(ByRef iNums(,) As Integer) As Integer
+        Dim ik As Integer
+        Dim ij As Integer
+        Dim iResult As Integer = 0
+
+        For ik = 0 To VLC_ALM_HIS_TOTAL - 1
+            For ij = 0 To VLC_ALM_ITEM_TOTAL - 1
+                If iNums(ik, ij) = 1 Then iResult = iResult + 1
+            Next
+        Next
+        Return iResult
+    End Function
+End Class
