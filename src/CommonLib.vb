@@ -42,6 +42,16 @@ Module CommonLib
     End Structure
     Public gbErrMsgOff As Boolean
 
+    ''' <summary>
+    ''' Return codes of the definition-file readers (clsDefFileHyb, clsMeaDataInfo,
+    ''' clsTroubleDataInfo): 1 when the file cannot be read, 2 on a wrong field count.
+    ''' </summary>
+    Public Enum tERR
+        NO_ERR = 0
+        ERR_FILE_NOT_FOUND = 1
+        ERR_DEF_FILE_FORMAT = 2
+    End Enum
+
     '-------------------------------------------------------------------------------------------------
     'Type of Communiction
     '-------------------------------------------------------------------------------------------------
@@ -54,6 +64,14 @@ Module CommonLib
     Public Const COMM_TYPE_NECO As Short = 5    'New ECO
     Public Const COMM_TYPE_DPSL As Short = 6    'Difference of a Pressure
     Public Const COMM_TYPE_AKZ_9600bps As Short = 7 '2009.09.08
+    ' Link names used by the parameter transfer (frmPara). Inferred from what each branch does:
+    ' USB/HID units read no flash range table, as ECO and AKZ (CommReadFlashBlock reads nothing for
+    ' them); VLC/BLE units read their table at SUT_RX_PARA_TOP, as the MC and New ECO units.
+    Public Const COMM_TYPE_USB As Short = COMM_TYPE_ECO
+    Public Const COMM_TYPE_HID As Short = COMM_TYPE_AKZ
+    Public Const COMM_TYPE_VLC As Short = COMM_TYPE_MC
+    Public Const COMM_TYPE_BLE As Short = COMM_TYPE_NECO
+
 
     '-------------------------------------------------------------------------------------------------
     'Communication parameter
@@ -147,6 +165,17 @@ Module CommonLib
     Public gsCrRomType As String        'Rom Type Name
     Public gsCrRevType As String        'Rom Revision
     Public giCrAppNum As Short          'Application number
+    ''' <summary>
+    ''' Application numbers (giCrAppNum) of the AKZ brand modes. Inferred from the oil-con address
+    ''' sets (stdOilCon.InitOilconAdr: 0, 9, and 10 to 12 sharing one map).
+    ''' </summary>
+    Public Enum BRAND_MODE
+        MODE_STD = 0
+        MODE_CNR = 9
+        MODE_LNDS = 10
+        MODE_NRP1 = 11
+        MODE_NRP2 = 12
+    End Enum
     Public gsCrUnitType As String       'Unit Type(Serial No.)
     Public gsCrSeries As String       'Series String(ex."MC")
     Public gsCrRomSum As String         'Rom CheckSum

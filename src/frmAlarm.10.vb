@@ -671,7 +671,7 @@ userCncl:
             Sheet = Bk.Worksheets.Add
 
             'Sheet名設定
-            If (gbVlcMode = True) And (giCommType = typCommType.Vcl) Then
+            If (gbVlcMode = True) And (giCommType = COMM_TYPE_VLC) Then
                 ' In this mode sheet names get an "x" prefix, so a workbook shows which link
                 ' produced it.
                 Sheet.Name = "x" & CType(J3 + 1, String) & frmAlarmStr(7)

@@ -9,15 +9,7 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class frmAlarm
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Register addresses for the drive block and page; these SUT values are the default and are
-    ''' replaced by the EHUR pair when the ROM type starts with "EY10".
-    ''' </summary>
-    Private Const SUT_EEP_DRIVE_BLOCK As Integer = 656
-    Private Const SUT_EEP_DRIVE_PAGE As Integer = 657
 
-    Private Const EHUR_EEP_DRIVE_BLOCK As Integer = 806
-    Private Const EHUR_EEP_DRIVE_PAGE As Integer = 807
 
     '起動情報
     Dim q As String

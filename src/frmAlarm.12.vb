@@ -10,7 +10,6 @@ Partial Friend Class frmAlarm
 
     ' =============================================
     ' 定数の定義
-    Private Const DRIVE_INFO_DATA_TOTAL As Integer = 1536
 
     '変数
     ' =============================================

@@ -28,7 +28,6 @@ Partial Class frmAlarm
     ''' </summary>
     Dim mlAlmCodeMain(10) As Long       'アラーム設定コード
     Dim mlAlmCodeSub(10) As Long        'アラーム設定コード
-    Const VLC_FLASH_DRIVE_PAGE As Int32 = 257
 
     Dim cAlarmDef As New clsAlarmDef
     Dim cUnitID As New clsUnitID

@@ -140,7 +140,7 @@ ExitHandler:
         flxAlarmInfo.CurrentCell = Nothing
 
         'Excletインストールされてない?
-        If IsNothing(System.Type.GetTypeFromProgID("Excel.Application")) Then
+        If IsNothing(GetTypeFromProgID("Excel.Application")) Then
 
             ' If the Excel ProgID is not registered, option 0 is forced and option 1 is disabled.
             _optExcel_0.Checked = True

@@ -5,7 +5,6 @@ Imports Microsoft.Office.Interop
 Partial Friend Class frmAlarm
     Inherits System.Windows.Forms.Form
 
-    Private Const VLC_AREA_DRIVE_DATA = 77
 
     ''' <summary>
     ''' This overwrites the name column (1) and unit column (2) that setInitFlexGrid fills. It must
@@ -306,7 +305,7 @@ Partial Friend Class frmAlarm
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
         ' GetTypeFromProgID returns Nothing when the Excel ProgID is not registered. In that case
         ' the grids go to CSV.
-        If IsNothing(System.Type.GetTypeFromProgID("Excel.Application")) Then
+        If IsNothing(GetTypeFromProgID("Excel.Application")) Then
             WriteFlexGrid2Csv()
         Else
             WriteFlexGrid2Excel()

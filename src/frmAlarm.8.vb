@@ -4,7 +4,6 @@ Partial Friend Class frmAlarm
 	Inherits System.Windows.Forms.Form
 	
 	'＊＊＊定数定義
-	Private Const VLC_AREA_DRIVE_DATA As Integer = 77
 	
 	' clsCalcEY06用
 
@@ -215,6 +214,13 @@ ErrSection:
             FileSaveOnly = True
         End If
 		
+	End Function
+	
+	''' <summary>
+	''' The warning history (frmWarn) exists for the AKZ units 9 to 12 only, as frmWarn lays it out.
+	''' </summary>
+	Private Function SaveWarnEnb() As Boolean
+		SaveWarnEnb = (giCommType = 2 And giCrAppNum >= 9 And giCrAppNum <= 12)
 	End Function
 	
 	Private Sub setCtrlDisp(ByRef bVisible As Boolean)

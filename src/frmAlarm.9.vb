@@ -6,15 +6,6 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class frmAlarm
     Inherits Form
 
-    ''' <summary>
-    ''' These four constants are used as slot numbers in the alarm arrays. &amp;H2C is 44, &amp;H4D
-    ''' is 77, &amp;H1C is 28 and &amp;H19 is 25, and each matches the table key its slot is loaded
-    ''' from. Changing a value moves that message to another slot and leaves the old slot unset.
-    ''' </summary>
-    Const VK_SNAPSHOT As Integer = &H2CS 'IMSエラー
-    Const VLC_AREA_DRIVE_DATA As Integer = &H4DS 'IMS
-    Const ALM_NECOR_DC_EXCITAITION__SAFETY_TIME As Integer = &H1CS 'IMSアラーム 2007/02/05
-    Const COMM_NECOR_DC_EXCITAITION__SAFETY_TIME As Integer = &H19S 'IMSコメント 2007/02/05
 
     '************************************************************************************************
     '*　機能：文字列データを参照
@@ -26,7 +17,7 @@ Partial Friend Class frmAlarm
         Me.cmdRead.Text = GetStrTbl("frmAlarm.cmdRead.Caption")
         Me.cmdCopyScreen.Text = GetStrTbl("frmAlarm.cmdCopyScreen.Caption")
         '２００４年１月２１日修正　セーブファイル表示エラー
-        If IsNothing(System.Type.GetTypeFromProgID("Excel.Application")) Then
+        If IsNothing(GetTypeFromProgID("Excel.Application")) Then
             ' GetTypeFromProgID returns Nothing when "Excel.Application" is not registered. In
             ' that case the save button takes the text stored under the frmAlarmStr(69) key
             ' instead of its own caption. The same key also fills frmAlarmStr(69) further down, so

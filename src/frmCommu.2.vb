@@ -48,6 +48,16 @@ Friend Class frmCommu
     ''' ACKonly finishes on a single ACK. ACKwithpacket expects an ACK followed by an STX..ETX
     ''' frame. NoResponce sends without reading anything.
     ''' </summary>
+    ''' <summary>
+    ''' Link kinds tested by clsCommSut's CommGet* wrappers; no value is given in the code, so
+    ''' they follow the order of the names.
+    ''' </summary>
+    Enum enCommType
+        ethernet
+        RS232
+        usb
+    End Enum
+
     Enum comRcvType
         ACKonly
         ACKwithpacket
@@ -227,7 +237,7 @@ L1:
             sum += Asc(Mid$(cmd, i, 1))
         Next
         sum = sum And &HFF&
-        sndPacket = Chr$(&H2) + cmd + temp.NumToBase(sum, &H10, &H2) + Chr$(&H3)
+        sndPacket = Chr(&H2) + cmd + temp.NumToBase(sum, &H10, &H2) + Chr(&H3)
 
         With ComRs
             If Not .IsOpen Then
@@ -262,7 +272,7 @@ L1:
             sum += Asc(Mid$(cmd, i, 1))
         Next
         sum = (sum + &H2 + &H3) And &HFF&
-        sndPacket = Chr$(&H2) + cmd + Chr$(&H3) + temp.NumToBase(sum, &H10, &H2)
+        sndPacket = Chr(&H2) + cmd + Chr(&H3) + temp.NumToBase(sum, &H10, &H2)
         If ComRs.IsOpen Then
             ComRs.Write(sndPacket)
         Else
@@ -282,7 +292,7 @@ L1:
             sum += Asc(Mid$(cmd, i, 1))
         Next
         sum = (sum + &H2 + &H3) And &HFF&
-        sndPacket = Chr$(&H2) + cmd + Chr$(&H3) + temp.NumToBase(sum, &H10, &H2)
+        sndPacket = Chr(&H2) + cmd + Chr(&H3) + temp.NumToBase(sum, &H10, &H2)
         If ComRs.IsOpen Then
             ComRs.Write(sndPacket)
         Else
@@ -313,7 +323,7 @@ L1:
         While comTimer > 0
             Dim rcvBuf As String
             If ComRs.IsOpen Then
-                rcvBuf = ComRs.ReadExisting
+                rcvBuf = If(ComRs.BytesToRead > 0, ComRs.ReadExisting, "")
             Else
                 Exit While
             End If
@@ -409,7 +419,7 @@ L1:
         While comTimer > 0
             Dim rcvBuf As String
             If ComRs.IsOpen Then
-                rcvBuf = ComRs.ReadExisting
+                rcvBuf = If(ComRs.BytesToRead > 0, ComRs.ReadExisting, "")
             Else
                 Exit While
             End If
@@ -484,7 +494,7 @@ L1:
         While comTimer > 0
             Dim rcvBuf As String
             If ComRs.IsOpen Then
-                rcvBuf = ComRs.ReadExisting
+                rcvBuf = If(ComRs.BytesToRead > 0, ComRs.ReadExisting, "")
             Else
                 Exit While
             End If

@@ -40,6 +40,7 @@ Partial Class frmCommu
         'ComRs
         '
         Me.ComRs.BaudRate = 19200
+        Me.ComRs.PortName = "COM1"
         Me.ComRs.ReadBufferSize = 2048
         '
         'frmCommu

@@ -8,19 +8,19 @@ Partial Friend Class frmMeasure
     Private Sub InitCtrlEnb()
         ' Each entry holds three values for Split: 1 enables, 0 disables and -1 leaves the control
         ' unchanged.
-        mcmdCommStart = Split("-1,0,0", ",")           '1:enb,0:dis,-1:no change
-        mcmdCommStop = Split("0,-1,0", ",")             '1:enb,0:dis,-1:no change
-        mcmdMeasureStart = Split("0,-1,0", ",")         '1:enb,0:dis,-1:no change
-        mcmdMeasureStop = Split("0,0,-1", ",")         '1:enb,0:dis,-1:no change
-        mfrmSaveFileType = Split("0,-1,0", ",")        '1:enb,0:dis,-1:no change
-        mfrmMeaType = Split("0,-1,0", ",")              '1:enb,0:dis,-1:no change
-        mfrmMea = Split("0,-1,0", ",")              '1:enb,0:dis,-1:no change
-        mfrmTrig = Split("0,-1,0", ",")              '1:enb,0:dis,-1:no change
-        mfrmSaveFile = Split("0,-1,0", ",")             '1:enb,0:dis,-1:no change
-        mcmbMeaData = Split("0,-1,0", ",")             '1:enb,0:dis,-1:no change
-        mcmdSelFlow = Split("0,-1,0", ",")              '1:enb,0:dis,-1:no change
-        mcmdSelTrigDout = Split("0,-1,0", ",")          '1:enb,0:dis,-1:no change
-        mcmdEnd = Split("-1,0,0", ",")                  '1:enb,0:dis,-1:no change
+        Ctrl.mcmdCommStart = Split("-1,0,0", ",")           '1:enb,0:dis,-1:no change
+        Ctrl.mcmdCommStop = Split("0,-1,0", ",")             '1:enb,0:dis,-1:no change
+        Ctrl.mcmdMeasureStart = Split("0,-1,0", ",")         '1:enb,0:dis,-1:no change
+        Ctrl.mcmdMeasureStop = Split("0,0,-1", ",")         '1:enb,0:dis,-1:no change
+        Ctrl.mfrmSaveFileType = Split("0,-1,0", ",")        '1:enb,0:dis,-1:no change
+        Ctrl.mfrmMeaType = Split("0,-1,0", ",")              '1:enb,0:dis,-1:no change
+        Ctrl.mfrmMea = Split("0,-1,0", ",")              '1:enb,0:dis,-1:no change
+        Ctrl.mfrmTrig = Split("0,-1,0", ",")              '1:enb,0:dis,-1:no change
+        Ctrl.mfrmSaveFile = Split("0,-1,0", ",")             '1:enb,0:dis,-1:no change
+        Ctrl.mcmbMeaData = Split("0,-1,0", ",")             '1:enb,0:dis,-1:no change
+        Ctrl.mcmdSelFlow = Split("0,-1,0", ",")              '1:enb,0:dis,-1:no change
+        Ctrl.mcmdSelTrigDout = Split("0,-1,0", ",")          '1:enb,0:dis,-1:no change
+        Ctrl.mcmdEnd = Split("-1,0,0", ",")                  '1:enb,0:dis,-1:no change
     End Sub
 
 

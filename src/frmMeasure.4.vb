@@ -535,7 +535,7 @@ Measure_Is_Finished3:
 
     Private Function WriteProfileForm()
         ' The window size is saved per measurement type so each mode reopens at its own size.
-        If giMeaType = MEASUREMENT_TYPE.CONTINUE Then
+        If giMeaType = MEA_TYPE_CONTINUE Then
             prof.WriteValue("user", "ifrmMeasureWidthContinue", CStr(Me.Width))
             prof.WriteValue("user", "ifrmMeasureHeightContinue", CStr(Me.Height))
         Else

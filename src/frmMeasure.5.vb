@@ -247,7 +247,7 @@ Partial Friend Class frmMeasure
 
         ' This check runs after the table-driven enables, so when no Excel ProgID is registered,
         ' option 0 stays disabled and option 1 stays checked in every state.
-        If IsNothing(Type.GetTypeFromProgID("Excel.Application")) Then
+        If IsNothing(GetTypeFromProgID("Excel.Application")) Then
             _optSaveFileType_1.Checked = True
             _optSaveFileType_0.Checked = False
             _optSaveFileType_0.Enabled = False

@@ -157,6 +157,13 @@ Partial Friend Class frmMeasure
     'Moni
     Private Ctrl As TYPE_CTRL_ENB
 
+    'Excel and CSV output of continuous measurement
+    Private mwExcelBook As Microsoft.Office.Interop.Excel.Workbook
+    Private mwExcelSheet As Microsoft.Office.Interop.Excel.Worksheet
+    Private mlXlBlock As Integer
+    Private miCsvBlock As Integer
+    Private msCsvFilePath As String
+
     ''' <summary>
     ''' Communication state values. STAT_MEASURE_RUN is the only one above STAT_COMM_RUN.
     ''' </summary>

@@ -117,6 +117,7 @@ Partial Public Class frmPara
         Dim iMin As Integer                 '下限値(補正前)
         Dim iMax As Integer                 '上限値(補正前)
         Dim iGrpID As Integer
+        Dim sDummy As String, dDummy As Double, iDummy As Short
 
         iPumpCapa = giPumpCapaL
         If iSpecial = 1 Or iSpecial = 3 Or iSpecial = 7 Then iPumpCapa = giPumpCapaH
@@ -129,7 +130,7 @@ Partial Public Class frmPara
         ' This comes before the clamp, so the added 1 can never push the result past iMax.
         If iSpecial = 7 Or iSpecial = 8 Then iRpm = iRpm + 1                  'del 2015/06/26 No.46 Rpm→dlmin変換時の誤差を補正する為、5bit掛け下げた時の値(Rpm)は＋１した値にしておく
         nDefIndex = df.SearchIndex(iEepID)
-        df.GetItem(nDefIndex, , iGrpID, , iMin, iMax)
+        df.GetItem(nDefIndex, sDummy, iGrpID, sDummy, iMin, iMax, dDummy, iDummy, sDummy)
         ' The minimum is applied first, so if iMin were above iMax the result would be iMax.
         If iRpm < iMin Then iRpm = iMin
         If iMax < iRpm Then iRpm = iMax
@@ -289,7 +290,7 @@ Partial Public Class frmPara
                     End If
 
                     '依頼No.33 定数表示倍率の変更による最大値側の誤差を回避する為、処理を変更
-                    If Left(gsCrRomType, 4) = "EY06" Or Left(gsCrRomType, 4) = "EY10" Then          'add 2016/10/18
+                    If Strings.Left(gsCrRomType, 4) = "EY06" Or Strings.Left(gsCrRomType, 4) = "EY10" Then          'add 2016/10/18
                         lMax = CShort(ParaCnvRpmPara2Lmin(lMax, iSpecial) / dMulti)                         'add 2016/10/18
                     Else
                         lMax = CShort(ParaCnvRpmPara2LminRoundDoun(lMax, iSpecial) / dMulti)                'add 2016/10/18

@@ -845,7 +845,7 @@ L0:
         Me.Enabled = False
 
         'ExcelアプリケーションがPCにインストールされていない場合
-        If IsNothing(System.Type.GetTypeFromProgID("Excel.Application")) Then
+        If IsNothing(GetTypeFromProgID("Excel.Application")) Then
             'CSV書き込み処理
             WriteFlexGrid2Csv()
 

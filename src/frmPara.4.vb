@@ -118,7 +118,7 @@ Partial Public Class frmPara
                 gWaitDlg.Initialize(frmParaStr(57), 25)
 
                 For iLoop = 0 To iBlockSize - 1
-                    com_result = CommReadFlashBlock(lFaddrPara + iLoop * FLASH_BLOCK_SIZE, FLASH_BLOCK_SIZE, sCurData, 0, False, False)
+                    com_result = CommReadFlashBlock(lFaddrPara + iLoop * BLOCK_SIZE, BLOCK_SIZE, sCurData, 0, False, False)
                     If com_result <> frmCommu.comResult.rcvack Then
                         ' Skips conversion so the range arrays keep their earlier contents, but
                         ' the port is still closed at Exit_Here.
@@ -421,9 +421,9 @@ Err_Lbl:
             sNothin = df.getStrLabelNon()
         End If
         com_result = df.ReadFileSelItem(sFileName, sLabel, sNothin, iType)
-        If com_result = DEF_FILE_NON Then
+        If com_result = tERR.ERR_FILE_NOT_FOUND Then
             MsgFatalError(MakeStr(frmParaStr(STRCORE_ERROR_DEFFILE_NOTFND), msSelType, "0"))
-        ElseIf com_result = DEF_FILE_LENINVALID Then
+        ElseIf com_result = tERR.ERR_DEF_FILE_FORMAT Then
             MsgFatalError(MakeStr(frmParaStr(STRCORE_ERROR_DEFFILE_INVLD), msSelType, "0"))
         End If
 

@@ -127,7 +127,7 @@ Partial Public Class frmPara
 
         ' When the Excel COM ProgID is not registered, GetTypeFromProgID returns Nothing, and the
         ' button gets the alternative caption instead of the one set above.
-        If IsNothing(Type.GetTypeFromProgID("Excel.Application")) Then
+        If IsNothing(GetTypeFromProgID("Excel.Application")) Then
             cmdExcelOutput.Text = GetStrTbl("frmParaStr(72)")
         Else
             cmdExcelOutput.Text = GetStrTbl("frmPara.cmdExcelOutPut.Caption")

@@ -104,6 +104,14 @@ Partial Public Class frmPara
     Private sLabel() As String
 
     ''' <summary>.parファイルの定数データ</summary>
+    Private Const MARK_NORAN As Short = 3           'out-of-range mark (SetMark image 3)
+    Private Const DEF_SMDE_SMD As Integer = 1       'mlCommSmde of an SMD unit
+    ' frmParaStr indices of the upload and definition-file messages. 21 and 22 as the VLC twin
+    ' UploadParaVlc uses them; 3 and 4 are loaded and otherwise unused.
+    Private Const STRCORE_NOTICE_DATA_OUTOFRNG As Short = 21
+    Private Const STRCORE_CONFER_NOPARAOVER As Short = 22
+    Private Const STRCORE_ERROR_DEFFILE_NOTFND As Short = 3
+    Private Const STRCORE_ERROR_DEFFILE_INVLD As Short = 4
     Private Const FILE_UNIT_INFO_ROM As Int16 = &H0S
     Private Const FILE_UNIT_INFO_REV As Int16 = &H1S
     Private Const FILE_UNIT_INFO_SUM As Int16 = &H2S

@@ -11,10 +11,6 @@ Partial Friend Class frmStrage
     '   –Ê—p‚Ì’è”
     '------------------------------------------------------------------------------------------
 
-    ''' <summary>
-    ''' Exactly five spaces, matching the width of 5 used by Right() in Join2Data.
-    ''' </summary>
-    Const SAVE_DataSpace As String = "     "
 
     '------------------------------------------------------------------------------------------'
     '   –Ê‚Ì’è’è”
@@ -593,6 +589,7 @@ Partial Friend Class frmStrage
     ''' Holds 20 channels, ch(0..19). Initialize must run before ch is indexed, because the array is
     ''' only allocated there.
     ''' </summary>
+    Private Const CH_NUM_MAX As Short = 20
     Private Structure typMeasureData
         <VBFixedArray(19)> Dim ch() As typGraphData
         Dim iBlankTime As Short

@@ -219,6 +219,7 @@ err_ExtendDataNum:
     '	parameter		: ByRef iCommStat As Short, ByRef bReturnLastTime As Boolean
     '	return			: none
     '************************************************************************************************
+    Private aj As Short
     Private Sub SetCtrlEnable(ByRef iCommStat As Short, ByRef bReturnLastTime As Boolean)
         Dim i As Short
         Dim iMax As Short
@@ -406,7 +407,7 @@ err_ExtendDataNum:
         ' Returns False, with a message, when no definition file matches the connected unit's ROM
         ' and revision.
         If SelectDefFile(gsCrRomType, gsCrRevType) = False Then
-            Dim Msg As String = MakeStr(frmStrageStr(24), "Type:" & gsCrRomType & "-" & gsCrRevType)
+            Dim Msg As String = MakeStr(frmStrageStr(24), "Type:" & gsCrRomType & "-" & gsCrRevType, "0")
             MsgInfomation(Msg)
             Exit Function
         End If
