@@ -1,0 +1,109 @@
+Imports System.Reflection
+
+''' <summary>
+''' What the tests share: the program's folder, its profile in a test folder, and the closing of
+''' the message boxes and dialogs the program opens.
+''' </summary>
+Friend Module TestSupport
+
+    ''' <summary>The program and its data files are copied beside the tests.</summary>
+    Public ReadOnly ExeDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+
+    ''' <summary>
+    ''' Puts the shipped HybridWin.ini, with the given "key=value" lines replaced, where the program
+    ''' reads it: ApplicationData\HybridWin\HybridWin (XDG_CONFIG_HOME under Mono).
+    ''' </summary>
+    Public Function UseProfile(ParamArray settings() As String) As String
+        Dim dir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "HybridWin", "HybridWin")
+        Directory.CreateDirectory(dir)
+        Dim lines As New List(Of String)(File.ReadAllLines(Path.Combine(ExeDir, "HybridWin.ini")))
+        For Each s As String In settings
+            Dim key As String = s.Substring(0, s.IndexOf("="c) + 1)
+            Dim i As Integer = lines.FindIndex(Function(l) l.StartsWith(key))
+            lines(i) = s
+        Next
+        Dim ini As String = Path.Combine(dir, "HybridWin.ini")
+        File.WriteAllLines(ini, lines)
+        Return ini
+    End Function
+
+    ''' <summary>The value of a key in the profile file, as the program left it.</summary>
+    Public Function ProfileValue(ini As String, key As String) As String
+        For Each l As String In File.ReadAllLines(ini)
+            If l.StartsWith(key & "=") Then Return l.Substring(key.Length + 1)
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' While it lives, closes each message box the program shows (answering with the next of the
+    ''' given results, else OK) and keeps its text; a handler may act on other forms that open.
+    ''' </summary>
+    Public Class DialogCloser
+        Implements IDisposable
+
+        Public ReadOnly Texts As New List(Of String)
+        Private ReadOnly answers As Queue(Of DialogResult)
+        Private ReadOnly onForm As Action(Of Form)
+        Private ReadOnly seen As New HashSet(Of Form)
+        Private WithEvents tmr As New Timer With {.Interval = 100}
+
+        Private ReadOnly echo As Boolean
+
+        Public Sub New(Optional onForm As Action(Of Form) = Nothing, Optional answers() As DialogResult = Nothing, Optional echo As Boolean = False)
+            Me.onForm = onForm
+            Me.echo = echo
+            Me.answers = New Queue(Of DialogResult)(If(answers, New DialogResult() {}))
+            tmr.Start()
+        End Sub
+
+        Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If f.GetType().Name = "MessageBoxForm" Then
+                    If Not seen.Add(f) Then Continue For
+                    Texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                    If echo Then Console.WriteLine(Texts.Last()) : Console.Out.Flush()
+                    f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+                ElseIf onForm IsNot Nothing AndAlso f.Visible Then
+                    onForm(f)
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            tmr.Stop()
+            tmr.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>Loads the main string table of the English language file, as frmMain does.</summary>
+    Public Sub LoadMainStrings()
+        Dim sc As New StrCtrl
+        sc.Initialize("LangFile_English.txt", "")
+        CommonLib.gStrCtrl = sc
+    End Sub
+
+    ''' <summary>Lets the forms' messages run for a while (timers, closing).</summary>
+    Public Sub Pump(ms As Integer)
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While sw.ElapsedMilliseconds < ms
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Runs one fatal path of the program in a child process (FatalHost) and returns what it
+    ''' printed: the texts of the message boxes, then "exit".
+    ''' </summary>
+    Public Function RunFatal(caseName As String, ParamArray args() As String) As String
+        Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(ExeDir, "HybridWin.Tests.exe") & """ " & caseName & " " & String.Join(" ", args)) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = ExeDir}
+        Using p As Process = Process.Start(psi)
+            Dim output As String = p.StandardOutput.ReadToEnd()
+            If Not p.WaitForExit(60000) Then p.Kill()
+            Return output
+        End Using
+    End Function
+
+End Module
