@@ -1,12 +1,17 @@
 #!/usr/bin/env bash
-# Starts HybridWin under Mono (see README).
+# Starts HybridWin under Mono (see README). With --unit sut|akz|eco|none, the unit stand-in is on
+# COM1 ("none": the port is there and nothing answers).
 set -eu
 cd "$(dirname "$0")"
-exe=src/bin/Debug/net48/HybridWin.exe
-[ -f "$exe" ] || dotnet build src/HybridWin.vbproj -nologo -v q
+dir=$PWD/src/bin/Debug/net48
+[ -f "$dir/HybridWin.exe" ] && [ -f stubs/Unit/bin/Debug/net48/HybridWinUnit.exe ] || dotnet build tests/HybridWin.Tests.vbproj -nologo -v q
 conf="${XDG_CONFIG_HOME:-$HOME/.config}/HybridWin/HybridWin"
 mkdir -p "$conf"
 [ -f "$conf/HybridWin.ini" ] || cp src/HybridWin.ini "$conf/"
-cd "$(dirname "$exe")"
+if [ "${1:-}" = --unit ]; then
+    if [ "$2" = none ]; then eval "$(stubs/unit-link.sh nounit "$dir" 1)"; else eval "$(stubs/unit-link.sh start "$dir" 1 --family "$2")"; fi
+    trap 'eval "$(stubs/unit-link.sh stop 1)"' EXIT
+fi
+cd "$dir"
 export MONO_IOMAP=all
-if [ -n "${DISPLAY:-}" ]; then exec mono HybridWin.exe; else exec xvfb-run -a -s "-screen 0 1280x1024x24" mono HybridWin.exe; fi
+if [ -n "${DISPLAY:-}" ]; then mono HybridWin.exe; else xvfb-run -a -s "-screen 0 1280x1024x24" mono HybridWin.exe; fi

@@ -46,6 +46,7 @@ Friend Module TestSupport
         Private ReadOnly answers As Queue(Of DialogResult)
         Private ReadOnly onForm As Action(Of Form)
         Private ReadOnly seen As New HashSet(Of Form)
+        Private inHandler As Boolean
         Private WithEvents tmr As New Timer With {.Interval = 100}
 
         Private ReadOnly echo As Boolean
@@ -64,8 +65,14 @@ Friend Module TestSupport
                     Texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                     If echo Then Console.WriteLine(Texts.Last()) : Console.Out.Flush()
                     f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
-                ElseIf onForm IsNot Nothing AndAlso f.Visible Then
-                    onForm(f)
+                ElseIf onForm IsNot Nothing AndAlso f.Visible AndAlso Not inHandler Then
+                    ' run outside the tick (a dialog the handler opens must see more ticks),
+                    ' and meanwhile close only message boxes
+                    inHandler = True
+                    f.BeginInvoke(Sub()
+                                      onForm(f)
+                                      inHandler = False
+                                  End Sub)
                 End If
             Next
         End Sub
@@ -73,6 +80,42 @@ Friend Module TestSupport
         Public Sub Dispose() Implements IDisposable.Dispose
             tmr.Stop()
             tmr.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' The serial link to the unit stand-in (stubs/unit-link.sh) as COM1 of the program: "start"
+    ''' with the unit's options, or "nounit" (the port is there and nothing answers). The journal
+    ''' holds what the unit received and answered.
+    ''' </summary>
+    Public Class UnitLink
+        Implements IDisposable
+
+        Public ReadOnly Journal As String = Path.GetTempFileName()
+
+        Public Sub New(mode As String, ParamArray unitOptions() As String)
+            Dim args As String = mode & " """ & ExeDir & """ 1"
+            If mode = "start" Then args &= " --journal " & Journal & " " & String.Join(" ", unitOptions)
+            Script(args)
+        End Sub
+
+        Public Function JournalLines() As String()
+            Return File.ReadAllLines(Journal)
+        End Function
+
+        Private Shared Sub Script(args As String)
+            Dim link As String = Path.Combine(ExeDir, "..", "..", "..", "..", "stubs", "unit-link.sh")
+            Dim psi As New ProcessStartInfo("bash", """" & link & """ " & args) With {
+                .UseShellExecute = False, .RedirectStandardOutput = True}
+            Using p As Process = Process.Start(psi)
+                p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                If p.ExitCode <> 0 Then Throw New InvalidOperationException("unit-link.sh " & args & " failed")
+            End Using
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Script("stop 1")
         End Sub
     End Class
 

@@ -6,7 +6,8 @@ cd "$(dirname "$0")/.."
 dotnet build tests/HybridWin.Tests.vbproj -nologo -v q || exit 1
 nuget=$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: *//')
 out=tests/bin/Debug/net48
-export MONO_IOMAP=all XDG_CONFIG_HOME
+# the tests start the unit stand-in's link themselves (stubs/unit-link.sh); the program opens the pty
+export MONO_IOMAP=all XDG_CONFIG_HOME LD_PRELOAD=$PWD/stubs/Unit/bin/Debug/net48/libptyshim.so
 XDG_CONFIG_HOME=$(mktemp -d)
 log=$(mktemp)
 (cd "$out" && xvfb-run -a -s "-screen 0 1280x1024x24" mono "$nuget/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \

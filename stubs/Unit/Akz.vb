@@ -1,0 +1,135 @@
+' Stand-in for the hydraulic controller unit (a device): the AKZ command family (SQ ROMs; frames
+' STX cmd ETX HH, replies STX xx data ETX HH, where xx repeats the command's two letters). The
+' unit is a word-addressed EEPROM (RE/WE: parameters, name, alarm history) and RAM (RD).
+Option Strict On
+Option Explicit On
+
+Namespace HybridWinUnit
+
+    Friend Class AkzFamily
+        Inherits Family
+
+        ''' <summary>EEPROM parameters (address, value); the rest of 0..99 reads 0.</summary>
+        Public Shared ReadOnly Params As Integer(,) = {{1, 250}, {2, 50}, {3, 400}, {4, 100}, {10, 1}}
+        Private Shared ReadOnly SumAddr As Integer() = {39, 79, 89, 94, 99}
+        Private Const UnitName As String = "AKZ9CNR "   ' 0x7A-0x7D, two characters a word
+        Private Const ParamCount As Integer = 100       ' 0x7E
+        Private Const ParamRev As Char = "A"c           ' 0x7F
+        Private Const AlarmIndex As Integer = &H100     ' alarm count, then records of 27 words
+        Private Const AlarmWords As Integer = 27
+
+        Private ReadOnly ee(1023) As Integer
+        Private ReadOnly cap As Capture
+        Private specialMode As Integer
+
+        Public Sub New(unit As UnitState)
+            MyBase.New(unit)
+            cap = New Capture(unit, 800)
+            For i As Integer = 0 To Params.GetUpperBound(0)
+                ee(Params(i, 0)) = Params(i, 1)
+            Next
+            For i As Integer = 0 To 3
+                ee(&H7A + i) = AscW(UnitName(2 * i)) << 8 Or AscW(UnitName(2 * i + 1))
+            Next
+            ee(&H7E) = ParamCount
+            ee(&H7F) = AscW(ParamRev)
+            ee(AlarmIndex) = U.Alarms.Count
+            For r As Integer = 0 To U.Alarms.Count - 1
+                For k As Integer = 0 To AlarmWords - 1
+                    ee(AlarmIndex + 1 + r * AlarmWords + k) = U.Alarms(r).Word(k)
+                Next
+            Next
+            UpdateSums()
+        End Sub
+
+        ''' <summary>Each block of parameters ends in a word that makes the block sum 0 (mod 65536).</summary>
+        Private Sub UpdateSums()
+            Dim start As Integer = 0
+            For Each a As Integer In SumAddr
+                Dim s As Integer = 0
+                For i As Integer = start To a - 1
+                    s += ee(i)
+                Next
+                ee(a) = (&H10000 - (s And &HFFFF)) And &HFFFF
+                start = a + 1
+            Next
+        End Sub
+
+        Public Overrides ReadOnly Property SutFraming As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+
+        Public Overrides Sub SetWord(n As Integer, value As Integer)
+            ee(n) = value And &HFFFF
+            UpdateSums()
+        End Sub
+
+        Public Overrides Function Answer(cmd As String) As Reply
+            Dim r As String = Payload(cmd)
+            If r Is Nothing Then Return Reply.Nak("unknown command")
+            Return Reply.Frame(Left(cmd, 2) & r)
+        End Function
+
+        Private Function Payload(cmd As String) As String
+            If cmd = "RV00000000" Then Return Left(U.Rom, 4) & Left(U.Rev, 2) & Right(U.Rom, 2)
+            If cmd = "MS0     " Then Return "MS0" & cap.PollTrigger() & "    "
+            If cmd = "MS1     " Then cap.Stop() : Return cmd
+            If cmd.Length = 8 AndAlso cmd.StartsWith("SC00") AndAlso Dc(cmd.Substring(4)) >= 0 Then
+                cap.PeriodMs = Math.Max(1, Dc(cmd.Substring(4)))
+                Return cmd
+            End If
+            If cmd.Length = 8 AndAlso cmd.StartsWith("TS") Then Return If(Trigger(cmd.Substring(2)), cmd, Nothing)
+            If cmd.Length <> 10 Then Return Nothing
+            Dim a As Integer = Hx(cmd.Substring(2, 4)), v As Integer = Hx(cmd.Substring(6, 4))
+            If a < 0 OrElse v < 0 Then Return Nothing
+            Select Case Left(cmd, 2)
+                Case "LV"           ' LV0000000m: special mode m (2 on, 0 off)
+                    specialMode = v
+                    Return cmd.Substring(2)
+                Case "RE"           ' REaaaa0000: EEPROM word
+                    If a > ee.GetUpperBound(0) Then Return Nothing
+                    Return cmd.Substring(2, 4) & H(ee(a), 4)
+                Case "WE"           ' WEaaaavvvv
+                    If a > ee.GetUpperBound(0) Then Return Nothing
+                    ee(a) = v
+                    Return cmd.Substring(2)
+                Case "RD"           ' RDaaaa0000: RAM word
+                    Return cmd.Substring(2, 4) & H(Ram(a), 4)
+                Case "FW"           ' FWllllhhhh: flash word at hhhhllll; the ROM sum at 0x000DFFFE/0x000EFFFE
+                    Dim addr As Long = CLng(v) << 16 Or a
+                    Return cmd.Substring(2, 4) & H(If(addr = &HDFFFE OrElse addr = &HEFFFE, U.RomSum() And &HFFFF, &HFFFF), 4)
+            End Select
+            Return Nothing
+        End Function
+
+        ''' <summary>RAM: the program revision (0xED, 0xF4: "1200" reads 12), power-on count (0x3F9), time since production (0x3FE hours:minutes, 0x3FF days).</summary>
+        Private Function Ram(a As Integer) As Integer
+            Dim t As Integer = U.RunSeconds
+            Select Case a
+                Case &HED, &HF4 : Return If(U.Rev.TrimEnd("0"c) = "", 0, Math.Max(0, Dc(U.Rev.TrimEnd("0"c))))
+                Case &H3F9 : Return U.PowerOnCount
+                Case &H3FE : Return ((t Mod 86400) \ 3600) << 8 Or (t Mod 3600) \ 60
+                Case &H3FF : Return t \ 86400
+            End Select
+            Return 0
+        End Function
+
+        ' c0llll: level + 4000, c1e000: edge, 4onnnn: OR/AND and samples before the trigger.
+        Private Function Trigger(arg As String) As Boolean
+            Dim n As Integer = Dc(arg.Substring(2))
+            If arg(0) = "4"c Then
+                cap.OrAnd = Dc(arg.Substring(1, 1))
+                cap.PreCount = n \ 4
+                Return n >= 0
+            End If
+            Dim ch As Integer = Dc(arg.Substring(0, 1))
+            If ch < 0 OrElse ch > 3 Then Return False
+            If arg(1) = "0"c AndAlso n <> Integer.MinValue Then cap.Level(ch) = n - 4000 : Return True
+            If arg(1) = "1"c Then cap.Edge(ch) = Dc(arg.Substring(2, 1)) : Return True
+            Return False
+        End Function
+    End Class
+
+End Namespace
