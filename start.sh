@@ -3,14 +3,15 @@
 # COM1 ("none": the port is there and nothing answers).
 set -eu
 cd "$(dirname "$0")"
+root=$PWD
 dir=$PWD/src/bin/Debug/net48
 [ -f "$dir/HybridWin.exe" ] && [ -f stubs/Unit/bin/Debug/net48/HybridWinUnit.exe ] || dotnet build tests/HybridWin.Tests.vbproj -nologo -v q
 conf="${XDG_CONFIG_HOME:-$HOME/.config}/HybridWin/HybridWin"
 mkdir -p "$conf"
 [ -f "$conf/HybridWin.ini" ] || cp src/HybridWin.ini "$conf/"
 if [ "${1:-}" = --unit ]; then
-    if [ "$2" = none ]; then eval "$(stubs/unit-link.sh nounit "$dir" 1)"; else eval "$(stubs/unit-link.sh start "$dir" 1 --family "$2")"; fi
-    trap 'eval "$(stubs/unit-link.sh stop 1)"' EXIT
+    if [ "$2" = none ]; then eval "$("$root"/stubs/unit-link.sh nounit "$dir" 1)"; else eval "$("$root"/stubs/unit-link.sh start "$dir" 1 --family "$2")"; fi
+    trap 'eval "$("$root"/stubs/unit-link.sh stop 1)"' EXIT
 fi
 cd "$dir"
 export MONO_IOMAP=all

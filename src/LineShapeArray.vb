@@ -11,10 +11,6 @@ Imports Microsoft.VisualBasic.PowerPacks
 Friend Class LineShapeArray
     Inherits BaseControlArray
 
-    Public Sub New()
-        MyBase.New()
-    End Sub
-
     Public Sub New(ByVal Container As IContainer)
         MyBase.New(Container)
     End Sub

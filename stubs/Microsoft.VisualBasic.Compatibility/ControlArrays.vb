@@ -18,9 +18,6 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
 
         Private ReadOnly _items As New SortedList(Of Short, Object)()
 
-        Protected Sub New()
-        End Sub
-
         Protected Sub New(ByVal Container As IContainer)
             If Container IsNot Nothing Then Container.Add(Me)
         End Sub
@@ -111,72 +108,50 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
         End Sub
     End Class
 
-    ''' <summary>An array of Labels.</summary>
-    Public Class LabelArray
+    ''' <summary>The typed arrays: members of type T, by index.</summary>
+    Public MustInherit Class TypedControlArray(Of T As Class)
         Inherits BaseControlArray
 
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal Container As IContainer)
+        Protected Sub New(ByVal Container As IContainer)
             MyBase.New(Container)
         End Sub
 
-        Default Public ReadOnly Property Item(ByVal Index As Short) As Label
+        Default Public ReadOnly Property Item(ByVal Index As Short) As T
             Get
-                Return DirectCast(BaseGetItem(Index), Label)
+                Return DirectCast(BaseGetItem(Index), T)
             End Get
         End Property
 
         Protected Overrides Function CanHold(ByVal o As Object) As Boolean
-            Return TypeOf o Is Label
+            Return TypeOf o Is T
         End Function
     End Class
 
-    ''' <summary>An array of TextBoxes.</summary>
-    Public Class TextBoxArray
-        Inherits BaseControlArray
-
-        Public Sub New()
-        End Sub
+    Public Class LabelArray
+        Inherits TypedControlArray(Of Label)
 
         Public Sub New(ByVal Container As IContainer)
             MyBase.New(Container)
         End Sub
+    End Class
 
-        Default Public ReadOnly Property Item(ByVal Index As Short) As TextBox
-            Get
-                Return DirectCast(BaseGetItem(Index), TextBox)
-            End Get
-        End Property
+    Public Class TextBoxArray
+        Inherits TypedControlArray(Of TextBox)
 
-        Protected Overrides Function CanHold(ByVal o As Object) As Boolean
-            Return TypeOf o Is TextBox
-        End Function
+        Public Sub New(ByVal Container As IContainer)
+            MyBase.New(Container)
+        End Sub
     End Class
 
     ''' <summary>An array of ComboBoxes; forwards SelectedIndexChanged.</summary>
     Public Class ComboBoxArray
-        Inherits BaseControlArray
+        Inherits TypedControlArray(Of ComboBox)
 
         Public Event SelectedIndexChanged As EventHandler
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal Container As IContainer)
             MyBase.New(Container)
         End Sub
-
-        Default Public ReadOnly Property Item(ByVal Index As Short) As ComboBox
-            Get
-                Return DirectCast(BaseGetItem(Index), ComboBox)
-            End Get
-        End Property
-
-        Protected Overrides Function CanHold(ByVal o As Object) As Boolean
-            Return TypeOf o Is ComboBox
-        End Function
 
         Protected Overrides Sub HookUpControl(ByVal o As Object)
             AddHandler DirectCast(o, ComboBox).SelectedIndexChanged, AddressOf MemberSelectedIndexChanged
@@ -193,26 +168,13 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
 
     ''' <summary>An array of RadioButtons; forwards CheckedChanged.</summary>
     Public Class RadioButtonArray
-        Inherits BaseControlArray
+        Inherits TypedControlArray(Of RadioButton)
 
         Public Event CheckedChanged As EventHandler
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal Container As IContainer)
             MyBase.New(Container)
         End Sub
-
-        Default Public ReadOnly Property Item(ByVal Index As Short) As RadioButton
-            Get
-                Return DirectCast(BaseGetItem(Index), RadioButton)
-            End Get
-        End Property
-
-        Protected Overrides Function CanHold(ByVal o As Object) As Boolean
-            Return TypeOf o Is RadioButton
-        End Function
 
         Protected Overrides Sub HookUpControl(ByVal o As Object)
             AddHandler DirectCast(o, RadioButton).CheckedChanged, AddressOf MemberCheckedChanged
