@@ -23,10 +23,7 @@ Partial Friend Class frmAlarm
         Me.Enabled = False     'コマンドボタンイベントの禁止
         frmWarn.Enabled = False
 
-        '通信ポートＯＰＥＮ
-        If frmCommu.comOpen(gComPort) <> 0 Then GoTo ExitHandler
-
-        '単位情報要求
+        '単位情報要求(ポートは閉じて戻る)
         If CommHyb.getUnitInfo() = frmCommu.comResult.rcvack Then
 
             '選択領域の判定
@@ -37,6 +34,8 @@ Partial Friend Class frmAlarm
                 MsgInfomation(s)
 
             Else
+                '通信ポートＯＰＥＮ
+                If frmCommu.comOpen(gComPort) <> 0 Then GoTo ExitHandler
                 'モード設定(SPEモード)
                 If CommHyb.CommSetSpeMode(True) = frmCommu.comResult.rcvack Then
                     'データ読込
@@ -90,6 +89,123 @@ ExitHandler:
         Me.Activate()
     End Sub
 
+    ''' <summary>
+    ''' Reads the present information and the ten alarm records of the unit into the grids, and for
+    ''' the AKZ units 9 to 12 the ten warning records into frmWarn, then shows the result controls.
+    ''' </summary>
+    Private Sub cmdRead_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRead.Click
+        Dim i As Short              'ループインデックス
+        Dim r As Short              '表示項目
+        Dim ANo As Short            '通信定数
+        Dim lData() As Integer      '通信データ
+        Dim sData() As String       '表示文字列
+
+        Me.Enabled = False     'コマンドボタンイベントの禁止
+        frmWarn.Enabled = False
+
+        '単位情報要求(ポートは閉じて戻る)
+        If CommHyb.getUnitInfo() <> frmCommu.comResult.rcvack Then GoTo ExitHandler
+        If frmCommu.comOpen(gComPort) <> 0 Then GoTo ExitHandler
+
+        '機種ごとの表示項目と警報履歴データ数
+        Call setInitFlexGrid()
+        Select Case giCommType
+            Case 0
+                iCommDataTotal = COMM_DATA_TOTAL_SUT
+            Case 1
+                iCommDataTotal = COMM_DATA_TOTAL_ECO
+                If CommHyb.cnvRev2Num(gsCrRevType) >= CommHyb.cnvRev2Num(CStr(ECO_REV_HISTORY2)) Then iCommDataTotal = COMM_DATA_TOTAL_ECO2
+            Case 2
+                Call setInitAkzFlexGrid()
+                Select Case giCrAppNum
+                    Case BRAND_MODE.MODE_CNR
+                        iCommDataTotal = COMM_DATA_TOTAL_AKZ9
+                    Case BRAND_MODE.MODE_LNDS, BRAND_MODE.MODE_NRP1, BRAND_MODE.MODE_NRP2
+                        iCommDataTotal = COMM_DATA_TOTAL_AKZ10
+                    Case Else
+                        iCommDataTotal = COMM_DATA_TOTAL_AKZ
+                End Select
+            Case 3
+                Call setInitImsFlexGrid()
+                iCommDataTotal = COMM_DATA_TOTAL_IMS
+            Case 4
+                iCommDataTotal = COMM_DATA_TOTAL_MC_SUT
+            Case 5
+                If GetEHUType() = EHU_R40 Then Call setInitNEcoRFlexGrid() Else Call setInitNEcoFlexGrid()
+                iCommDataTotal = COMM_DATA_TOTAL_NECO
+            Case 6
+                Call setInitDpslFlexGrid()
+                iCommDataTotal = COMM_DATA_TOTAL_DPSL
+        End Select
+
+        gWaitDlg.Initialize(frmAlarmStr(1), 10)
+        gWaitDlg.cmdCancelVisible(False)
+        gWaitDlg.Show()
+
+        '現在情報
+        If ReadAlarm(0, lData) <> 1 Then GoTo ExitHandler
+        flxPresentInfo(COL_PRE_DATA, PRE_POWER_ON_COUNT).Value = CStr(lData(COMM_PRE_POWER_ON_COUNT))
+        flxPresentInfo(COL_PRE_DATA, PRE_SUM_REV_MADE).Value = CStr(lData(COMM_PRE_SUM_REV_POWER_ON))
+        flxPresentInfo(COL_PRE_DATA, PRE_SUM_TIME_MADE).Value = CStr(lData(COMM_PRE_SUM_TIME_POWER_ON))
+        flxPresentInfo(COL_PRE_DATA, PRE_PROGRAM_ID).Value = gsCrRomType
+        flxPresentInfo(COL_PRE_DATA, PRE_PROGRAM_VERSION).Value = gsCrRevType
+        flxPresentInfo(COL_PRE_DATA, PRE_CHECK_SUM).Value = gsCrRomSum
+        flxPresentInfo(COL_PRE_DATA, PRE_PARAMETER_NUMBER).Value = gsCrUnitType
+        flxPresentInfo(COL_PRE_DATA, PRE_DATE).Value = CStr(Today)
+        flxPresentInfo(COL_PRE_DATA, PRE_TIME).Value = CStr(TimeOfDay)
+
+        '警報画面(AKZ9-12)
+        If SaveWarnEnb() Then
+            frmWarn.Show()
+            frmWarn.ClearFlxWarnInfo()
+        End If
+
+        '警報履歴 10件
+        For i = 0 To 9
+            If giCommType = 2 Then
+                ANo = giCrAppNum * cAlarmDef.AKZ_SERIES + i
+                If ReadAlarmAkz(ANo, lData) <> 1 Then GoTo ExitHandler
+            Else
+                ANo = i + 1
+                If ReadAlarm(ANo, lData) <> 1 Then GoTo ExitHandler
+            End If
+            sData = convAlarmInfo(lData, i)
+            flxAlarmName(COL_AN_NAME, i + 1).Value = CommGetAlarmName(lData(0))
+            ' A record without an alarm code shows "Normal", as frmWarn shows an empty warning.
+            For r = 1 To ALM_INFO_TOTAL
+                If CShort(sData(0)) = 0 Then
+                    flxAlarmInfo(COL_ALM_FIX_DATA + i, r).Value = IIf(r = 1, STR_SYSTEM_NORMAL, STR_NO_DATA)
+                ElseIf sData(r) = "" Then
+                    flxAlarmInfo(COL_ALM_FIX_DATA + i, r).Value = STR_NO_DATA
+                Else
+                    flxAlarmInfo(COL_ALM_FIX_DATA + i, r).Value = sData(r)
+                End If
+            Next r
+
+            If SaveWarnEnb() Then
+                If ReadWarnAkz(ANo, lData) <> 1 Then GoTo ExitHandler
+                sData = convWarnInfoAKZ9(lData, i)
+                frmWarn.setFlxWarnName(i, cAlarmDef.getTypeWarnAkz(giCrAppNum, gsCrRevType, lData(0)))
+                frmWarn.setFlxWarnInfo(i, sData)
+            End If
+            gWaitDlg.SetProgress(i + 1)
+        Next i
+
+        'ポンプ容量 [0.01cc/rev] → [cc/rev]
+        mdPumpCapaL = giPumpCapaL / 100
+        mdPumpCapaH = giPumpCapaH / 100
+
+        Call ReadTroubleDefFile()
+        Call setCtrlDisp(True)
+        Call FormFlexible()    '大きくなった画面を作業領域の中央へ
+
+ExitHandler:
+        gWaitDlg.CloseEx() : frmCommu.comClose()
+        Me.Enabled = True      'コマンド可能
+        frmWarn.Enabled = True
+        Me.Activate()
+    End Sub
+
     Private Sub frmAlarm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         'デフォルト色変更
@@ -99,6 +215,11 @@ ExitHandler:
         Me.flxPresentInfo.DefaultCellStyle.SelectionForeColor = Color.Black
         Me.flxAlarmInfo.DefaultCellStyle.SelectionBackColor = Color.Transparent
         Me.flxAlarmInfo.DefaultCellStyle.SelectionForeColor = Color.Black
+        ' Mono draws no text in a cell lower than the font's line (the rows here are 15 pixels);
+        ' Windows takes no negative padding and keeps 0.
+        Me.flxAlarmName.DefaultCellStyle.Padding = New Padding(0, -2, 0, -2)
+        Me.flxPresentInfo.DefaultCellStyle.Padding = New Padding(0, -2, 0, -2)
+        Me.flxAlarmInfo.DefaultCellStyle.Padding = New Padding(0, -2, 0, -2)
 
 
         ' 現在アラーム情報 

@@ -487,6 +487,9 @@ Friend Class frmWarn
 		' String tables must be loaded before the grids read them.
 		StrInit()
 		setInitAkzFlexGrid()
+		' Mono draws no text in the 15-pixel rows without this (as in frmAlarm).
+		flxWarnName.DefaultCellStyle.Padding = New Padding(0, -2, 0, -2)
+		flxWarnInfo.DefaultCellStyle.Padding = New Padding(0, -2, 0, -2)
 	End Sub
 
 

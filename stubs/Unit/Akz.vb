@@ -1,6 +1,6 @@
 ' Stand-in for the hydraulic controller unit (a device): the AKZ command family (SQ ROMs; frames
 ' STX cmd ETX HH, replies STX xx data ETX HH, where xx repeats the command's two letters). The
-' unit is a word-addressed EEPROM (RE/WE: parameters, name, alarm history) and RAM (RD).
+' unit is a word-addressed EEPROM (RE/WE: parameters, name, alarm and warning history) and RAM (RD).
 Option Strict On
 Option Explicit On
 
@@ -17,6 +17,8 @@ Namespace HybridWinUnit
         Private Const ParamRev As Char = "A"c           ' 0x7F
         Private Const AlarmIndex As Integer = &H100     ' alarm count, then records of 27 words
         Private Const AlarmWords As Integer = 27
+        Private Const WarnIndex As Integer = &H20F      ' warning count, then records of 29 words
+        Private Const WarnWords As Integer = 29
 
         Private ReadOnly ee(1023) As Integer
         Private ReadOnly cap As Capture
@@ -37,6 +39,15 @@ Namespace HybridWinUnit
             For r As Integer = 0 To U.Alarms.Count - 1
                 For k As Integer = 0 To AlarmWords - 1
                     ee(AlarmIndex + 1 + r * AlarmWords + k) = U.Alarms(r).Word(k)
+                Next
+            Next
+            ' Two warnings (F5 condensation, C4 filter clogged), 30 min and 2 h before the start.
+            Dim warns As AlarmEntry() = {New AlarmEntry(155, -1800, U.PowerOnCount - 2, U.RunSecondsAtStart - 180),
+                                         New AlarmEntry(124, -7200, U.PowerOnCount - 5, U.RunSecondsAtStart - 720)}
+            ee(WarnIndex) = warns.Length
+            For r As Integer = 0 To warns.Length - 1
+                For k As Integer = 0 To WarnWords - 1
+                    ee(WarnIndex + 1 + r * WarnWords + k) = warns(r).Word(k)
                 Next
             Next
             UpdateSums()
