@@ -226,7 +226,8 @@ SUB_EXIT:
         If dlgSaveFileSave.FileName <> "" Then
             sStr = dlgSaveFileSave.FileName
             sPhyDiskPath = dlgSaveFileSave.FileName
-            aPhyDiskPathH = Split(sPhyDiskPath, "\")
+            ' Mono's "/" is split as "\", as in ReadProfile.
+            aPhyDiskPathH = Split(sPhyDiskPath.Replace("/", "\"), "\")
 
             ' Drops the last element, the file name, and keeps the folder; for example
             ' C:\data\run.csv gives C:\data.

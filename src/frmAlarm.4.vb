@@ -199,7 +199,7 @@ Partial Friend Class frmAlarm
 		
 		' The lowest decimal digit counts 65000 wraps and the rest is in tens, then "0000" is
 		' appended; e.g. 123 gives 3*65000+12*10 = 195120, shown as "1,951,200,000".
-		lTime = (lData(3) Mod 10) * 65000 + lData(3) \ 10 * 10
+		lTime = (lData(3) Mod 10) * 65000 + (lData(3) \ 10) * 10
 		sAll(9) = VB6.Format(CStr(lTime) & "0000", "#,###,###,##0")
 		' Same packing in minutes, e.g. 25 gives 5*650000+2*100 = 3250200 min, shown as
 		' "54170h00m".
@@ -312,9 +312,9 @@ Partial Friend Class frmAlarm
 ' Format of time[hr:min:sec]
 		sAll(14) = CStr(sTime \ 3600) & "h" & VB6.Format((sTime Mod 3600) \ 60, "00") & "m" & VB6.Format(sTime Mod 60, "00") & "s"
 		
-		sTime = (lData(3) Mod 10) * 65000 + lData(3) \ 10 * 10
+		sTime = (lData(3) Mod 10) * 65000 + (lData(3) \ 10) * 10
 		sAll(15) = VB6.Format(CStr(sTime) & "0000", "#,###,###,##0")
-		sTime = (lData(4) Mod 10) * 650000 + lData(4) \ 10 * 100
+		sTime = (lData(4) Mod 10) * 650000 + (lData(4) \ 10) * 100
 		sAll(16) = CStr(sTime \ 60) & "h" & VB6.Format(sTime Mod 60, "00") & "m"
 		
 		'警報データ
@@ -382,7 +382,7 @@ Partial Friend Class frmAlarm
 		
 		
 		' Format of electric energy
-		lTime = (lData(3) Mod 10) * 65000 + lData(3) \ 10 * 10
+		lTime = (lData(3) Mod 10) * 65000 + (lData(3) \ 10) * 10
 		sAll(15) = VB6.Format(CStr(lTime) & "0000", "#,###,###,##0")
 		
 		' Format of time

@@ -106,7 +106,9 @@ ErrSection:
 		_optExcel_1.AutoCheck = True
 		
 		If ApiDeclare.ExistFolder(msFileOpenCurDir) = False Then
-			msFileOpenLastDir = Split(My.Application.Info.DirectoryPath, "\")
+			' Mono's folder has "/" separators; split as "\" (MONO_IOMAP reads it back), or the result
+			' is Nothing, which the profile write cannot pass.
+			msFileOpenLastDir = Split(My.Application.Info.DirectoryPath.Replace("/", "\"), "\")
 			' Falls back to the parent of the application folder, e.g. "C:\Tool\bin" becomes
 			' "C:\Tool".
 			ReDim Preserve msFileOpenLastDir(UBound(msFileOpenLastDir) - 1)
