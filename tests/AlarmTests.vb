@@ -104,6 +104,19 @@ Public Class AlarmTests
     End Sub
 
     <Fact>
+    Public Sub ReadWithoutAnswerLeavesTheScreenUsable()
+        UseProfile()
+        Using unit As New UnitLink("nounit")
+            Dim texts As List(Of String) = OnAlarmScreen(Sub(f)
+                                                             f.cmdRead.PerformClick()
+                                                             Assert.True(f.Enabled)
+                                                             Assert.False(f.frmAlarmHistory.Visible Or f.cmdSave.Visible)
+                                                         End Sub)
+            Assert.Equal({"Communication timeout."}, texts)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AlarmNameOpensTroubleShootingWithItsPages()
         UseProfile()
         Dim pages As New List(Of String)
