@@ -96,13 +96,13 @@ Partial Friend Class frmStrage
     End Function
 
 
-    Private Sub picGraph_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub picGraph_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles picGraph_ctrl.MouseMove
         ' MouseButtons divided by &H100000 gives VB6 button codes Left 1, Right 2, Middle 4;
         ' ModifierKeys divided by &H10000 gives Shift 1, Control 2, Alt 4.
         Dim Button As Short = eventArgs.Button \ &H100000
         Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-        Dim X As Single = eventArgs.X
-        Dim Y As Single = eventArgs.Y
+        Dim X As Single = VB6.FromPixelsUserX(eventArgs.X, lpicGraph_lX1, lpicGraph_Width, picGraph_ctrl.Width)
+        Dim Y As Single = VB6.FromPixelsUserY(eventArgs.Y, lpicGraph_lY2, -lpicGraph_Height, picGraph_ctrl.Height)
         Dim iLoop As Short
         Dim lColorRGB As Integer
         Dim sMousePos As Single
@@ -139,8 +139,8 @@ Partial Friend Class frmStrage
 
 
             Else
-                ' Slider 400 limits the cursor to 600..1600.
-                iPos = LimitLong(CInt(Y), 1000 - sldAxisY.Value, 2000 - sldAxisY.Value)
+                ' Slider 4400 limits the cursor to 600..1600.
+                iPos = LimitLong(CInt(Y), YSLDRInitPoint - sldAxisY.Value, YSLDRInitPoint + 1000 - sldAxisY.Value)
 
             End If
             tCursor(iCursorMove).lColor = CURSOR_ColorMove
@@ -156,20 +156,20 @@ Partial Friend Class frmStrage
         ' Leaving this area resets both cursor colours and sets iCursorMove to -1, which ends any
         ' drag.
         If (X < lpicGraph_lX1 + sldAxisX.Value Or _
-            lpicGraph_lX1 + picGraph_ctrl.Width / 10# + sldAxisX.Value < X) Then
+            lpicGraph_lX1 + lpicGraph_Width / 10# + sldAxisX.Value < X) Then
             Call PicCursorColorInit()
-        ElseIf (Y < lpicGraph_lY1 - 1000 - sldAxisY.Value Or _
-           lpicGraph_lY1 - sldAxisY.Value < Y) Then
+        ElseIf (Y < lpicGraph_lY2 - 1000 - sldAxisY.Value Or _
+           lpicGraph_lY2 - sldAxisY.Value < Y) Then
             Call PicCursorColorInit()
         End If
     End Sub
 
 
-    Private Sub picGraph_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub picGraph_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles picGraph_ctrl.MouseDown
         Dim Button As Short = eventArgs.Button \ &H100000
         Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-        Dim X As Single = eventArgs.X
-        Dim Y As Single = eventArgs.Y
+        Dim X As Single = VB6.FromPixelsUserX(eventArgs.X, lpicGraph_lX1, lpicGraph_Width, picGraph_ctrl.Width)
+        Dim Y As Single = VB6.FromPixelsUserY(eventArgs.Y, lpicGraph_lY2, -lpicGraph_Height, picGraph_ctrl.Height)
         Dim iLoop As Short
         Dim sMousePos As Single
 
@@ -195,7 +195,7 @@ Partial Friend Class frmStrage
 
 
 
-    Private Sub picGraph_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub picGraph_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles picGraph_ctrl.MouseUp
         Dim Button As Short = eventArgs.Button \ &H100000
         Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
         Dim X As Single = eventArgs.X
@@ -248,7 +248,9 @@ Partial Friend Class frmStrage
     End Function
 
 
-    Private Sub picGraph_KeyDown(ByRef KeyCode As Short, ByRef Shift As Short)
+    Private Sub picGraph_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles picGraph_ctrl.KeyDown
+        Dim KeyCode As Short = eventArgs.KeyCode
+        Dim Shift As Short = eventArgs.KeyData \ &H10000
         Dim iPos As Short
         Dim iDir As Short
 
@@ -753,8 +755,35 @@ Partial Friend Class frmStrage
 
     End Function
 
+    ''' <summary>
+    ''' Reads the samples of a file that saveFile wrote: the line after FILEData_MeaData gives the
+    ''' measurements (GetBlankTime), each further line one sample of each of their 20 channels.
+    ''' </summary>
     Private Sub loadGraphData(ByRef sFileName As String)
+        Dim iFile As Short
+        Dim sData() As String
+        Dim iStart, iEnd, iMea, iCh As Short
+        Dim lIdx As Integer
 
+        iFile = FreeFile()
+        FileOpen(iFile, sFileName, OpenMode.Input)
+        Do
+        Loop Until LineInput(iFile) = FILEData_MeaData
+        GetBlankTime(tMea, LineInput(iFile), iStart, iEnd)
+        Do Until EOF(iFile) Or lIdx > tIdx.lDataNew
+            sData = Split(LineInput(iFile), STREnd)
+            For iMea = iStart To iEnd
+                For iCh = 0 To 19
+                    With tMea(iMea).ch(iCh)
+                        .iData(lIdx) = CSng(sData(NUM_SaveData * (iMea - iStart) + iCh + 1))
+                        .lDataCount = lIdx + 1
+                    End With
+                Next
+            Next
+            lIdx = lIdx + 1
+        Loop
+        FileClose(iFile)
+        setDispData()
     End Sub
 
     Private Sub optTrigJouken_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optTrigJouken.CheckedChanged

@@ -75,7 +75,46 @@ Partial Friend Class frmStrage
         End If
     End Sub
 
+    ''' <summary>
+    ''' Writes the file that btnFileRead reads: the settings as profile lines, padded to
+    ''' FILESettingColNum lines, then FILEData_MeaData, a line with each measurement's number and
+    ''' blank time, and one Join2Data row per sample.
+    ''' </summary>
     Private Sub saveFile()
+        Dim iFile As Short
+        Dim i As Integer
+        Dim sSetting() As String
+        Dim sHead((itMeaNum + 1) * NUM_SaveData) As String
+
+        With dlgSaveFileSave
+            .InitialDirectory = prof.ReadValue("user", "SaveFilePath")
+            .Filter = "CSV File (*.CSV)|*.CSV"
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
+        End With
+
+        profData.SetFilePath(FILE_Dummy)
+        If ExistFile(profData.msPath) Then Kill(profData.msPath)
+        saveSettingToFile(profData)
+        sSetting = System.IO.File.ReadAllLines(profData.msPath)
+        Kill(profData.msPath)
+        ReDim Preserve sSetting(FILESettingColNum - 1)
+
+        For i = 0 To itMeaNum
+            sHead(NUM_SaveData * i + 1) = SIGNDataNum & (i + 1)
+            sHead(NUM_SaveData * i + 2) = CStr(tMea(i).iBlankTime)
+        Next
+
+        iFile = FreeFile()
+        FileOpen(iFile, dlgSaveFileSave.FileName, OpenMode.Output)
+        For i = 0 To FILESettingColNum - 1
+            PrintLine(iFile, sSetting(i))
+        Next
+        PrintLine(iFile, FILEData_MeaData)
+        PrintLine(iFile, Join(sHead, STREnd))
+        For i = 0 To tIdx.lDataNew
+            PrintLine(iFile, Join2Data(tMea, 0, itMeaNum, i))
+        Next
+        FileClose(iFile)
     End Sub
 
     ''' <summary>
@@ -180,11 +219,18 @@ Partial Friend Class frmStrage
         dorveLix.CheckTextBox(txtPreTrig, 0, 10000, frameTrig.Text & " : " & lblPreTrig.Text)
     End Sub
 
-    Private Sub txtTrigValue_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPreTrig.LostFocus
+    Private Sub txtTrigValue_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTrigValue.LostFocus
         Dim Index As Short = txtTrigValue.GetIndex(sender)
         ' A result of -1 from CheckTextBox skips JudgeTrigValue. Accepted range is -100 to 200.
         If dorveLix.CheckTextBox(txtTrigValue(Index), -100, 200, frameTrig.Text & " : " & lblTrigValue.Text) = -1 Then Exit Sub
         JudgeTrigValue()
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
+        Static bVisible As Boolean
+        Static iTrigState As Short
+        StateBlink(bVisible)
+        ShowState(iTrigState, giSamplingState)
     End Sub
 
     ''' <summary>

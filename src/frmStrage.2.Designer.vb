@@ -11,6 +11,11 @@ Partial Class frmStrage
     Public WithEvents _lblCursorUnit_0 As System.Windows.Forms.Label
     Public WithEvents framCursor As System.Windows.Forms.GroupBox
     Public WithEvents Timer1 As System.Windows.Forms.Timer
+    Public WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Public WithEvents _lineCursor_0 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Public WithEvents _lineCursor_1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Public WithEvents _lineCursorY_0 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Public WithEvents _lineCursorY_1 As Microsoft.VisualBasic.PowerPacks.LineShape
     Public WithEvents Picture3 As System.Windows.Forms.Panel
     Public WithEvents Picture2 As System.Windows.Forms.Panel
     Public WithEvents btnCommStart As System.Windows.Forms.Button

@@ -158,6 +158,11 @@ Partial Class frmStrage
         Me.lblTrig = New Microsoft.VisualBasic.Compatibility.VB6.LabelArray(Me.components)
         Me.lineCursor = New LineShapeArray(Me.components)
         Me.lineCursorY = New LineShapeArray(Me.components)
+        Me.ShapeContainer1 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer()
+        Me._lineCursor_0 = New Microsoft.VisualBasic.PowerPacks.LineShape()
+        Me._lineCursor_1 = New Microsoft.VisualBasic.PowerPacks.LineShape()
+        Me._lineCursorY_0 = New Microsoft.VisualBasic.PowerPacks.LineShape()
+        Me._lineCursorY_1 = New Microsoft.VisualBasic.PowerPacks.LineShape()
         Me.optCursorKind = New Microsoft.VisualBasic.Compatibility.VB6.RadioButtonArray(Me.components)
         Me.optTrigJouken = New Microsoft.VisualBasic.Compatibility.VB6.RadioButtonArray(Me.components)
         Me.txtTrigValue = New Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray(Me.components)
@@ -746,7 +751,7 @@ Partial Class frmStrage
         Me.framGraph.Controls.Add(Me.btnGraphClr)
         Me.framGraph.Controls.Add(Me.btnResetZoom)
         Me.framGraph.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.framGraph.Location = New System.Drawing.Point(432, 592)
+        Me.framGraph.Location = New System.Drawing.Point(616, 248)
         Me.framGraph.Name = "framGraph"
         Me.framGraph.Padding = New System.Windows.Forms.Padding(0)
         Me.framGraph.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -842,7 +847,7 @@ Partial Class frmStrage
         Me.FramZoom.Controls.Add(Me.lblZoomX)
         Me.FramZoom.Controls.Add(Me.lblZoomY)
         Me.FramZoom.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.FramZoom.Location = New System.Drawing.Point(256, 592)
+        Me.FramZoom.Location = New System.Drawing.Point(784, 248)
         Me.FramZoom.Name = "FramZoom"
         Me.FramZoom.Padding = New System.Windows.Forms.Padding(0)
         Me.FramZoom.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -946,7 +951,7 @@ Partial Class frmStrage
         Me.framCursor.Controls.Add(Me.lblCursorB_A)
         Me.framCursor.Controls.Add(Me._lblCursorUnit_0)
         Me.framCursor.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.framCursor.Location = New System.Drawing.Point(16, 592)
+        Me.framCursor.Location = New System.Drawing.Point(616, 333)
         Me.framCursor.Name = "framCursor"
         Me.framCursor.Padding = New System.Windows.Forms.Padding(0)
         Me.framCursor.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -1616,7 +1621,7 @@ Partial Class frmStrage
         Me.frameFile.Controls.Add(Me.lblFileName)
         Me.frameFile.Controls.Add(Me.lblFileInfo)
         Me.frameFile.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.frameFile.Location = New System.Drawing.Point(312, 608)
+        Me.frameFile.Location = New System.Drawing.Point(608, 420)
         Me.frameFile.Name = "frameFile"
         Me.frameFile.Padding = New System.Windows.Forms.Padding(0)
         Me.frameFile.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -2108,12 +2113,50 @@ Partial Class frmStrage
         '
         'picGraph_ctrl
         '
+        Me.picGraph_ctrl.Controls.Add(Me.ShapeContainer1)
         Me.picGraph_ctrl.BackColor = System.Drawing.SystemColors.Control
         Me.picGraph_ctrl.Location = New System.Drawing.Point(0, 0)
         Me.picGraph_ctrl.Name = "picGraph_ctrl"
         Me.picGraph_ctrl.Size = New System.Drawing.Size(PICGRAPH_WIDTH, PICGRAPH_HEIGHT)
         Me.picGraph_ctrl.TabIndex = 130
         Me.picGraph_ctrl.TabStop = False
+        '
+        'ShapeContainer1
+        '
+        Me.ShapeContainer1.Location = New System.Drawing.Point(0, 0)
+        Me.ShapeContainer1.Margin = New System.Windows.Forms.Padding(0)
+        Me.ShapeContainer1.Name = "ShapeContainer1"
+        Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me._lineCursor_0, Me._lineCursor_1, Me._lineCursorY_0, Me._lineCursorY_1})
+        Me.ShapeContainer1.Size = New System.Drawing.Size(PICGRAPH_WIDTH_TOTAL, PICGRAPH_HEIGHT_TOTAL)
+        Me.ShapeContainer1.TabStop = False
+        '
+        '_lineCursor_0
+        '
+        Me._lineCursor_0.Name = "_lineCursor_0"
+        Me._lineCursor_0.Visible = False
+        Me._lineCursor_0.Y2 = PICGRAPH_HEIGHT_TOTAL
+        Me.lineCursor.SetIndex(Me._lineCursor_0, CType(0, Short))
+        '
+        '_lineCursor_1
+        '
+        Me._lineCursor_1.Name = "_lineCursor_1"
+        Me._lineCursor_1.Visible = False
+        Me._lineCursor_1.Y2 = PICGRAPH_HEIGHT_TOTAL
+        Me.lineCursor.SetIndex(Me._lineCursor_1, CType(1, Short))
+        '
+        '_lineCursorY_0
+        '
+        Me._lineCursorY_0.Name = "_lineCursorY_0"
+        Me._lineCursorY_0.Visible = False
+        Me._lineCursorY_0.X2 = PICGRAPH_WIDTH_TOTAL
+        Me.lineCursorY.SetIndex(Me._lineCursorY_0, CType(0, Short))
+        '
+        '_lineCursorY_1
+        '
+        Me._lineCursorY_1.Name = "_lineCursorY_1"
+        Me._lineCursorY_1.Visible = False
+        Me._lineCursorY_1.X2 = PICGRAPH_WIDTH_TOTAL
+        Me.lineCursorY.SetIndex(Me._lineCursorY_1, CType(1, Short))
         '
         'Picture1
         '

@@ -121,6 +121,8 @@ Partial Friend Class frmStrage
         ' The size is saved first, then the connection is closed, then control returns to the main
         ' window.
         WriteProfileForm()
+        profData.SetFilePath(My.Application.Info.DirectoryPath & FILE_NAME_INIT)
+        saveSettingToFile(profData)
         frmCommu.comClose()
         gbFlg.bCommFin = False
         frmMain.Visible = True

@@ -521,7 +521,7 @@ Partial Friend Class frmStrage
 	'Function Name        : sldAxisX.ValueChanged
 	'Process Summary      : X軸スライダータッチ
 	'Parameter Infomation : -
-	Private Sub sldAxisX_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldAxisY.ValueChanged
+	Private Sub sldAxisX_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldAxisX.ValueChanged
 		Dim max As Short
 		max = sldAxisX.Value
 		Call GraphShiftX(1000, 1000, max)

@@ -437,7 +437,9 @@ Fin_Change:
 
         ResetZoomBtnProcessing(False, False)
 
-        SetDummyFile(dlgOpenFileOpen.FileName, FILE_Dummy)
+        ' The profile reads the copy from its own folder.
+        profData.SetFilePath(FILE_Dummy)
+        SetDummyFile(dlgOpenFileOpen.FileName, profData.msPath)
 
         gWaitDlg.SetProgress(20)
 
@@ -452,7 +454,7 @@ Fin_Change:
             gWaitDlg.CloseEx()
             gWaitDlg.Timer1.Enabled = bWaitIdxEnable
             gWaitDlg.cmdCancel.Visible = True
-            Kill(FILE_Dummy)
+            Kill(profData.msPath)
             GoTo Fin_Loop
         End If
 
@@ -465,7 +467,7 @@ Fin_Change:
             txtReadFile.Text = Mid(dlgOpenFileOpen.FileName, iSearchIdx + 1)
         End If
 
-        Kill(FILE_Dummy)
+        Kill(profData.msPath)
 
         SaveMeasureCondition()
 
@@ -843,7 +845,7 @@ QUIT:
                 setDriveModeInfo(tDriveInfo(iIdx), iIdx) 'ok No.003[参/2011021604132736]
             Next
 
-            If frmCommu.comOpen(gComPort) <> frmCommu.comResult.rcvack Then
+            If frmCommu.comOpen(gComPort) <> frmCommu.comResult.SUCCESS Then
                 GoTo QUIT_HYB
             End If
 

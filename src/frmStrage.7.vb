@@ -670,7 +670,31 @@ ErrReadFromPreference:
         prof = Nothing
 
     End Function
+    ''' <summary>
+    ''' Writes what loadSettingFromFile reads back.
+    ''' </summary>
     Private Function saveSettingToFile(ByRef prof As Profile)
+        Dim i As Short
+        Dim sPrecision(19) As String
+
+        prof.WriteValue(FILEData_Trigger, "CH", cmbTrigCH(0).SelectedIndex & "," & cmbTrigCH(1).SelectedIndex)
+        prof.WriteValue(FILEData_Trigger, "Condition", cmbTrigEdge(0).SelectedIndex & "," & cmbTrigEdge(1).SelectedIndex)
+        For i = 0 To optTrigJouken.UBound
+            If optTrigJouken(i).Checked Then prof.WriteValue(FILEData_Trigger, "Type", CStr(i))
+        Next
+        prof.WriteValue(FILEData_Trigger, "PreTrig", txtPreTrig.Text)
+        prof.WriteValue("user", "Comment", txtFileInfo.Text)
+        prof.WriteValue(FILEData_Sampling, "Mode", CStr(cmbSampleMode.SelectedIndex))
+        prof.WriteValue(FILEData_GraphRange, "RangeX", CStr(cmbScaleAxsisX.SelectedIndex))
+        prof.WriteValue(FILEData_GraphRange, "RangeY", CStr(cmbScaleAxsisY.SelectedIndex))
+        For i = 0 To 19
+            sPrecision(i) = CStr(tMeaData(i).iMabikiPrecision)
+        Next
+        prof.WriteValue("Mabiki", "Precision", Join(sPrecision, ","))
+        prof.WriteValue("Cursor", "Kind", If(optCursorKind(1).Checked, "1", "0"))
+        prof.WriteValue(FILEData_DataSave, "DataNum", CStr(tIdx.lDataNew))
+        prof.WriteValue(FILEData_DataSave, "DataMeaNum", CStr(itMeaNum))
+        prof.WriteValue("User", "ResetCursorAction", CStr(iResetCursorAction))
     End Function
 #End Region
 

@@ -264,15 +264,13 @@ Partial Class frmStrage
     ''' <summary>
     ''' Each buffer holds the title in slot 0 and then 6399 data rows. When lDataNum wraps to 0, the
     ''' next call writes out the full buffer as file lFileNum and starts a new one. For example, the
-    ''' first call only creates buffer 1. The call after row 6399 writes file "001" and starts
-    ''' buffer 2.
+    ''' first call creates buffer 1 with its row. The call after row 6399 writes file "001" and
+    ''' starts buffer 2 with row 6400.
     ''' </summary>
     Friend Function WriteCsvContinue(ByRef sValueAry As String, ByRef ptCsv As typCsv) As Boolean
 
         On Error GoTo ErrTrap
 
-        ' This branch stores only the title, so the sValueAry passed on this call is not put in
-        ' the buffer.
         If ptCsv.lDataNum = 0 Then
             '書き込み先が０にもどった時
 
@@ -303,16 +301,14 @@ Partial Class frmStrage
                 GoTo StopSample
             End If
 
-        Else
-            '書き込む
-            ptCsv.sFileDatas(ptCsv.lDataNum) = sValueAry & vbCrLf
-            ptCsv.lDataNum = ptCsv.lDataNum + 1
+        End If
+        '書き込む
+        ptCsv.sFileDatas(ptCsv.lDataNum) = sValueAry & vbCrLf
+        ptCsv.lDataNum = ptCsv.lDataNum + 1
 
 
-            If ptCsv.lDataNum = 6400 Then
-                ptCsv.lDataNum = 0
-            End If
-
+        If ptCsv.lDataNum = 6400 Then
+            ptCsv.lDataNum = 0
         End If
 
         Return True

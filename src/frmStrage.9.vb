@@ -204,6 +204,9 @@ Partial Friend Class frmStrage
         Dim sTemp As Single
         Dim iWidth As Short
         With picTemp_ctrl
+            ' The part of the graph that Panel1 shows.
+            picTemp.DrawImage(picGraph_ctrl.Image, picGraph_ctrl.Left, picGraph_ctrl.Top)
+            .Image = Bit_picTemp
             ' Clearing first leaves only the image on the clipboard; SetImage raises an exception
             ' if the picture holds no image.
             My.Computer.Clipboard.Clear()
@@ -285,9 +288,9 @@ Partial Friend Class frmStrage
                     ' CShort overflows above 32767.
                     tCursor(i).iPos = CShort((300S * (i + 1)) + sldAxisX.Value)
                 Else
-                    ' Example: with sldAxisY at 1000, cursors go to 300 and 600; at 1200 they go
-                    ' to 100 and 400.
-                    tCursor(i).iPos = CShort((300S * (i + 1)) - (sldAxisY.Value - 1000))
+                    ' Example: with sldAxisY at YSLDRInitPoint, cursors go to 300 and 600; 200
+                    ' above it they go to 100 and 400.
+                    tCursor(i).iPos = CShort((300S * (i + 1)) - (sldAxisY.Value - YSLDRInitPoint))
                 End If
 
                 DrawCursor(tCursor(i))
@@ -324,8 +327,8 @@ Partial Friend Class frmStrage
                 With lineCursor(.iNum)
                     .BorderColor = System.Drawing.ColorTranslator.FromOle(tpCursor.lColor)
                     .Visible = True
-                    .X1 = tpCursor.iPos
-                    .X2 = VB6.PixelsToTwipsX(.X1)
+                    .X1 = VB6.ToPixelsUserX(tpCursor.iPos, lpicGraph_lX1, lpicGraph_Width, picGraph_ctrl.Width)
+                    .X2 = .X1
                 End With
             Else
                 With lineCursorY(.iNum)
@@ -334,7 +337,7 @@ Partial Friend Class frmStrage
                     iTmp = tpCursor.iPos
                     ' Only the lower bound is clamped: a position of -1200 is drawn at -998.
                     If iTmp < -998 Then iTmp = -998
-                    .Y1 = iTmp
+                    .Y1 = VB6.ToPixelsUserY(iTmp, lpicGraph_lY2, -lpicGraph_Height, picGraph_ctrl.Height)
                     ' Y2 equals Y1, so the Y cursor is always a horizontal line.
                     .Y2 = .Y1
                 End With

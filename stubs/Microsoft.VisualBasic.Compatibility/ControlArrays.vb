@@ -135,11 +135,26 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
         End Sub
     End Class
 
+    ''' <summary>An array of TextBoxes; forwards LostFocus.</summary>
     Public Class TextBoxArray
         Inherits TypedControlArray(Of TextBox)
 
+        Public Event LostFocus As EventHandler
+
         Public Sub New(ByVal Container As IContainer)
             MyBase.New(Container)
+        End Sub
+
+        Protected Overrides Sub HookUpControl(ByVal o As Object)
+            AddHandler DirectCast(o, TextBox).LostFocus, AddressOf MemberLostFocus
+        End Sub
+
+        Protected Overrides Sub UnhookControl(ByVal o As Object)
+            RemoveHandler DirectCast(o, TextBox).LostFocus, AddressOf MemberLostFocus
+        End Sub
+
+        Private Sub MemberLostFocus(ByVal sender As Object, ByVal e As EventArgs)
+            RaiseEvent LostFocus(sender, e)
         End Sub
     End Class
 

@@ -167,6 +167,16 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
             Return ScaleTop + Y * ScaleHeight / OriginalHeightInPixels
         End Function
 
+        ''' <summary>A position in a control's user scale (VB6 ScaleLeft/ScaleWidth) as a pixel x position.</summary>
+        Public Function ToPixelsUserX(ByVal X As Double, ByVal ScaleLeft As Double, ByVal ScaleWidth As Double, ByVal OriginalWidthInPixels As Integer) As Integer
+            Return CInt((X - ScaleLeft) * OriginalWidthInPixels / ScaleWidth)
+        End Function
+
+        ''' <summary>A position in a control's user scale (VB6 ScaleTop/ScaleHeight) as a pixel y position.</summary>
+        Public Function ToPixelsUserY(ByVal Y As Double, ByVal ScaleTop As Double, ByVal ScaleHeight As Double, ByVal OriginalHeightInPixels As Integer) As Integer
+            Return CInt((Y - ScaleTop) * OriginalHeightInPixels / ScaleHeight)
+        End Function
+
         ''' <summary>A width in pixels in a control's user scale (VB6 ScaleWidth).</summary>
         Public Function FromPixelsUserWidth(ByVal Width As Double, ByVal ScaleWidth As Double, ByVal OriginalWidthInPixels As Integer) As Double
             Return Width * ScaleWidth / OriginalWidthInPixels

@@ -104,7 +104,12 @@ Namespace HybridWinUnit
             Return Nothing
         End Function
 
-        ''' <summary>RAM: the program revision (0xED, 0xF4: "1200" reads 12), power-on count (0x3F9), time since production (0x3FE hours:minutes, 0x3FF days).</summary>
+        ''' <summary>
+        ''' RAM: the program revision (0xED, 0xF4: "1200" reads 12), power-on count (0x3F9), time since
+        ''' production (0x3FE hours:minutes, 0x3FF days), the measured values 1-99 (generator selection =
+        ''' address), the drive modes offered (0x158: modes 0-9) and the drive mode and values in force
+        ''' (388, 390-393: the EEPROM settings 88, 90-93). Alarms (0x65, 0x66) read 0: none.
+        ''' </summary>
         Private Function Ram(a As Integer) As Integer
             Dim t As Integer = U.RunSeconds
             Select Case a
@@ -112,6 +117,9 @@ Namespace HybridWinUnit
                 Case &H3F9 : Return U.PowerOnCount
                 Case &H3FE : Return ((t Mod 86400) \ 3600) << 8 Or (t Mod 3600) \ 60
                 Case &H3FF : Return t \ 86400
+                Case 1 To 99 : Return Signals.Value(a, U.Ms)
+                Case &H158 : Return &H3FF
+                Case 388, 390 To 393 : Return ee(a - 300)
             End Select
             Return 0
         End Function
