@@ -1765,7 +1765,7 @@ Err_Event:
         PrintLine(sNo, FILE_PARA_DM_S & vbTab & getDM_S())
 
         'プロトコル
-        PrintLine(sNo, FILE_PARA_PROTOCOL & vbTab & cmbSelProtocol.SelectedIndex)
+        PrintLine(sNo, FILE_PARA_PROTOCOL & vbTab & cmbSelProtocol.Text.Substring(0, 1))
 
         'DHCP(True...1, False...0)
         If chkDHCP.Checked Then iDHCPa = 1

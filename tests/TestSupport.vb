@@ -10,8 +10,8 @@ Friend Module TestSupport
     Public ReadOnly ExeDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
 
     ''' <summary>
-    ''' Puts the shipped HybridWin.ini, with the given "key=value" lines replaced, where the program
-    ''' reads it: ApplicationData\HybridWin\HybridWin (XDG_CONFIG_HOME under Mono).
+    ''' Puts the shipped HybridWin.ini, with the given "key=value" lines replaced (or added to [user]),
+    ''' where the program reads it: ApplicationData\HybridWin\HybridWin (XDG_CONFIG_HOME under Mono).
     ''' </summary>
     Public Function UseProfile(ParamArray settings() As String) As String
         Dim dir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "HybridWin", "HybridWin")
@@ -20,7 +20,7 @@ Friend Module TestSupport
         For Each s As String In settings
             Dim key As String = s.Substring(0, s.IndexOf("="c) + 1)
             Dim i As Integer = lines.FindIndex(Function(l) l.StartsWith(key))
-            lines(i) = s
+            If i < 0 Then lines.Insert(1, s) Else lines(i) = s
         Next
         Dim ini As String = Path.Combine(dir, "HybridWin.ini")
         File.WriteAllLines(ini, lines)
@@ -118,6 +118,61 @@ Friend Module TestSupport
             Script("stop 1")
         End Sub
     End Class
+
+    ''' <summary>
+    ''' Clicks the button of frmMain that opens form T (modal), runs the job on T once it shows, then
+    ''' closes T (a message box asking on close gets the next answer, else OK). Returns the texts of
+    ''' the message boxes; frmMain must be visible again afterwards.
+    ''' </summary>
+    Public Function RunFromMain(Of T As Form)(button As Func(Of frmMain, Button), job As Action(Of T), ParamArray answers() As DialogResult) As List(Of String)
+        Dim ran As Boolean, failure As Exception = Nothing
+        ' a timer of its own: the closer's handler would wait on frmMain, which a modal form blocks
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick,
+            Sub()
+                Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                If f Is Nothing Then Return
+                tmr.Dispose()
+                ran = True
+                Try
+                    job(f)
+                Catch ex As Exception
+                    failure = ex
+                End Try
+                If failure Is Nothing Then f.Close() Else f.Dispose()
+            End Sub
+        Using closer As New DialogCloser(answers:=answers)
+            Dim main As frmMain = FrmMainTests.StartMain()
+            tmr.Start()
+            button(main).PerformClick()
+            tmr.Dispose()
+            Dim shown As Boolean = main.Visible
+            main.Visible = True
+            FrmMainTests.CloseMain(main)
+            If failure IsNot Nothing Then Throw New Exception("the job failed", failure)
+            Assert.True(ran And shown)
+            Return closer.Texts
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Answers the next file dialog the program shows (Mono's dialog form) as if the path were typed
+    ''' into its name box (Nothing: the name it shows is kept) and Open/Save pressed.
+    ''' </summary>
+    Public Sub AnswerFileDialog(path As String)
+        Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                Dim form As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
+                If form Is Nothing Then Return
+                t.Dispose()
+                Dim dlg As Object = form.GetType().GetField("owner", Hidden).GetValue(form)
+                If path IsNot Nothing Then CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dlg), ComboBox).Text = path
+                CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dlg), Button).PerformClick()
+            End Sub
+        t.Start()
+    End Sub
 
     ''' <summary>Loads the main string table of the English language file, as frmMain does.</summary>
     Public Sub LoadMainStrings()

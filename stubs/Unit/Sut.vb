@@ -56,6 +56,8 @@ Namespace HybridWinUnit
             ' Ethernet: protocol 0, fixed address, slave ID 1, 192.168.1.10/255.255.255.0, gateway .1
             Dim init As Integer() = {0, 0, 1, 192, 168, 1, 10, 255, 255, 255, 0, 192, 168, 1, 1}
             Array.Copy(init, slv, init.Length)
+            slv(30) = 3     ' input data 1: pressure monitor; output data 1: PQ0 high pressure setting
+            slv(46) = 301
         End Sub
 
         Public Overrides ReadOnly Property SutFraming As Boolean
