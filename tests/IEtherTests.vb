@@ -113,40 +113,40 @@ Public Class IEtherTests
         Using unit As New UnitLink("start", "--family sut")
             Dim texts As List(Of String) = Open(
                 Sub(f)
-                     f.btnReLoad.PerformClick()
-                     For Each mask As String In {"255.0.255.0", "0.255.255.255", "255.255.255.1"}
-                         f.txtAddrSubnet.Text = mask
-                         f.btnParaSet.PerformClick()
-                     Next
-                     Assert.DoesNotContain(unit.JournalLines(), Function(l) l.Contains("""WG") Or l.Contains("SLVWG"))
-                     f.txtAddrSubnet.Text = "255.255.252.0"
-                     f.txtAddrIP.Text = "10.1.2.3"
-                     f.txtAddrGateway.Text = "10.1.0.1"
-                     f.chkDHCP.Checked = True
-                     f.chkEternetEnb.Checked = False
-                     f.rdoDI0_Comm.Checked = True
-                     f.cmbSelProtocol.SelectedIndex = 1
-                     f.udcVal.Value = 7
-                     ClickRow(f.dgvInput, 2)
-                     f.treeInput.SelectedNode = f.treeInput.Nodes(0).Nodes(3)
-                     f.btnSetInput.PerformClick()
-                     f.btnParaSet.PerformClick()
-                     ' other values on the screen, then the unit's come back
-                     f.txtAddrIP.Text = "1.1.1.1"
-                     f.chkDHCP.Checked = False
-                     f.cmbSelProtocol.SelectedIndex = 0
-                     f.btnAllDeleteInput.PerformClick()
-                     f.btnReLoad.PerformClick()
-                     Assert.Equal("10 . 1 . 2 . 3", f.txtAddrIP.Text)
-                     Assert.Equal("255 . 255 . 252 . 0", f.txtAddrSubnet.Text)
-                     Assert.Equal("10 . 1 . 0 . 1", f.txtAddrGateway.Text)
-                     Assert.True(f.chkDHCP.Checked And f.rdoDI0_Comm.Checked And f.rdoValue_HW.Checked)
-                     Assert.False(f.chkEternetEnb.Checked)
-                     Assert.Equal("2:ModbusTCP", f.cmbSelProtocol.Text)
-                     Assert.Equal(7D, f.udcVal.Value)
-                     Assert.Equal({"(3)  Pressure monitor ", "(0)  No data", "(4)  Actual flow rate"}, Column3(f.dgvInput).Take(3))
-                 End Sub, DialogResult.Yes, DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.OK,
-                    DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.Yes)
+                    f.btnReLoad.PerformClick()
+                    For Each mask As String In {"255.0.255.0", "0.255.255.255", "255.255.255.1"}
+                        f.txtAddrSubnet.Text = mask
+                        f.btnParaSet.PerformClick()
+                    Next
+                    Assert.DoesNotContain(unit.JournalLines(), Function(l) l.Contains("""WG") Or l.Contains("SLVWG"))
+                    f.txtAddrSubnet.Text = "255.255.252.0"
+                    f.txtAddrIP.Text = "10.1.2.3"
+                    f.txtAddrGateway.Text = "10.1.0.1"
+                    f.chkDHCP.Checked = True
+                    f.chkEternetEnb.Checked = False
+                    f.rdoDI0_Comm.Checked = True
+                    f.cmbSelProtocol.SelectedIndex = 1
+                    f.udcVal.Value = 7
+                    ClickRow(f.dgvInput, 2)
+                    f.treeInput.SelectedNode = f.treeInput.Nodes(0).Nodes(3)
+                    f.btnSetInput.PerformClick()
+                    f.btnParaSet.PerformClick()
+                    ' other values on the screen, then the unit's come back
+                    f.txtAddrIP.Text = "1.1.1.1"
+                    f.chkDHCP.Checked = False
+                    f.cmbSelProtocol.SelectedIndex = 0
+                    f.btnAllDeleteInput.PerformClick()
+                    f.btnReLoad.PerformClick()
+                    Assert.Equal("10 . 1 . 2 . 3", f.txtAddrIP.Text)
+                    Assert.Equal("255 . 255 . 252 . 0", f.txtAddrSubnet.Text)
+                    Assert.Equal("10 . 1 . 0 . 1", f.txtAddrGateway.Text)
+                    Assert.True(f.chkDHCP.Checked And f.rdoDI0_Comm.Checked And f.rdoValue_HW.Checked)
+                    Assert.False(f.chkEternetEnb.Checked)
+                    Assert.Equal("2:ModbusTCP", f.cmbSelProtocol.Text)
+                    Assert.Equal(7D, f.udcVal.Value)
+                    Assert.Equal({"(3)  Pressure monitor ", "(0)  No data", "(4)  Actual flow rate"}, Column3(f.dgvInput).Take(3))
+                End Sub, DialogResult.Yes, DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.OK,
+                   DialogResult.Yes, DialogResult.OK, DialogResult.Yes, DialogResult.Yes)
             Assert.Equal(3, texts.Where(Function(t) t.StartsWith("You entered an invalid subnet mask.")).Count())
             Assert.Equal("Writing completed.", texts(8))
             Dim sent As String() = unit.JournalLines()
