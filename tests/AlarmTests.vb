@@ -29,15 +29,6 @@ Public Class AlarmTests
         tmr.Start()
     End Sub
 
-    ''' <summary>Answers the next file dialog (Mono's dialog form) as if path were typed in and Save pressed.</summary>
-    Private Shared Sub AnswerFileDialog(path As String)
-        WhenShown(Of Form)(Sub(form)
-                               Dim dlg As Object = form.GetType().GetField("owner", Hidden).GetValue(form)
-                               CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dlg), ComboBox).Text = path
-                               CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dlg), Button).PerformClick()
-                           End Sub, "DialogForm")
-    End Sub
-
     ''' <summary>
     ''' Opens the alarm screen with frmMain's button (the unit stand-in is on COM1), runs job on it
     ''' and closes it. Returns the texts of the message boxes (answered with answers, else OK).
