@@ -1278,6 +1278,7 @@ Friend Class clsCommSut
                 '----- Measurement is stopped when the STOP command is pressed. -----
                 If bCmdMeaStop = True Then
                     bCmdMeaStop = False
+                    bStatMeaContinue = False
                     CommMeaStop()
                     Ret = frmCommu.comResult.rcvack
                     setMeaContinueStart = Ret

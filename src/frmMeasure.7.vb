@@ -95,6 +95,7 @@ Partial Friend Class frmMeasure
 		For i = 0 To udcTrigLebel.GetUpperBound(0)
 			udcTrigLebel(i) = _udcTrigLebel_(i)
 			AddHandler udcTrigLebel(i).LostFocus, AddressOf udcTrigLebel_Leave
+			AddHandler udcTrigLebel(i).TextChanged, AddressOf udcTrigLebel_TextChanged
 		Next
 	End Sub
 
@@ -143,6 +144,7 @@ Partial Friend Class frmMeasure
         Dim i As Integer
 		For i = 0 To chkTrigEnb.GetUpperBound(0)
 			chkTrigEnb(i) = _chkTrigEnb_(i)
+			AddHandler chkTrigEnb(i).Click, AddressOf chkTrigEnb_click
 		Next
 	End Sub
 
@@ -172,6 +174,7 @@ Partial Friend Class frmMeasure
         Next
         For i = 0 To optMeaMode.GetUpperBound(0)
             optMeaMode(i) = _optMeaMode_(i)
+            AddHandler optMeaMode(i).CheckedChanged, AddressOf optMeaMode_CheckedChanged
         Next
     End Sub
 
