@@ -1384,7 +1384,12 @@ Err_CommFlashBuf2Ary:
     '######################################################################
     Public Sub CommUpDateMeaData(ByRef lDataTime(,) As Integer, ByRef lDataBuf(,) As Integer, ByRef iBlkNow As Short)
 
-        frmMeasure.WriteDataContinue(lDataTime, lDataBuf, iBlkNow)
+        ' The blocks go to the form that started the measurement (only one of them is open).
+        If Application.OpenForms("frmMeaContinuous") Is Nothing Then
+            frmMeasure.WriteDataContinue(lDataTime, lDataBuf, iBlkNow)
+        Else
+            frmMeaContinuous.WriteDataContinue(lDataTime, lDataBuf, iBlkNow)
+        End If
 
     End Sub
 

@@ -249,7 +249,7 @@ Partial Friend Class frmMeaContinuous
         Me.grpBoxSave.Controls.Add(Me.lblFile)
         Me.grpBoxSave.Location = New System.Drawing.Point(524, 491)
         Me.grpBoxSave.Name = "grpBoxSave"
-        Me.grpBoxSave.Size = New System.Drawing.Size(301, 70)
+        Me.grpBoxSave.Size = New System.Drawing.Size(301, 100)
         Me.grpBoxSave.TabIndex = 1368
         Me.grpBoxSave.TabStop = False
         Me.grpBoxSave.Text = "Save file "

@@ -33,13 +33,10 @@ Partial Friend Class frmMeasure
     '----------------------------------------------------------------------
     Private Sub WriteCsv(ByRef lAryTime(,) As Integer, ByRef lAryData(,) As Integer)
         Dim sImpData As String
-        Dim i As Integer
         Dim sDataName(,) As String
         Dim sMeaSetting(,) As String
-        Dim dAryDisp(,) As Double
         Dim sAryFilePath() As String
         Dim sFileName() As String
-        Dim iFileFreeNum As Integer
 
         ' Any error up to the file dialog ends the save silently.
         On Error GoTo L_END
@@ -86,12 +83,27 @@ Partial Friend Class frmMeasure
         On Error GoTo 0     '=================================以降通常処理
 
         Call getMeasureInfo(sDataName, sMeaSetting)
+        Call WriteCsvFile(dlgSaveFileSave.FileName, lAryTime, lAryData, sDataName, sMeaSetting, msDelimiter, frmMeasureStr)
+        Exit Sub
+
+L_END:
+        Exit Sub
+    End Sub
+
+    '----------------------------------------------------------------------
+    '機能  ：CSVファイル書き込み (frmMeaContinuousからも)
+    '引数  ：sFile:ファイル名 lAryTime:時間データ lAryData:データ sDataName:項目名 sMeaSetting:計測設定
+    '----------------------------------------------------------------------
+    Friend Shared Sub WriteCsvFile(ByVal sFile As String, ByRef lAryTime(,) As Integer, ByRef lAryData(,) As Integer, ByRef sDataName(,) As String, ByRef sMeaSetting(,) As String, ByVal msDelimiter As String, ByVal frmMeasureStr() As String)
+        Dim i As Integer
+        Dim dAryDisp(,) As Double
+        Dim iFileFreeNum As Integer
 
         '-----ファイルオープン
         On Error GoTo L_FILE_OPEN_ERR
         iFileFreeNum = FreeFile() 'ファイルディスクリプタを求めてオープン
-        ' Output truncates the file. The dialog has already asked before overwriting.
-        FileOpen(iFileFreeNum, dlgSaveFileSave.FileName, OpenMode.Output)
+        ' Output truncates the file. WriteCsv's dialog has already asked before overwriting.
+        FileOpen(iFileFreeNum, sFile, OpenMode.Output)
 
         On Error GoTo L_FILE_WRITE_ERR
         ' UBound of a 2-D array gives the first dimension, so one line is written per row, from
@@ -116,8 +128,6 @@ Partial Friend Class frmMeasure
         FileClose(iFileFreeNum)
         Exit Sub
 
-L_END:
-        Exit Sub
 L_FILE_OPEN_ERR:
         Call MsgWarning(frmMeasureStr(2))
         Exit Sub
@@ -263,7 +273,7 @@ L_FILE_WRITE_ERR:
     '機能説明：計測データを表示用の数値に変換
     '備考　：
     '----------------------------------------------------------------------
-    Private Function cnvAryData2Disp(ByRef lAryData(,) As Integer) As Double(,)
+    Friend Shared Function cnvAryData2Disp(ByRef lAryData(,) As Integer) As Double(,)
         Dim j As Object
         Dim i As Object
         Dim lRowMax As Object = UBound(lAryData, 1)

@@ -41,7 +41,7 @@ Partial Friend Class frmMeasure
         End If
 
         Call InitCtrlData()
-        Call InitCmbContType()
+        Call InitCmbContType(cmbContType, prof)
         Call InitCtrlEnb()
         Call SetCtrlEnb(0)
         Call EcoRcvDataHide()
@@ -118,13 +118,13 @@ Partial Friend Class frmMeasure
 
 
     End Sub
-    Private Function InitCmbContType() As Short
+    Friend Shared Function InitCmbContType(ByVal cmbContType As ComboBox, ByVal prof As Profile) As Short
         Dim Index As Short
 
         msSelTypeArrey = Split(prof.ReadValue("system", "sTypeOptionMea"), "|")
 
         For Index = LBound(msSelTypeArrey) To UBound(msSelTypeArrey)
-            Me.cmbContType.Items.Add(msSelTypeArrey(Index))
+            cmbContType.Items.Add(msSelTypeArrey(Index))
         Next
 
     End Function
@@ -713,7 +713,7 @@ COMM_ERR:
         ' The definition file is looked up under the key "sMeaDefFile" followed by the selected
         ' type text.
         revText = prof.ReadValue("MeaDefFile", "sMeaDefFile" & msSelType)
-        Call ReadDefFile(revText)
+        Call ReadDefFile(revText, prof, cMDI, msSelType, frmMeasureStr)
     End Sub
 
     Private Sub optSaveFileType_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)

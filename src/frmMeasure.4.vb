@@ -395,11 +395,11 @@ Measure_Is_Finished3:
     ''' Sets the trigger level of every channel to 0. Returns FAIL at the first channel that is not
     ''' acknowledged.
     ''' </summary>
-    Private Function setTrigClear() As frmCommu.comResult
+    Friend Shared Function setTrigClear() As frmCommu.comResult
         Dim sc As Short
 
         setTrigClear = frmCommu.comResult.FAIL
-        For sc = 0 To cmbMeaData.GetUpperBound(0)
+        For sc = 0 To MEA_DATA_NUM - 1
 
             If CommHyb.CommSetMeaTrigLevel(sc, 0) <> frmCommu.comResult.rcvack Then Exit Function
         Next sc
@@ -474,7 +474,7 @@ Measure_Is_Finished3:
         End If
     End Sub
 
-    Private Function MeaSetting2Str() As String(,)
+    Friend Shared Function MeaSetting2Str() As String(,)
         ' Six rows of one column. The labels record the meaning of each code for the saved file.
         Dim ch0(5, 0) As String
 

@@ -103,7 +103,7 @@ Partial Friend Class frmMeasure
 
     'カウント値→計測計測器の単位に変換
     '********************************************************************************
-    Private Function cnvData2Value(ByRef lData As Integer, ByRef iIndex As Short, ByRef lPumpLPres As Integer) As Double
+    Friend Shared Function cnvData2Value(ByRef lData As Integer, ByRef iIndex As Short, ByRef lPumpLPres As Integer) As Double
         Dim dWork As Double
         Dim iPumpCapa As Short
 
@@ -160,7 +160,7 @@ Partial Friend Class frmMeasure
 
     'value→CTLUnitのカウント値に変換
     '********************************************************************************
-    Private Function cnvValue2Data(ByRef dData As Double, ByRef iIndex As Short, ByRef lPumpLPres As Integer) As Short
+    Friend Shared Function cnvValue2Data(ByRef dData As Double, ByRef iIndex As Short, ByRef lPumpLPres As Integer) As Short
         Dim dWork As Double
         Dim iPumpCapa As Short
 
@@ -397,7 +397,7 @@ Partial Friend Class frmMeasure
         Dim iCmbIdx As Short
         Dim sMsg As String
         setCtrlData = False
-        If Not SelectDefFile(gsCrRomType, gsCrRevType) Then
+        If Not SelectDefFile(cmbContType, gsCrRomType, gsCrRevType) Then
             sMsg = MakeStr(frmMeasureStr(39), "Type:" & gsCrRomType & "-" & gsCrRevType, 0)
             Call MsgInfomation(sMsg)
             Exit Function
@@ -460,7 +460,7 @@ Partial Friend Class frmMeasure
 
     '計測-制御装置タイプを選択
     '********************************************************************************
-    Function SelectDefFile(ByRef sCrRomType As String, ByRef sCrRevType As String) As Boolean
+    Friend Shared Function SelectDefFile(ByVal cmbContType As ComboBox, ByRef sCrRomType As String, ByRef sCrRevType As String) As Boolean
         Dim i As Short
         Dim lRet As Boolean
         Dim sMsg As String
@@ -500,7 +500,7 @@ Partial Friend Class frmMeasure
 
     '定義ファイル読み込み処理
     '********************************************************************************
-    Private Function ReadDefFile(ByRef sFileName As String) As Object
+    Friend Shared Function ReadDefFile(ByRef sFileName As String, ByVal prof As Profile, ByVal cMDI As clsMeaDataInfo, ByVal msSelType As String, ByVal frmMeasureStr() As String) As Object
         '-----------------------------------
         '地域設定に対応
         '-----------------------------------
@@ -528,10 +528,10 @@ Partial Friend Class frmMeasure
         ' Only return codes 1 and 2 are reported, and both are fatal. Other codes pass silently.
         Select Case lRet
             Case 1
-                sMsg = MakeStr(frmMeasureStr(30), Me.msSelType, 0)
+                sMsg = MakeStr(frmMeasureStr(30), msSelType, 0)
                 Call MsgFatalError(sMsg)
             Case 2
-                sMsg = MakeStr(frmMeasureStr(31), Me.msSelType, 0)
+                sMsg = MakeStr(frmMeasureStr(31), msSelType, 0)
                 Call MsgFatalError(sMsg)
         End Select
     End Function

@@ -21,7 +21,7 @@ Partial Friend Class frmMeasure
 	End Structure
 	
 	'計測データの設定
-	Private Structure MEA_SET
+	Friend Structure MEA_SET
 		''' <summary>
 		''' VBFixedArray(3) means indices 0 to 3. The arrays are Nothing until Initialize runs.
 		''' </summary>
@@ -37,7 +37,7 @@ Partial Friend Class frmMeasure
 		End Sub
 	End Structure
 
-	Private Structure MEA_TRIGGER_SET
+	Friend Structure MEA_TRIGGER_SET
 		Dim iLevel As Short
 		Dim iEdge As Short
 		Dim dLevelInput As Double
@@ -290,7 +290,7 @@ Partial Friend Class frmMeasure
 		End If
 	End Sub
 
-	Private Structure TYPE_MeaInfo
+	Friend Structure TYPE_MeaInfo
 		Dim iNum() As Short 'チャンネル番号
 		Dim sName() As String 'チャンネル名称
 		Dim dMul() As Double '乗数

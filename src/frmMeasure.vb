@@ -143,7 +143,9 @@ Partial Friend Class frmMeasure
     Private gbSelDoutCansel As Boolean
 
     'MeaRun 変数
-    Private tMeaSet As MEA_SET
+    ' Shared with frmMeaContinuous (only one of the two is open): the settings of the running
+    ' measurement and the items of the definition file, which the conversions and saves read.
+    Friend Shared tMeaSet As MEA_SET
 
     ''' <summary>
     ''' At class level, Dim declares a Private field. These counters start at 0 for each new form
@@ -171,9 +173,9 @@ Partial Friend Class frmMeasure
     Private Const STAT_COMM_RUN As Short = 1
     Private Const STAT_MEASURE_RUN As Short = 2
 
-    Private mi As TYPE_MeaInfo
+    Friend Shared mi As TYPE_MeaInfo
 
-    Private msSelTypeArrey() As String
+    Private Shared msSelTypeArrey() As String
 
     Dim msSelType As String
 
