@@ -42,9 +42,9 @@ Public Class MeasureTests
     ''' <summary>
     ''' Runs the steps one after the other from a timer while the form's loops run: each step is
     ''' asked every 100 ms and returns True when it has done its part. A step that fails is kept
-    ''' in StepError, and abort ends the form's loops.
+    ''' in StepError, and abort ends the form's loops. Returns whether all steps are done.
     ''' </summary>
-    Friend Shared Sub Steps(abort As Action, ParamArray stepList() As Func(Of Boolean))
+    Friend Shared Function Steps(abort As Action, ParamArray stepList() As Func(Of Boolean)) As Func(Of Boolean)
         Dim queue As New Queue(Of Func(Of Boolean))(stepList)
         Dim tmr As New Timer With {.Interval = 100}
         AddHandler tmr.Tick, Sub()
@@ -59,7 +59,8 @@ Public Class MeasureTests
                                  If queue.Count > 0 Then tmr.Start() Else tmr.Dispose()
                              End Sub
         tmr.Start()
-    End Sub
+        Return Function() queue.Count = 0
+    End Function
 
     ''' <summary>Ends a measurement and the communication loop of the form.</summary>
     Private Shared Function Abort(m As frmMeasure) As Action
