@@ -503,8 +503,9 @@ L1:
                 sTemp = MakeStr(frmParaStr(2), CStr(nNumVal), CStr(0))
                 Call MsgWarning((sTemp))
             Else
-                ' Saves to the remembered folder and file, not to the text in txtFileName.
-                Call SaveDataFile(msFileOpenCurDir + "\" + msFileOpenCurFile)
+                ' Saves to the remembered folder and file, not to the text in txtFileName. Under Mono
+                ' the dialogs give "/" paths: the folder stays "" and the file holds the whole path.
+                Call SaveDataFile(System.IO.Path.Combine(msFileOpenCurDir, msFileOpenCurFile))
             End If
         End If
 

@@ -106,7 +106,7 @@ Partial Public Class frmPara
                     iBlockSize = 41
                     PARA_SIZE = &H148 * 16
                 Case COMM_TYPE_VLC, COMM_TYPE_BLE
-                    lFaddrPara = &H8000S
+                    lFaddrPara = &H8000
                     iBlockSize = 32
                     PARA_SIZE = &H1000
             End Select
