@@ -504,8 +504,8 @@ L1:
                 Call MsgWarning((sTemp))
             Else
                 ' Saves to the remembered folder and file, not to the text in txtFileName. Under Mono
-                ' the dialogs give "/" paths: the folder stays "" and the file holds the whole path.
-                Call SaveDataFile(System.IO.Path.Combine(msFileOpenCurDir, msFileOpenCurFile))
+                ' the dialogs give "/" paths: the folder stays empty and the file holds the whole path.
+                Call SaveDataFile(If(msFileOpenCurDir = "", msFileOpenCurFile, msFileOpenCurDir + "\" + msFileOpenCurFile))
             End If
         End If
 

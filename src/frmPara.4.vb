@@ -380,7 +380,8 @@ Err_Lbl:
     ''' LanguageSetting and sTypeOption are read in ReadProfile but never written back here.
     ''' </summary>
     Public Function WriteProfile() As Object
-        prof.WriteValue("user", "sFileOpenCurDir", msFileOpenCurDir)
+        ' Under Mono a "/" path split at "\" leaves the folder Nothing, which the INI call cannot take.
+        prof.WriteValue("user", "sFileOpenCurDir", msFileOpenCurDir & "")
         prof.WriteValue("user", "sFileOpenCurFile", msFileOpenCurFile)
         prof.WriteValue("user", "sProgCurDir", msProgCurDir)
         prof.WriteValue("user", "sProgCurFile", msProgCurFile)
