@@ -106,7 +106,7 @@ Partial Public Class frmPara
                     iBlockSize = 41
                     PARA_SIZE = &H148 * 16
                 Case COMM_TYPE_VLC, COMM_TYPE_BLE
-                    lFaddrPara = &H8000S
+                    lFaddrPara = &H8000
                     iBlockSize = 32
                     PARA_SIZE = &H1000
             End Select
@@ -380,7 +380,8 @@ Err_Lbl:
     ''' LanguageSetting and sTypeOption are read in ReadProfile but never written back here.
     ''' </summary>
     Public Function WriteProfile() As Object
-        prof.WriteValue("user", "sFileOpenCurDir", msFileOpenCurDir)
+        ' Under Mono a "/" path split at "\" leaves the folder Nothing, which the INI call cannot take.
+        prof.WriteValue("user", "sFileOpenCurDir", msFileOpenCurDir & "")
         prof.WriteValue("user", "sFileOpenCurFile", msFileOpenCurFile)
         prof.WriteValue("user", "sProgCurDir", msProgCurDir)
         prof.WriteValue("user", "sProgCurFile", msProgCurFile)
