@@ -752,6 +752,19 @@ userCncl:
 
     End Sub
 
+    ''' <summary>
+    ''' The same read for frmAlarmMeasureOilcon, on a frmAlarm that is not shown: first what Load
+    ''' gives it (profile, strings, list separator), and the save folder is kept as FormClosed keeps it.
+    ''' </summary>
+    Friend Sub ReadMeaData(ByVal bExcel As Boolean)
+        prof.SetFilePath(My.Application.Info.DirectoryPath + INI_FILE_NAME)
+        ReadProfile()
+        StrInit()
+        msDelimiter = getDelimiter()
+        If bExcel Then cmdReadMeaDataExcel() Else cmdReadMeaDataCsv()
+        prof.WriteValue("user", "sAlarmFileOpenCurDir", msFileOpenCurDir)
+    End Sub
+
 #End Region
 
 End Class
