@@ -6,10 +6,14 @@
 # builds (with stubs/Unit) the LD_PRELOAD library (stubs/ptyshim) that lets Mono's SerialPort open a pty.
 #
 #   eval "$(stubs/unit-link.sh start EXEDIR [N] [unit options])"  e.g. --family akz --journal j.txt
+#        --vlc KIND: the unit also sends its VLC frames of KIND (stubs/Unit/Vlc.vb) on a pty of its
+#        own, which the program reads through the FTDI driver stand-in (stubs/ftd2xx)
+#   stubs/unit-link.sh vlc KIND [N]                  the unit sends KIND from now on (off: nothing)
 #   eval "$(stubs/unit-link.sh nounit EXEDIR [N])"   the port exists, nothing answers
 #   eval "$(stubs/unit-link.sh stop [N])"            ends what start made and removes the links
 # start prints export lines: LD_PRELOAD, UNIT_LINK_PIDS (socat and the unit), UNIT_LINK_PTY,
-# UNIT_LINK_RUN (folder with the socat and unit logs).
+# UNIT_LINK_RUN (folder with the socat and unit logs); with --vlc FTD2XX_DEVICE, FTD2XX_SERIAL and
+# FTD2XX_DESCRIPTION for the driver stand-in.
 set -e
 here=$(cd "$(dirname "$0")" && pwd)
 cmd=$1
@@ -34,8 +38,21 @@ start|nounit)
     for _ in $(seq 50); do [ -e "$run/prog" ] && [ -e "$run/unit" ] && break; sleep 0.1; done
     pty=$(readlink -f "$run/prog")
 
+    vlc= opts=()
+    while [ $# -gt 0 ]; do
+        if [ "$1" = --vlc ]; then
+            vlc=$run/vlc-prog
+            echo "$2" >"$run/vlc-switch"
+            opts+=(--vlc-device "$vlc" --vlc-switch "$run/vlc-switch")
+            shift
+        else
+            opts+=("$1")
+        fi
+        shift
+    done
+
     if [ "$cmd" = start ]; then
-        mono "$unit" "$run/unit" "$@" </dev/null >"$run/unit.log" 2>&1 &
+        mono "$unit" "$run/unit" "${opts[@]}" </dev/null >"$run/unit.log" 2>&1 &
         pids="$pids $!"
         for _ in $(seq 100); do grep -q '^ready' "$run/unit.log" 2>/dev/null && break; kill -0 $! 2>/dev/null || break; sleep 0.1; done
         if ! grep -q '^ready' "$run/unit.log"; then
@@ -50,6 +67,12 @@ start|nounit)
 
     echo "export LD_PRELOAD=$shim${LD_PRELOAD:+:$LD_PRELOAD}"
     echo "export UNIT_LINK_PIDS=\"$pids\" UNIT_LINK_PTY=$pty UNIT_LINK_RUN=$run"
+    [ -z "$vlc" ] || echo "export FTD2XX_DEVICE=$vlc FTD2XX_SERIAL=HWVLC001 FTD2XX_DESCRIPTION=\"VLC receiver\""
+    ;;
+vlc)
+    run=${UNIT_LINK_RUN:-${TMPDIR:-/tmp}/unit-link-${2:-1}}
+    [ -f "$run/vlc-switch" ] || { echo "no VLC link at $run" >&2; exit 1; }
+    echo "$1" >"$run/vlc-switch"
     ;;
 stop)
     run=${UNIT_LINK_RUN:-${TMPDIR:-/tmp}/unit-link-${1:-1}}
@@ -60,10 +83,10 @@ stop)
     shim=$here/Unit/bin/Debug/net48/libptyshim.so
     rest=$(echo "${LD_PRELOAD:-}" | tr ':' '\n' | grep -vxF "$shim" | paste -sd: -)
     if [ -n "$rest" ]; then echo "export LD_PRELOAD=$rest"; else echo "unset LD_PRELOAD"; fi
-    echo "unset UNIT_LINK_PIDS UNIT_LINK_PTY UNIT_LINK_RUN"
+    echo "unset UNIT_LINK_PIDS UNIT_LINK_PTY UNIT_LINK_RUN FTD2XX_DEVICE FTD2XX_SERIAL FTD2XX_DESCRIPTION"
     ;;
 *)
-    echo "usage: $0 start EXEDIR [N] [unit options] | nounit EXEDIR [N] | stop [N]" >&2
+    echo "usage: $0 start EXEDIR [N] [unit options] | nounit EXEDIR [N] | vlc KIND [N] | stop [N]" >&2
     exit 2
     ;;
 esac

@@ -135,6 +135,38 @@ Namespace HybridWinUnit
             Return 0
         End Function
 
+        ''' <summary>
+        ''' VLC frames: "monitor" (type 1) the measured values 1-8 (RAM addresses 1-8) as
+        ''' s * &amp;H1000 + value; "param" (type 5) the EEPROM words 0-&amp;H7F by address (word 0 the first
+        ''' address); "alarm" (type 3) and "warning" (type 4) the ten records of the EEPROM history,
+        ''' each in frames with word 0 = record number and, in the other words, item k (1-34) as
+        ''' k * 1024 + value (0-1023): item 1 the code's low byte, item 32 its high byte, item k the
+        ''' record's word k - 1. The last two frames of a record leave words 4-7 at 0, which the
+        ''' program takes for a unit without the gas sensor.
+        ''' </summary>
+        Public Overrides Function VlcFrames(kind As String) As List(Of VlcFrame)
+            Select Case kind
+                Case "monitor"
+                    Return {New VlcFrame(1, Enumerable.Range(1, 8).Select(Function(s) s << 12 Or Math.Max(0, Math.Min(&HFFF, Ram(s)))))}.ToList()
+                Case "param"
+                    Return VlcFrame.ByAddress(5, 0, 0, &H7F, Function(a) If(a <= &H7F, ee(a), 0)).ToList()
+                Case "alarm", "warning"
+                    Dim type As Integer = If(kind = "alarm", 3, 4)
+                    Dim words As Integer = If(type = 3, AlarmWords, WarnWords)
+                    Dim frames As New List(Of VlcFrame)
+                    For p As Integer = 0 To 9
+                        Dim rec As Integer = If(type = 3, AlarmIndex, WarnIndex) + 1 + p * words
+                        Dim item As Func(Of Integer, Integer) =
+                            Function(k) k * 1024 + (If(k = 1, ee(rec) And &HFF, If(k = 32, ee(rec) >> 8, If(k <= words, ee(rec + k - 1), 0))) And &H3FF)
+                        For Each g As Integer() In {({1, 7}), ({8, 7}), ({15, 7}), ({22, 7}), ({29, 3}), ({32, 3})}
+                            frames.Add(New VlcFrame(type, {p}.Concat(Enumerable.Range(g(0), g(1)).Select(item))))
+                        Next
+                    Next
+                    Return frames
+            End Select
+            Return Nothing
+        End Function
+
         ' c0llll: level + 4000, c1e000: edge, 4onnnn: OR/AND and samples before the trigger.
         Private Function Trigger(arg As String) As Boolean
             Dim n As Integer = Dc(arg.Substring(2))

@@ -51,6 +51,10 @@ Namespace HybridWinUnit
         Public MustOverride Function Answer(cmd As String) As Reply
         ''' <summary>--set N=V: a parameter (SUT, ECO) or EEPROM word (AKZ) before the start.</summary>
         Public MustOverride Sub SetWord(n As Integer, value As Integer)
+        ''' <summary>--vlc KIND: one cycle of the frames the unit sends, Nothing for a kind it has not.</summary>
+        Public Overridable Function VlcFrames(kind As String) As List(Of VlcFrame)
+            Return Nothing
+        End Function
     End Class
 
     ''' <summary>A parameter of the unit's own table: number, 4-letter label, range, default.</summary>

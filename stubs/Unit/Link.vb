@@ -4,12 +4,15 @@
 '
 '   mono HybridWinUnit.exe DEVICE [--family sut|akz|eco] [--rom ROM8] [--rev REV4]
 '        [--journal FILE] [--set N=V]... [--nak PREFIX]... [--badsum PREFIX]...
+'        [--vlc-device VLCDEVICE --vlc-switch FILE]
 '
 ' Every frame gets exactly one reply: the answer, or NAK (0x15) for an unknown command, a frame of
 ' the other framing or a bad checksum. --nak answers NAK to commands starting with PREFIX, except
 ' 2-character commands (PU, CM, RU, EJ) and RGP, which the program cannot take a NAK for;
 ' --badsum sends their reply with a wrong checksum (an ACK alone has none). --set sets a parameter
 ' (SUT: RG number; ECO: RP number; AKZ: EEPROM address) before the start, all numbers decimal.
+' --vlc-device sends the VLC frames of the kind that FILE names (Vlc.vb; akz: monitor, param,
+' alarm, warning; sut: param, alarm, alarm-mea) on a pseudo-terminal linked at VLCDEVICE.
 Option Strict On
 Option Explicit On
 
@@ -23,7 +26,7 @@ Namespace HybridWinUnit
     Module Program
         Function Main(args As String()) As Integer
             Dim device As String = Nothing, family As String = "sut", rom As String = Nothing, rev As String = Nothing
-            Dim journal As String = Nothing
+            Dim journal As String = Nothing, vlcDevice As String = Nothing, vlcSwitch As String = Nothing
             Dim sets As New List(Of String), naks As New List(Of String), badsums As New List(Of String)
             Dim i As Integer = 0
             While i < args.Length
@@ -37,6 +40,8 @@ Namespace HybridWinUnit
                     Case "--set" : sets.Add(v) : i += 1
                     Case "--nak" : naks.Add(v) : i += 1
                     Case "--badsum" : badsums.Add(v) : i += 1
+                    Case "--vlc-device" : vlcDevice = v : i += 1
+                    Case "--vlc-switch" : vlcSwitch = v : i += 1
                     Case Else
                         If a.StartsWith("--") OrElse device IsNot Nothing Then Return Usage("unknown argument " & a)
                         device = a
@@ -68,8 +73,15 @@ Namespace HybridWinUnit
                 f.SetWord(Dc(kv(0)), Dc(kv(1)))
             Next
 
+            Dim vlc As VlcSender = Nothing
+            If vlcDevice IsNot Nothing Then
+                vlc = New VlcSender(vlcDevice, If(vlcSwitch, ""), f)
+                If f.VlcFrames(vlc.Kind()) Is Nothing Then Return Usage("family " & family & " sends no VLC frames of kind '" & vlc.Kind() & "'")
+            End If
+
             Dim link As New Link(device, f, journal, naks, badsums)
             link.Log("#", "unit family=" & family & " rom=" & rom & " rev=" & rev & " device=" & device)
+            If vlc IsNot Nothing Then link.Log("#", "VLC " & vlc.Kind() & " at " & vlcDevice)
             Console.WriteLine("ready " & device)
             link.Run()
             Return 0
@@ -77,7 +89,7 @@ Namespace HybridWinUnit
 
         Private Function Usage(msg As String) As Integer
             Console.Error.WriteLine("HybridWinUnit: " & msg)
-            Console.Error.WriteLine("usage: HybridWinUnit.exe DEVICE [--family sut|akz|eco] [--rom ROM8] [--rev REV4] [--journal FILE] [--set N=V]... [--nak PREFIX]... [--badsum PREFIX]...")
+            Console.Error.WriteLine("usage: HybridWinUnit.exe DEVICE [--family sut|akz|eco] [--rom ROM8] [--rev REV4] [--journal FILE] [--set N=V]... [--nak PREFIX]... [--badsum PREFIX]... [--vlc-device VLCDEVICE --vlc-switch FILE]")
             Return 2
         End Function
     End Module
@@ -227,7 +239,9 @@ Namespace HybridWinUnit
                 r = Reply.Nak("(--nak)")
             Else
                 Try
-                    r = fam.Answer(cmd)
+                    SyncLock fam
+                        r = fam.Answer(cmd)
+                    End SyncLock
                 Catch ex As Exception
                     r = Reply.Nak("error " & ex.Message)
                 End Try

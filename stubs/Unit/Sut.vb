@@ -342,6 +342,53 @@ Namespace HybridWinUnit
             Return 0
         End Function
 
+        ''' <summary>
+        ''' VLC frames, the memory by address (VlcFrame.ByAddress): addresses 0-97 the product
+        ''' identification (VlcInfo), then "param" (type &amp;H35) parameter n at 99 + n (n 1-240),
+        ''' "alarm" (type &amp;H33) word k of record r at 100 + 24 r + k (k 0-23, as AR reads them);
+        ''' "alarm-mea" (type &amp;H36) row 0 the identification, row r (1-10) the 1024 words of record
+        ''' r - 1 as AJ reads them.
+        ''' </summary>
+        Public Overrides Function VlcFrames(kind As String) As List(Of VlcFrame)
+            Select Case kind
+                Case "param"
+                    Return VlcFrame.ByAddress(&H35, 0, 0, 97, AddressOf VlcInfo).Concat(VlcFrame.ByAddress(&H35, 0, 100, 339, Function(a) Param(a - 99))).ToList()
+                Case "alarm"
+                    Return VlcFrame.ByAddress(&H33, 0, 0, 97, AddressOf VlcInfo).Concat(VlcFrame.ByAddress(&H33, 0, 100, 339,
+                        Function(a) If((a - 100) \ 24 < U.Alarms.Count, U.Alarms((a - 100) \ 24).Word((a - 100) Mod 24), 0))).ToList()
+                Case "alarm-mea"
+                    Dim frames As List(Of VlcFrame) = VlcFrame.ByAddress(&H36, 0, 0, 97, AddressOf VlcInfo).ToList()
+                    For r As Integer = 0 To 9
+                        Dim rec As Integer = r
+                        frames.AddRange(VlcFrame.ByAddress(&H36, r + 1, 0, 1023, Function(w) If(rec < U.Alarms.Count AndAlso w < 1024, AlarmMeasureWord(U.Alarms(rec), rec, w), 0)))
+                    Next
+                    Return frames
+            End Select
+            Return Nothing
+        End Function
+
+        ''' <summary>
+        ''' Identification words: 1 parameter 51, 2-3 pump capacities H and L, 4 power-on count, 5 amp
+        ''' ID, 7-12 ROM and revision, 14-15 unit type, 16-19 ROM sum (two characters a word, the
+        ''' first in the high byte), 21-22 and 23-24 revolutions and time as RU reads them (high word first).
+        ''' </summary>
+        Private Function VlcInfo(a As Integer) As Integer
+            Dim chars As Func(Of String, Integer, Integer) = Function(s, i) AscW(s(2 * i)) << 8 Or AscW(s(2 * i + 1))
+            Select Case a
+                Case 1 : Return Param(51)
+                Case 2 : Return PumpH
+                Case 3 : Return PumpL
+                Case 4 : Return U.PowerOnCount
+                Case 5 : Return AmpId
+                Case 7 To 12 : Return chars(U.Rom & U.Rev, a - 7)
+                Case 14, 15 : Return chars(UnitType, a - 14)
+                Case 16 To 19 : Return chars(H(U.RomSum(), 8), a - 16)
+                Case 21, 22 : Return CInt((CLng(U.RunSeconds) * 25 >> If(a = 21, 16, 0)) And &HFFFF)
+                Case 23, 24 : Return (U.RunSeconds >> If(a = 23, 16, 0)) And &HFFFF
+            End Select
+            Return 0
+        End Function
+
         ' REaaaa: EEPROM word; 0x290/0x291 (0x326/0x327 on EY10) are the drive log's last block and
         ' page count, every other address reads 0.
         Private Function Eep(arg As String) As Reply
