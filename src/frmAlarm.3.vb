@@ -92,6 +92,9 @@ ExitHandler:
     ''' <summary>
     ''' Reads the present information and the ten alarm records of the unit into the grids, and for
     ''' the AKZ units 9 to 12 the ten warning records into frmWarn, then shows the result controls.
+    ''' In VLC mode the unit sends its history while its send button is held: the AKZ units their
+    ''' alarm or warning records item by item (ReadAlarmVlcAkz), the others the records by address
+    ''' (ReadAlarmVlcSut), which then take the serial path's conversions.
     ''' </summary>
     Private Sub cmdRead_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRead.Click
         Dim i As Short              'ループインデックス
@@ -99,13 +102,26 @@ ExitHandler:
         Dim ANo As Short            '通信定数
         Dim lData() As Integer      '通信データ
         Dim sData() As String       '表示文字列
+        Dim lValues() As Integer    '可視光通信の警報履歴データ
 
         Me.Enabled = False     'コマンドボタンイベントの禁止
         frmWarn.Enabled = False
 
-        '単位情報要求(ポートは閉じて戻る)
-        If CommHyb.getUnitInfo() <> frmCommu.comResult.rcvack Then GoTo ExitHandler
-        If frmCommu.comOpen(gComPort) <> 0 Then GoTo ExitHandler
+        If gbVlcMode Then
+            '製品情報(可視光通信)
+            If cVlc.OpenPort(gComPort) = False Then GoTo ExitHandler
+            MsgInfomation(frmAlarmStr(70))
+            gWaitDlg.Initialize(frmAlarmStr(1), 10)
+            Do Until cVlc.readProductForAlarmHistory(miFtype)
+                If gWaitDlg.miState <> 0 Then GoTo ExitHandler
+                Application.DoEvents()
+            Loop
+            cVlc.VlcSetCommType(miFtype)
+        Else
+            '単位情報要求(ポートは閉じて戻る)
+            If CommHyb.getUnitInfo() <> frmCommu.comResult.rcvack Then GoTo ExitHandler
+            If frmCommu.comOpen(gComPort) <> 0 Then GoTo ExitHandler
+        End If
 
         '機種ごとの表示項目と警報履歴データ数
         Call setInitFlexGrid()
@@ -138,12 +154,30 @@ ExitHandler:
                 iCommDataTotal = COMM_DATA_TOTAL_DPSL
         End Select
 
+        If gbVlcMode Then
+            '警報履歴(可視光通信)
+            Select Case miFtype
+                Case clsCommVlc.F_TYPE.AKZ_ALARM_HIS, clsCommVlc.F_TYPE.AKZ_WARN_HIS
+                    If ReadAlarmVlcAkz() = False Then GoTo ExitHandler
+                    GoTo ShowResult
+                Case clsCommVlc.F_TYPE.SUT_ALARM_HIS, clsCommVlc.F_TYPE.ECO_ALARM_HIS
+                    If ReadAlarmVlcSut(lValues) = False Then GoTo ExitHandler
+                Case Else
+                    MsgInfomation(frmAlarmStr(62))
+                    GoTo ExitHandler
+            End Select
+        End If
+
         gWaitDlg.Initialize(frmAlarmStr(1), 10)
         gWaitDlg.cmdCancelVisible(False)
         gWaitDlg.Show()
 
         '現在情報
-        If ReadAlarm(0, lData) <> 1 Then GoTo ExitHandler
+        If gbVlcMode Then
+            lData = New Integer() {CInt(cVlc.VlcGetTRevMade()), CInt(cVlc.VlcGetTTimeMade()), CInt(cVlc.VlcGetBcnt())}
+        ElseIf ReadAlarm(0, lData) <> 1 Then
+            GoTo ExitHandler
+        End If
         flxPresentInfo(COL_PRE_DATA, PRE_POWER_ON_COUNT).Value = CStr(lData(COMM_PRE_POWER_ON_COUNT))
         flxPresentInfo(COL_PRE_DATA, PRE_SUM_REV_MADE).Value = CStr(lData(COMM_PRE_SUM_REV_POWER_ON))
         flxPresentInfo(COL_PRE_DATA, PRE_SUM_TIME_MADE).Value = CStr(lData(COMM_PRE_SUM_TIME_POWER_ON))
@@ -162,7 +196,10 @@ ExitHandler:
 
         '警報履歴 10件
         For i = 0 To 9
-            If giCommType = 2 Then
+            If gbVlcMode Then
+                ReDim lData(iCommDataTotal)
+                Array.Copy(lValues, i * (iCommDataTotal + 1), lData, 0, iCommDataTotal + 1)
+            ElseIf giCommType = 2 Then
                 ANo = giCrAppNum * cAlarmDef.AKZ_SERIES + i
                 If ReadAlarmAkz(ANo, lData) <> 1 Then GoTo ExitHandler
             Else
@@ -195,16 +232,77 @@ ExitHandler:
         mdPumpCapaL = giPumpCapaL / 100
         mdPumpCapaH = giPumpCapaH / 100
 
+ShowResult:
         Call ReadTroubleDefFile()
         Call setCtrlDisp(True)
         Call FormFlexible()    '大きくなった画面を作業領域の中央へ
 
 ExitHandler:
         gWaitDlg.CloseEx() : frmCommu.comClose()
+        If gbVlcMode Then cVlc.ClosePort()
         Me.Enabled = True      'コマンド可能
         frmWarn.Enabled = True
         Me.Activate()
     End Sub
+
+    ''' <summary>
+    ''' VLC, AKZ units: the ten alarm (frame type 3) or warning (4) records, each item a word as the
+    ''' definition file of the ROM type places it, into the grids and the names; False on cancel.
+    ''' </summary>
+    Private Function ReadAlarmVlcAkz() As Boolean
+        Dim tData() As typVLCdata
+        Dim sAlarmName(VLC_ALM_AKZ_HIS_TOTAL - 1) As String
+        Dim n As Integer
+
+        If miFtype = EnumFtypeLorvirioAkz.piCapa Then
+            ReadDefFile(prof.ReadValue("VlcAlarmDefFile", "sVlcAlarmDefFile" & VB.Left(gsCrRomType, 4)))
+        Else
+            ReadDefFile(prof.ReadValue("VlcWarningDefFile", "sVlcWarningDefFile" & VB.Left(gsCrRomType, 4)))
+        End If
+        cMDI.getMeaDataInfo(mi.iNum, mi.sName, mi.dMul, mi.iSpe, mi.iGraphSave, mi.iScale, mi.sUnit, mi.iItems)
+        VLC_ALM_HIS_TOTAL = VLC_ALM_AKZ_HIS_TOTAL
+        VLC_ALM_ITEM_TOTAL = mi.iItems
+        Dim iNums(VLC_ALM_HIS_TOTAL - 1, VLC_ALM_ITEM_TOTAL - 1) As Integer
+        Call setInitVlcAkzFlexGrid()
+
+        gWaitDlg.Initialize(frmAlarmStr(1), VLC_ALM_HIS_TOTAL * VLC_ALM_ITEM_TOTAL)
+        Do
+            cVlc.readBuf(tData)
+            If IsNothing(tData) = False Then VlcAkzData2AlarmHis(iNums, sAlarmName, tData)
+            n = getReadAlarmCount(iNums)
+            If n >= VLC_ALM_HIS_TOTAL * VLC_ALM_ITEM_TOTAL Then Exit Do
+            gWaitDlg.SetProgress(n)
+            If gWaitDlg.miState <> 0 Then Return False
+            Application.DoEvents()
+        Loop
+        For n = 0 To VLC_ALM_HIS_TOTAL - 1
+            flxAlarmName(COL_AN_NAME, n + 1).Value = sAlarmName(n)
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' VLC, SUT and ECO units: the ten records by address from clsCommVlc.VLC_ADR_NEXT on,
+    ''' iCommDataTotal + 1 words each in the order ReadAlarm reads them; False on cancel.
+    ''' </summary>
+    Private Function ReadAlarmVlcSut(ByRef lValues() As Integer) As Boolean
+        Dim tData() As typVLCdata
+        Dim iNums(VLC_ALM_SUT_HIS_TOTAL * (iCommDataTotal + 1) - 1) As Integer
+        Dim n As Integer
+
+        ReDim lValues(iNums.GetUpperBound(0))
+        cVlc.VlcCommAryClr(iNums)
+        gWaitDlg.Initialize(frmAlarmStr(1), iNums.Length)
+        Do
+            cVlc.readBuf(tData)
+            If IsNothing(tData) = False Then VlcSutData2AHis(iNums, lValues, tData)
+            n = cVlc.VlcJudgeCommFin(iNums, iNums.Length)
+            If n = -1 Then Return True
+            gWaitDlg.SetProgress(n)
+            If gWaitDlg.miState <> 0 Then Return False
+            Application.DoEvents()
+        Loop
+    End Function
 
     Private Sub frmAlarm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
