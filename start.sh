@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
 # Starts HybridWin under Mono (see README). With --unit sut|akz|eco|none, the unit stand-in is on
-# COM1 ("none": the port is there and nothing answers).
+# COM1 ("none": the port is there and nothing answers); after the family, --vlc KIND puts the unit's
+# VLC sender in place for the FTDI driver stand-in (unit-link.sh vlc KIND changes what it sends).
 set -eu
 cd "$(dirname "$0")"
 root=$PWD
@@ -10,7 +11,7 @@ conf="${XDG_CONFIG_HOME:-$HOME/.config}/HybridWin/HybridWin"
 mkdir -p "$conf"
 [ -f "$conf/HybridWin.ini" ] || cp src/HybridWin.ini "$conf/"
 if [ "${1:-}" = --unit ]; then
-    if [ "$2" = none ]; then eval "$("$root"/stubs/unit-link.sh nounit "$dir" 1)"; else eval "$("$root"/stubs/unit-link.sh start "$dir" 1 --family "$2")"; fi
+    if [ "$2" = none ]; then eval "$("$root"/stubs/unit-link.sh nounit "$dir" 1)"; else eval "$("$root"/stubs/unit-link.sh start "$dir" 1 --family "$2" "${@:3}")"; fi
     trap 'eval "$("$root"/stubs/unit-link.sh stop 1)"' EXIT
 fi
 cd "$dir"

@@ -30,7 +30,7 @@ Public Class AlarmTests
     End Sub
 
     ''' <summary>Answers the next file dialog (Mono's dialog form) as if path were typed in and Save pressed.</summary>
-    Private Shared Sub AnswerFileDialog(path As String)
+    Friend Shared Sub AnswerFileDialog(path As String)
         WhenShown(Of Form)(Sub(form)
                                Dim dlg As Object = form.GetType().GetField("owner", Hidden).GetValue(form)
                                CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dlg), ComboBox).Text = path
@@ -42,7 +42,7 @@ Public Class AlarmTests
     ''' Opens the alarm screen with frmMain's button (the unit stand-in is on COM1), runs job on it
     ''' and closes it. Returns the texts of the message boxes (answered with answers, else OK).
     ''' </summary>
-    Private Shared Function OnAlarmScreen(job As Action(Of frmAlarm), ParamArray answers() As DialogResult) As List(Of String)
+    Friend Shared Function OnAlarmScreen(job As Action(Of frmAlarm), ParamArray answers() As DialogResult) As List(Of String)
         Dim failures As New List(Of Exception)
         Dim ran As Boolean
         Using closer As New DialogCloser(answers:=answers)
@@ -65,7 +65,7 @@ Public Class AlarmTests
     End Function
 
     ''' <summary>The values of one column of a grid, as text, from row 1 on.</summary>
-    Private Shared Function Column(grid As DataGridView, col As Integer) As String()
+    Friend Shared Function Column(grid As DataGridView, col As Integer) As String()
         Return Enumerable.Range(1, grid.RowCount - 1).Select(Function(r) CStr(grid(col, r).Value)).ToArray()
     End Function
 

@@ -13,7 +13,7 @@ Public Class StrageTests
     ''' form's own loops run; a step that returns False is tried again on the next tick. The last
     ''' step leaves the form. A step that fails or a run over a minute ends the form with Exit.
     ''' </summary>
-    Private Shared Sub RunStrage(ParamArray steps() As Func(Of frmStrage, Boolean))
+    Friend Shared Sub RunStrage(ParamArray steps() As Func(Of frmStrage, Boolean))
         Dim todo As New Queue(Of Func(Of frmStrage, Boolean))(steps)
         Dim failure As Exception = Nothing
         Dim sw As Stopwatch = Stopwatch.StartNew()
@@ -43,7 +43,7 @@ Public Class StrageTests
     End Sub
 
     ''' <summary>Clicks a button after the current step, so that a loop or dialog it starts runs beside the steps.</summary>
-    Private Shared Function Click(b As Button) As Boolean
+    Friend Shared Function Click(b As Button) As Boolean
         b.BeginInvoke(Sub() b.PerformClick())
         Return True
     End Function

@@ -86,7 +86,8 @@ Friend Module TestSupport
     ''' <summary>
     ''' The serial link to the unit stand-in (stubs/unit-link.sh) as COM1 of the program: "start"
     ''' with the unit's options, or "nounit" (the port is there and nothing answers). The journal
-    ''' holds what the unit received and answered.
+    ''' holds what the unit received and answered. With --vlc KIND the unit also sends VLC frames,
+    ''' which the FTDI driver stand-in finds through the variables the link names.
     ''' </summary>
     Public Class UnitLink
         Implements IDisposable
@@ -96,26 +97,37 @@ Friend Module TestSupport
         Public Sub New(mode As String, ParamArray unitOptions() As String)
             Dim args As String = mode & " """ & ExeDir & """ 1"
             If mode = "start" Then args &= " --journal " & Journal & " " & String.Join(" ", unitOptions)
-            Script(args)
+            For Each m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Script(args), "(FTD2XX_\w+)=(""[^""]*""|\S+)")
+                Environment.SetEnvironmentVariable(m.Groups(1).Value, m.Groups(2).Value.Trim(""""c))
+            Next
+        End Sub
+
+        ''' <summary>What the unit sends from now on, as if its VLC send switch were turned.</summary>
+        Public Sub SendVlc(kind As String)
+            Script("vlc " & kind & " 1")
         End Sub
 
         Public Function JournalLines() As String()
             Return File.ReadAllLines(Journal)
         End Function
 
-        Private Shared Sub Script(args As String)
+        Private Shared Function Script(args As String) As String
             Dim link As String = Path.Combine(ExeDir, "..", "..", "..", "..", "stubs", "unit-link.sh")
             Dim psi As New ProcessStartInfo("bash", """" & link & """ " & args) With {
                 .UseShellExecute = False, .RedirectStandardOutput = True}
             Using p As Process = Process.Start(psi)
-                p.StandardOutput.ReadToEnd()
+                Dim output As String = p.StandardOutput.ReadToEnd()
                 p.WaitForExit()
                 If p.ExitCode <> 0 Then Throw New InvalidOperationException("unit-link.sh " & args & " failed")
+                Return output
             End Using
-        End Sub
+        End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Script("stop 1")
+            For Each v As String In {"FTD2XX_DEVICE", "FTD2XX_SERIAL", "FTD2XX_DESCRIPTION"}
+                Environment.SetEnvironmentVariable(v, Nothing)
+            Next
         End Sub
     End Class
 
