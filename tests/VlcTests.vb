@@ -46,7 +46,7 @@ Public Class VlcTests
                     ' the user turns the unit to the measurement data of its alarms
                     unit.SendVlc("alarm-mea")
                     f._optExcel_0.Checked = True
-                    AlarmTests.AnswerFileDialog(csv)
+                    AnswerFileDialog(csv)
                     f.cmdReadMeaData.PerformClick()
                 End Sub)
             Assert.Empty(Received(unit))
