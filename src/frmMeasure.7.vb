@@ -21,7 +21,7 @@ Partial Friend Class frmMeasure
 	End Structure
 	
 	'計測データの設定
-	Private Structure MEA_SET
+	Friend Structure MEA_SET
 		''' <summary>
 		''' VBFixedArray(3) means indices 0 to 3. The arrays are Nothing until Initialize runs.
 		''' </summary>
@@ -37,7 +37,7 @@ Partial Friend Class frmMeasure
 		End Sub
 	End Structure
 
-	Private Structure MEA_TRIGGER_SET
+	Friend Structure MEA_TRIGGER_SET
 		Dim iLevel As Short
 		Dim iEdge As Short
 		Dim dLevelInput As Double
@@ -95,6 +95,7 @@ Partial Friend Class frmMeasure
 		For i = 0 To udcTrigLebel.GetUpperBound(0)
 			udcTrigLebel(i) = _udcTrigLebel_(i)
 			AddHandler udcTrigLebel(i).LostFocus, AddressOf udcTrigLebel_Leave
+			AddHandler udcTrigLebel(i).TextChanged, AddressOf udcTrigLebel_TextChanged
 		Next
 	End Sub
 
@@ -143,6 +144,7 @@ Partial Friend Class frmMeasure
         Dim i As Integer
 		For i = 0 To chkTrigEnb.GetUpperBound(0)
 			chkTrigEnb(i) = _chkTrigEnb_(i)
+			AddHandler chkTrigEnb(i).Click, AddressOf chkTrigEnb_click
 		Next
 	End Sub
 
@@ -172,6 +174,7 @@ Partial Friend Class frmMeasure
         Next
         For i = 0 To optMeaMode.GetUpperBound(0)
             optMeaMode(i) = _optMeaMode_(i)
+            AddHandler optMeaMode(i).CheckedChanged, AddressOf optMeaMode_CheckedChanged
         Next
     End Sub
 
@@ -287,7 +290,7 @@ Partial Friend Class frmMeasure
 		End If
 	End Sub
 
-	Private Structure TYPE_MeaInfo
+	Friend Structure TYPE_MeaInfo
 		Dim iNum() As Short 'チャンネル番号
 		Dim sName() As String 'チャンネル名称
 		Dim dMul() As Double '乗数
