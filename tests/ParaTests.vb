@@ -8,7 +8,7 @@ Imports System.Reflection
 Public Class ParaTests
 
     ''' <summary>Values typed into the input dialog, file names chosen in the file dialogs.</summary>
-    Private ReadOnly entries As New Queue(Of String)
+    Friend ReadOnly entries As New Queue(Of String)
     Private ReadOnly files As New Queue(Of String)
     Private para As frmPara
     ''' <summary>An assertion or error in a step or dialog: the window is closed and the test fails with it.</summary>
@@ -18,7 +18,7 @@ Public Class ParaTests
     ''' Opens frmPara with frmMain's button (Parameter transfer, else File edit), runs the steps on
     ''' it one by one as the user would, closes it and returns the texts of the message boxes.
     ''' </summary>
-    Private Function Run(transfer As Boolean, ParamArray steps() As Action(Of frmPara)) As List(Of String)
+    Friend Function Run(transfer As Boolean, ParamArray steps() As Action(Of frmPara)) As List(Of String)
         Dim todo As New Queue(Of Action(Of frmPara))(steps)
         Using closer As New DialogCloser(
             Sub(f As Form)
@@ -85,7 +85,7 @@ Public Class ParaTests
     End Function
 
     ''' <summary>The text of a column (3 value, 5 compare, 6 min, 7 max) in the row of a parameter.</summary>
-    Private Shared Function Cell(p As frmPara, name As String, col As Integer) As String
+    Friend Shared Function Cell(p As frmPara, name As String, col As Integer) As String
         Return CStr(p.grdParaData(col, RowOf(p, name)).Value).Trim()
     End Function
 
@@ -96,7 +96,7 @@ Public Class ParaTests
     End Function
 
     ''' <summary>A click on the row of a parameter, which opens the input dialog.</summary>
-    Private Shared Sub ClickRow(p As frmPara, name As String)
+    Friend Shared Sub ClickRow(p As frmPara, name As String)
         p.grdParaData.CurrentCell = p.grdParaData(3, RowOf(p, name))
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.grdParaData, {EventArgs.Empty})
     End Sub

@@ -80,6 +80,34 @@ Public Class VlcTests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData("sut", "Pressure setting", "150.5")>
+    <InlineData("akz", "Oil temperature set", "30.5")>
+    Public Sub ParametersWrittenToTheUnitAreReadOverVlc(family As String, name As String, value As String)
+        ' written over the serial port (the VLC link only receives), read over VLC from the same memory
+        UseProfile("iSuperUser=1004")
+        Dim serial As New ParaTests()
+        serial.entries.Enqueue(value)
+        Using unit As New UnitLink("start", "--family " & family, "--vlc param")
+            serial.Run(True,
+                Sub(p) p.cmdRead.PerformClick(),
+                Sub(p)
+                    ParaTests.ClickRow(p, name)
+                    p.cmdWrite.PerformClick()
+                End Sub)
+            UseVlcProfile()
+            Dim serialLines As Integer = Received(unit).Length
+            Dim texts As List(Of String) = New ParaTests().Run(True,
+                Sub(p)
+                    p.cmdRead.PerformClick()
+                    Assert.Equal(value, ParaTests.Cell(p, name, 3))
+                    Assert.False(p.cmdWrite.Visible)
+                End Sub)
+            Assert.Equal({"Press the send button on the unit, then press OK.", "Read the parameters from the unit?", "All parameters are within range."}, texts.Take(3))
+            Assert.Equal(serialLines, Received(unit).Length)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub WithoutADeviceEachFormSaysSoAndStaysUsable()
         UseVlcProfile()
@@ -96,6 +124,7 @@ Public Class VlcTests
                     Function(f) closer.Texts.Count > 0 AndAlso f.btnCommStart.Enabled AndAlso StrageTests.Click(f.btnExit))
                 Assert.Equal({"Communication failed."}, closer.Texts)
             End Using
+            Assert.Equal({"Communication failed.", "Close the parameter window?"}, New ParaTests().Run(True, Sub(p) p.cmdRead.PerformClick()))
         End Using
     End Sub
 
