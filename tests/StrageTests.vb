@@ -249,10 +249,10 @@ Public Class StrageTests
     Public Sub SavedMeasurementReadsBackWithItsSettingsAndSamples()
         UseProfile()
         Dim dir As String = NewFolder()
-        Dim first As String = Path.Combine(dir, "first.csv"), second As String = Path.Combine(dir, "second.csv")
+        Dim first As String = Path.Combine(dir, "first.csv"), second As String = Path.Combine(dir, "second.csv"), wide As String = Path.Combine(dir, "wide.csv")
         Using unit As New UnitLink("start", "--family akz"), closer As New DialogCloser()
             Dim count As Integer
-            Dim readName As String = Nothing
+            Dim readName As String = Nothing, scrolled As String = Nothing
             RunStrage(Connect().Concat(LogThreeRows(dir)).Concat({
                 Function(f)
                     count = CInt(f.lblCount.Text)
@@ -273,8 +273,24 @@ Public Class StrageTests
                     Return Click(f.btnFileSave)
                 End Function,
                 Function(f) AnswerFileDialog(f.dlgSaveFileSave, second),
-                Function(f) File.Exists(second) AndAlso f.btnFileSave.Enabled}).Concat(Leave()).ToArray())
+                Function(f)
+                    If Not File.Exists(second) OrElse Not f.btnFileSave.Enabled Then Return False
+                    ' a file of 1200 samples is wider than the view: the X slider scrolls it
+                    Dim saved As String() = File.ReadAllLines(first)
+                    saved(Array.FindIndex(saved, Function(l) l.StartsWith("DataNum="))) = "DataNum=1199"
+                    File.WriteAllLines(wide, saved.Take(52).Concat(Enumerable.Repeat(saved(52), 1200)))
+                    Return Click(f.btnFileRead)
+                End Function,
+                Function(f) AnswerFileDialog(f.dlgOpenFileOpen, wide),
+                Function(f)
+                    If f.txtReadFile.Text <> wide OrElse Not f.sldAxisX.Enabled Then Return False
+                    f.sldAxisX.Value = 100
+                    ' 100 of the 1000 points in view move the graph and its scale by a tenth of the view
+                    scrolled = (f.picGraph_ctrl.Left + f.Picture1.Width \ 10) & " " & f.picScaleX_ctrl.Left - f.picGraph_ctrl.Left
+                    Return True
+                End Function}).Concat(Leave()).ToArray())
             Assert.Equal(first & " True", readName)
+            Assert.Equal("0 0", scrolled)
             Dim lines As String() = File.ReadAllLines(first)
             Assert.Equal("[MeaData]", lines(50))
             Assert.StartsWith(",#1,", lines(51))
