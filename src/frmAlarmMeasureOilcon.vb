@@ -35,8 +35,10 @@ Partial Friend Class frmAlarmMeasureOilcon
             _optExcel_1.Enabled = False
         End If
 
+        Me.Enabled = False     'ユニット読込み中は操作禁止
         Call ReadUnitType()
         Call ReadDefFile(prof.ReadValue("VlcAlarmMeaDefFile", "sVlcAlarmMeaDefFile" & VB.Left(gsCrRomType, 4)))
+        Me.Enabled = True
 
     End Sub
 

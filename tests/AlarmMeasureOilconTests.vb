@@ -72,6 +72,30 @@ Public Class AlarmMeasureOilconTests
     End Sub
 
     ''' <summary>
+    ''' In VLC mode the unit sends its alarm measurement (frame type &amp;H36) while its send button is
+    ''' held: once for its type when the form opens, once for the records.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadsTheRecordsOverVlc()
+        Dim channels As Integer
+        Dim texts As List(Of String)
+        Using unit As New UnitLink("start", "--family sut", "--vlc alarm-mea")
+            texts = OnAlarmWaveform(Sub(f)
+                                        channels = f.lstChannel.Items.Count
+                                        ReadToCsv(f, "vlc-wave")
+                                    End Sub, "chkVlcEnb=1")
+            Assert.DoesNotContain(unit.JournalLines(), Function(l) l.Contains(vbTab & "RX" & vbTab))
+        End Using
+        Assert.Equal(8, channels)
+        Assert.Equal(3, texts.Count)
+        Assert.StartsWith("Press the send button on the unit", texts(1))
+        Assert.StartsWith("Reading is complete (errors: 0).", texts(2))
+        Dim lines As String() = Record("vlc-wave", 2)
+        Assert.Equal("Alarm: E03 Undervoltage", lines(4))
+        Assert.Equal("2490,2490,", lines.Last().Substring(0, 10))
+    End Sub
+
+    ''' <summary>
     ''' A unit whose alarm measurement the program does not read over the port (AKZ, the oil-con
     ''' units): no channels, nothing asked, and the read ends as read, with ten empty records.
     ''' </summary>
@@ -92,6 +116,24 @@ Public Class AlarmMeasureOilconTests
         Assert.Equal("SamplingTime[ms]: 0", lines(6))
         Assert.Equal(10 + 250, lines.Length)
         Assert.Equal("0,0,0,0,0,0,0,0", lines.Last())
+    End Sub
+
+    ''' <summary>
+    ''' Over VLC an oil-con unit is known by its alarm-measure frames (types 6-15), but the read takes
+    ''' only those of the SUT and ECO units: it says so and ends as read, with ten empty records.
+    ''' </summary>
+    <Fact>
+    Public Sub AnOilconUnitOverVlcIsKnownByItsAlarmMeasureFramesButNotRead()
+        Dim texts As List(Of String)
+        Using unit As New UnitLink("start", "--family akz", "--vlc alarm-mea")
+            texts = OnAlarmWaveform(Sub(f)
+                                        Assert.Equal({"SQ09VC00", "9", "2", "0"}, {CommonLib.gsCrRomType, CStr(CommonLib.giCrAppNum), CStr(CommonLib.giCommType), CStr(f.lstChannel.Items.Count)})
+                                        ReadToCsv(f, "vlc-oilcon")
+                                    End Sub, "chkVlcEnb=1")
+        End Using
+        Assert.Equal("This unit type is not supported.", texts(2))
+        Assert.StartsWith("Reading is complete (errors: 0).", texts(3))
+        Assert.Equal("0,0,0,0,0,0,0,0", Record("vlc-oilcon", 1).Last())
     End Sub
 
     ''' <summary>

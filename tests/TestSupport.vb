@@ -132,7 +132,8 @@ Friend Module TestSupport
     End Class
 
     ''' <summary>
-    ''' Clicks the button of frmMain that opens form T (modal), runs the job on T once it shows, then
+    ''' Clicks the button of frmMain that opens form T (modal), runs the job on T once it shows and
+    ''' takes input (Mono shows a form while its Load still waits on the unit), then
     ''' closes T (a message box asking on close gets the next answer, else OK). Returns the texts of
     ''' the message boxes; frmMain must be visible again afterwards.
     ''' </summary>
@@ -142,7 +143,7 @@ Friend Module TestSupport
         Dim tmr As New Timer With {.Interval = 100}
         AddHandler tmr.Tick,
             Sub()
-                Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.Enabled)
                 If f Is Nothing Then Return
                 tmr.Dispose()
                 ran = True

@@ -142,7 +142,9 @@ Namespace HybridWinUnit
         ''' each in frames with word 0 = record number and, in the other words, item k (1-34) as
         ''' k * 1024 + value (0-1023): item 1 the code's low byte, item 32 its high byte, item k the
         ''' record's word k - 1. The last two frames of a record leave words 4-7 at 0, which the
-        ''' program takes for a unit without the gas sensor.
+        ''' program takes for a unit without the gas sensor. "alarm-mea" (types 6-15, one a record)
+        ''' ten samples, word 0 the sample, words 1-4 the measured values 1-4 as "monitor" sends them
+        ''' and words 5-7 at 0, which the program takes for a unit without the L10 values (SQ09).
         ''' </summary>
         Public Overrides Function VlcFrames(kind As String) As List(Of VlcFrame)
             Select Case kind
@@ -163,6 +165,9 @@ Namespace HybridWinUnit
                         Next
                     Next
                     Return frames
+                Case "alarm-mea"
+                    Return Enumerable.Range(6, 10).SelectMany(Function(type) Enumerable.Range(0, 10).Select(
+                        Function(n) New VlcFrame(type, {n}.Concat(Enumerable.Range(1, 4).Select(Function(s) s << 12 Or Math.Max(0, Math.Min(&HFFF, Ram(s)))))))).ToList()
             End Select
             Return Nothing
         End Function
