@@ -88,7 +88,7 @@ Public Class AlarmMeasureOilconTests
         End Using
         Assert.Equal(8, channels)
         Assert.Equal(3, texts.Count)
-        Assert.StartsWith("Press the send button on the unit", texts(1))
+        Assert.All(texts.Take(2), Sub(t) Assert.StartsWith("Press the send button on the unit", t))
         Assert.StartsWith("Reading is complete (errors: 0).", texts(2))
         Dim lines As String() = Record("vlc-wave", 2)
         Assert.Equal("Alarm: E03 Undervoltage", lines(4))
@@ -131,6 +131,8 @@ Public Class AlarmMeasureOilconTests
                                         ReadToCsv(f, "vlc-oilcon")
                                     End Sub, "chkVlcEnb=1")
         End Using
+        Assert.Equal(4, texts.Count)
+        Assert.All(texts.Take(2), Sub(t) Assert.StartsWith("Press the send button on the unit", t))
         Assert.Equal("This unit type is not supported.", texts(2))
         Assert.StartsWith("Reading is complete (errors: 0).", texts(3))
         Assert.Equal("0,0,0,0,0,0,0,0", Record("vlc-oilcon", 1).Last())
