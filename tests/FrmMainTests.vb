@@ -5,6 +5,7 @@ Public Class FrmMainTests
 
     ''' <summary>Starts the main window as the program does and lets its Load run.</summary>
     Friend Shared Function StartMain() As frmMain
+        WatchForms()
         Dim f As frmMain = HybridWin.My.MyProject.Forms.frmMain
         f.Show()
         Pump(300)
@@ -14,6 +15,10 @@ Public Class FrmMainTests
     Friend Shared Sub CloseMain(f As frmMain)
         f.Close()
         Pump(100)
+        ' the fonts of the forms closed are finalized now, while no window is drawn (libgdiplus and
+        ' fontconfig crash when the finalizer thread frees fonts while the forms use them)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 
     <Fact>

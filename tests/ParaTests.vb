@@ -26,7 +26,6 @@ Public Class ParaTests
                 para = CType(f, frmPara)
                 Try
                     If todo.Count > 0 AndAlso failure Is Nothing Then todo.Dequeue()(para) : Return
-                    LetGo(f)
                     f.Close()
                 Catch ex As Exception
                     failure = ex
@@ -62,18 +61,6 @@ Public Class ParaTests
                     End If
                 Next
             End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Mono makes a dialog or message box its active form's owned form and leaves it undisposed;
-    ''' the finalizer of an owned form throws when its owner's fonts are finalized first (at the
-    ''' end of the run), so the forms that frmPara's dialogs leave are let go.
-    ''' </summary>
-    Private Shared Sub LetGo(f As Form)
-        For Each owned As Form In f.OwnedForms
-            LetGo(owned)
-            owned.Owner = Nothing
         Next
     End Sub
 

@@ -101,10 +101,13 @@ Public Class StrageTests
         Return dir
     End Function
 
-    ''' <summary>The last value the unit sent for a RAM address (RDaaaavvvv), as a signed word.</summary>
-    Private Shared Function LastRam(unit As UnitLink, address As String) As Integer
-        Dim tx As String = unit.JournalLines().Last(Function(l) l.Contains("TX" & vbTab & """RD" & address))
-        Return CShort(Val("&H" & tx.Substring(tx.Length - 5, 4)))
+    ''' <summary>
+    ''' The last two values the unit sent for a RAM address (RDaaaavvvv), as signed words times 0.1
+    ''' (the read that the stop cuts short may not reach the grid).
+    ''' </summary>
+    Private Shared Function LastRam(unit As UnitLink, address As String) As String()
+        Return unit.JournalLines().Where(Function(l) l.Contains("TX" & vbTab & """RD" & address)).Reverse().Take(2).
+            Select(Function(tx) CStr(CShort(Val("&H" & tx.Substring(tx.Length - 5, 4))) * 0.1)).ToArray()
     End Function
 
     <Fact>
@@ -121,9 +124,11 @@ Public Class StrageTests
                     shown.AddRange({f.lblDrive.Text, f.lblValueNow.Text, f.lblAlarm.Text})
                     Return Click(f.btnExit)
                 End Function}).ToArray())
-            Assert.Equal({"Oil temperature=" & CStr(LastRam(unit, "0001") * 0.1), "Inlet oil temperature=" & CStr(LastRam(unit, "0002") * 0.1),
-                          "Room temperature=" & CStr(LastRam(unit, "0003") * 0.1), "Machine temperature=" & CStr(LastRam(unit, "0004") * 0.1),
-                          "Alarm=00", "3-Sync room temp (outlet)", "1.5", "00 No alarm"}, shown.ToArray())
+            Dim names As String() = {"Oil temperature", "Inlet oil temperature", "Room temperature", "Machine temperature"}
+            For row As Integer = 0 To 3
+                Assert.Contains(shown(row), LastRam(unit, "000" & (row + 1)).Select(Function(v) names(row) & "=" & v))
+            Next
+            Assert.Equal({"Alarm=00", "3-Sync room temp (outlet)", "1.5", "00 No alarm"}, shown.Skip(4).ToArray())
             ' the special mode is on while communicating, and off again at the stop
             Dim lines As String() = unit.JournalLines()
             Dim modeOn As Integer = Array.FindIndex(lines, Function(l) l.EndsWith("RX" & vbTab & "ECO/AKZ ""LV00000002"""))

@@ -193,6 +193,30 @@ Friend Module TestSupport
         CommonLib.gStrCtrl = sc
     End Sub
 
+    Private ReadOnly watched As New HashSet(Of Form)
+    Private WithEvents watch As Timer
+
+    ''' <summary>
+    ''' Keeps an eye on the forms the program opens while the tests run. A dialog that is closed
+    ''' and never disposed (Mono's message box, a ShowDialog form) stays owned by its window; when
+    ''' the test domain unloads, its finalizer lays out that window after its font is gone and the
+    ''' unload fails. Such forms are left to the GC without their finalizer.
+    ''' </summary>
+    Public Sub WatchForms()
+        If watch IsNot Nothing Then Return
+        watch = New Timer With {.Interval = 50}
+        watch.Start()
+    End Sub
+
+    Private Sub watch_Tick(sender As Object, e As EventArgs) Handles watch.Tick
+        Dim open As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
+        For Each f As Form In watched.Where(Function(x) Not open.Contains(x)).ToList()
+            GC.SuppressFinalize(f)
+            watched.Remove(f)
+        Next
+        watched.UnionWith(open)
+    End Sub
+
     ''' <summary>Lets the forms' messages run for a while (timers, closing).</summary>
     Public Sub Pump(ms As Integer)
         Dim sw As Stopwatch = Stopwatch.StartNew()

@@ -10,7 +10,8 @@ out=tests/bin/Debug/net48
 export MONO_IOMAP=all XDG_CONFIG_HOME LD_PRELOAD=$PWD/stubs/Unit/bin/Debug/net48/libptyshim.so
 XDG_CONFIG_HOME=$(mktemp -d)
 log=$(mktemp)
-(cd "$out" && xvfb-run -a -s "-screen 0 1280x1024x24" mono "$nuget/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+# a run that hangs (a native crash of Mono waits in its crash reporter) ends after 20 minutes
+(cd "$out" && xvfb-run -a -s "-screen 0 1280x1024x24" timeout -k 10 1200 mono "$nuget/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
     HybridWin.Tests.exe -parallel none -noshadow "$@") 2>&1 | tee "$log"
 sum=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$log" | tail -1)
 read -r total errors failed skipped <<<"$(echo "$sum" | grep -o '[0-9]\+' | tr '\n' ' ')"
