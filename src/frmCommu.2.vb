@@ -48,6 +48,12 @@ Friend Class frmCommu
     ''' ACKonly finishes on a single ACK. ACKwithpacket expects an ACK followed by an STX..ETX
     ''' frame. NoResponce sends without reading anything.
     ''' </summary>
+    Enum comRcvType
+        ACKonly
+        ACKwithpacket
+        NoResponce
+    End Enum
+
     ''' <summary>
     ''' Link kinds tested by clsCommSut's CommGet* wrappers; no value is given in the code, so
     ''' they follow the order of the names.
@@ -56,12 +62,6 @@ Friend Class frmCommu
         ethernet
         RS232
         usb
-    End Enum
-
-    Enum comRcvType
-        ACKonly
-        ACKwithpacket
-        NoResponce
     End Enum
 
     ''' <summary>
