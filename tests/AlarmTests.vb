@@ -67,10 +67,10 @@ Public Class AlarmTests
     End Function
 
     <Theory>
-    <InlineData("--family sut", "E01 Overcurrent|E03 Undervoltage|E19 Motor step-out|E00 No alarm", "E01", "1234", "")>
-    <InlineData("--family eco --rom EH000001", "E01 Overcurrent|E03 Undervoltage|E05 Motor overheat|E00 No alarm", "E01", "234", "")>
-    <InlineData("--family akz", "22 Oil temperature high|26 Inlet oil sensor error|49 Fan motor error|00 No alarm", "22", "1234", "F5 Condensation warning|C4 Filter clogged|00 No alarm")>
-    Public Sub ReadShowsTheHistoryWithNamesFromTheDefinitions(unitOptions As String, names As String, firstCode As String, powerOnCount As String, warnings As String)
+    <InlineData("--family sut", "E01 Overcurrent|E03 Undervoltage|E19 Motor step-out|E00 No alarm", "E01", "1234", "1224", "")>
+    <InlineData("--family eco --rom EH000001", "E01 Overcurrent|E03 Undervoltage|E05 Motor overheat|E00 No alarm", "E01", "234", "224", "")>
+    <InlineData("--family akz", "22 Oil temperature high|26 Inlet oil sensor error|49 Fan motor error|00 No alarm", "22", "1234", "1224", "F5 Condensation warning|C4 Filter clogged|00 No alarm")>
+    Public Sub ReadShowsTheHistoryWithNamesFromTheDefinitions(unitOptions As String, names As String, firstCode As String, powerOnCount As String, recordCount As String, warnings As String)
         UseProfile()
         Using unit As New UnitLink("start", unitOptions)
             OnAlarmScreen(Sub(f)
@@ -78,9 +78,11 @@ Public Class AlarmTests
                               f.cmdRead.PerformClick()
                               Assert.True(f.frmAlarmHistory.Visible And f.frmAlmName.Visible And f.cmdSave.Visible)
                               Assert.Equal(names.Split("|"c), Column(f.flxAlarmName, 1).Take(4))
-                              ' record 1: code and running time (40 h of running, 1 h before the start)
-                              Assert.Equal(firstCode, Column(f.flxAlarmInfo, 3)(0))
-                              If warnings = "" Then Assert.Equal("39h54m00s", Column(f.flxAlarmInfo, 3)(13))
+                              ' record 1: code, power-on count and running time (40 h of running, 1 h before the start)
+                              Dim record1 As String() = Column(f.flxAlarmInfo, 3)
+                              Assert.Equal(firstCode, record1(0))
+                              If warnings = "" Then Assert.Equal({recordCount, "39h54m00s"}, {record1(1), record1(13)})
+                              If warnings <> "" Then Assert.Equal({recordCount, "39h54m"}, {record1(18), record1(19)})
                               ' record 4 holds no alarm
                               Assert.Equal({"Normal", "No Data"}, Column(f.flxAlarmInfo, 6).Take(2))
                               Assert.Equal(powerOnCount, f.flxPresentInfo(1, 1).Value)

@@ -38,7 +38,7 @@ Namespace HybridWinUnit
             ee(AlarmIndex) = U.Alarms.Count
             For r As Integer = 0 To U.Alarms.Count - 1
                 For k As Integer = 0 To AlarmWords - 1
-                    ee(AlarmIndex + 1 + r * AlarmWords + k) = U.Alarms(r).Word(k)
+                    ee(AlarmIndex + 1 + r * AlarmWords + k) = U.Alarms(r).Word(k, "akz")
                 Next
             Next
             ' Two warnings (F5 condensation, C4 filter clogged), 30 min and 2 h before the start.
@@ -47,7 +47,7 @@ Namespace HybridWinUnit
             ee(WarnIndex) = warns.Length
             For r As Integer = 0 To warns.Length - 1
                 For k As Integer = 0 To WarnWords - 1
-                    ee(WarnIndex + 1 + r * WarnWords + k) = warns(r).Word(k)
+                    ee(WarnIndex + 1 + r * WarnWords + k) = warns(r).Word(k, "akz")
                 Next
             Next
             UpdateSums()

@@ -147,11 +147,18 @@ Namespace HybridWinUnit
         End Sub
 
         ''' <summary>
-        ''' Word k of the record, the same rule for all families: 0 the code, 1 the power-on count in
-        ''' hundreds, 2 the running time in 5 s units, every further word the value of selection k at
-        ''' the moment of the alarm (16 bits).
+        ''' Word k of the record: 0 the code, 1 the power-on count in hundreds, 2 the running time in
+        ''' 5 s units, every further word the value of selection k at the moment of the alarm (16 bits);
+        ''' but for the items that the family's records keep elsewhere: the power-on count in word 12
+        ''' (sut) or 18 (akz), or its last three digits times 100 added to the code (eco), and the
+        ''' running time in hours and minutes (high and low byte) in words 19, 21, 23 and 27, and in
+        ''' minutes and seconds in word 25 (akz).
         ''' </summary>
-        Public Function Word(k As Integer) As Integer
+        Public Function Word(k As Integer, family As String) As Integer
+            If family = "sut" AndAlso k = 12 OrElse family = "akz" AndAlso k = 18 Then Return PowerOnCount And &HFFFF
+            If family = "eco" AndAlso k = 0 Then Return Code + 100 * (PowerOnCount Mod 1000)
+            If family = "akz" AndAlso (k = 19 OrElse k = 21 OrElse k = 23 OrElse k = 27) Then Return ((RunSeconds \ 3600) Mod 256) << 8 Or (RunSeconds Mod 3600) \ 60
+            If family = "akz" AndAlso k = 25 Then Return ((RunSeconds \ 60) Mod 256) << 8 Or RunSeconds Mod 60
             Select Case k
                 Case 0 : Return Code
                 Case 1 : Return PowerOnCount \ 100

@@ -90,7 +90,7 @@ Namespace HybridWinUnit
                 Case "RA"           ' RAnn: word (nn - rec) / 10 of alarm record rec = (nn - 1) mod 10 + 1
                     If n <= 0 Then Return Nothing
                     Dim rec As Integer = (n - 1) Mod 10 + 1
-                    Dim v As Integer = If(rec <= U.Alarms.Count, U.Alarms(rec - 1).Word((n - rec) \ 10), 0)
+                    Dim v As Integer = If(rec <= U.Alarms.Count, U.Alarms(rec - 1).Word((n - rec) \ 10, "eco"), 0)
                     Return "RA" & D(v, 6)
                 Case "MO"           ' MOsddccc: selection dd for monitor slot s (0-3) or channel s-4
                     Dim slot As Integer = Dc(Mid(cmd, 3, 1)), sel As Integer = Dc(Mid(cmd, 4, 2))

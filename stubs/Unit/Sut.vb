@@ -235,7 +235,7 @@ Namespace HybridWinUnit
                 k = m - 4
             End If
             Dim v As Integer = 0
-            If k >= 0 AndAlso rec <= U.Alarms.Count Then v = U.Alarms(rec - 1).Word(k)
+            If k >= 0 AndAlso rec <= U.Alarms.Count Then v = U.Alarms(rec - 1).Word(k, "sut")
             Return Reply.Frame(H(v, 4))
         End Function
 
@@ -357,7 +357,7 @@ Namespace HybridWinUnit
                     Return VlcFrame.ByAddress(&H35, 0, 0, 97, AddressOf VlcInfo).Concat(VlcFrame.ByAddress(&H35, 0, 100, 339, Function(a) Param(a - 99))).ToList()
                 Case "alarm"
                     Return VlcFrame.ByAddress(&H33, 0, 0, 97, AddressOf VlcInfo).Concat(VlcFrame.ByAddress(&H33, 0, 100, 339,
-                        Function(a) If((a - 100) \ 24 < U.Alarms.Count, U.Alarms((a - 100) \ 24).Word((a - 100) Mod 24), 0))).ToList()
+                        Function(a) If((a - 100) \ 24 < U.Alarms.Count, U.Alarms((a - 100) \ 24).Word((a - 100) Mod 24, "sut"), 0))).ToList()
                 Case "alarm-mea"
                     Dim frames As List(Of VlcFrame) = VlcFrame.ByAddress(&H36, 0, 0, 97, AddressOf VlcInfo).ToList()
                     For r As Integer = 0 To 9
