@@ -671,7 +671,9 @@ Partial Friend Class frmStrage
             ' Half the display height spdif (scale * 70) above the midpoint; scale 20 puts the top
             ' 700 above it.
             Me.tZoomY.sPicTopPer = CDbl(VB6.GetItemString(cmbScaleAxsisY, cmbScaleAxsisY.SelectedIndex)) * 10 * 7 / 2 + fPerPerTwoMid
-            sSliderValue = 1000
+            ' The scale puts the midpoint at 2500, the middle of the graph's -1000..6000; slider 3000
+            ' shows it in the middle of the view.
+            sSliderValue = 3000
             bHit = False
             Dim s1 As Object = CDbl(VB6.GetItemString(cmbScaleAxsisY, cmbScaleAxsisY.SelectedIndex)) * 10
 
@@ -706,7 +708,8 @@ Partial Friend Class frmStrage
             '描画
             tZoomRevFine = fPerPerTwoMid * 10 * (10 / CDbl(VB6.GetItemString(cmbScaleAxsisY, cmbScaleAxsisY.SelectedIndex)))
 
-            tZoomRevFine = tZoomRevFine - 500
+            ' The lines put the midpoint at 2500 too.
+            tZoomRevFine = tZoomRevFine - 2500
             Me.tZoomY.l2MidOffset = tZoomRevFine
             Call ClearPicture()
             Me.sldAxisY.Value = sSliderValue

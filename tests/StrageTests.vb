@@ -360,6 +360,49 @@ Public Class StrageTests
         End Using
     End Sub
 
+    ''' <summary>The middle row of the graph image where a line is drawn (not the white ground or the cyan grid).</summary>
+    Private Shared Function LineRow(f As frmStrage) As Integer
+        Dim bmp As Bitmap = CType(f.picGraph_ctrl.Image, Bitmap)
+        Dim rows As Integer() = Enumerable.Range(0, bmp.Height).Where(Function(y) Enumerable.Range(0, 20).Any(
+            Function(x) Not {Color.White.ToArgb(), Color.Cyan.ToArgb()}.Contains(bmp.GetPixel(x, y).ToArgb()))).ToArray()
+        Return (rows.Min() + rows.Max()) \ 2
+    End Function
+
+    <Fact>
+    Public Sub PercentZoomKeepsTheLineInViewWhereTheScaleReadsIt()
+        UseProfile()
+        Dim dir As String = NewFolder()
+        Using unit As New UnitLink("start", "--family akz"), closer As New DialogCloser()
+            Dim seen As New List(Of String)
+            RunStrage(New Func(Of frmStrage, Boolean)() {
+                Function(f) Click(f.btnCommStart),
+                Function(f)
+                    If f.flxMoni.RowCount < 6 OrElse CStr(f.flxMoni(2, 1).Value) = "" Then Return False
+                    ' the oil temperature alone, a sine between 5.0 and 15.0
+                    f.flxMoni.CurrentCell = f.flxMoni(5, 1)
+                    Raise(f.flxMoni, "OnClick", EventArgs.Empty)
+                    Return True
+                End Function}.Concat(LogThreeRows(dir)).Concat({
+                Function(f)
+                    ' the line in the middle of the view, then a step of Percent zoom
+                    f.sldAxisY.Value = LineRow(f) * 1000 \ f.Picture1.Height - 500
+                    f.btnZoomY.PerformClick()
+                    Dim y As Integer = LineRow(f)
+                    seen.Add(f.cmbScaleAxsisY.Text & " " & (y + f.picGraph_ctrl.Top >= 0 AndAlso y + f.picGraph_ctrl.Top < f.Picture1.Height))
+                    ' a Percent cursor moved onto the line reads its value from the scale
+                    f.optCursorKind(0).Checked = True
+                    f.btnCursorVisible.PerformClick()
+                    Raise(f.picGraph_ctrl, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, f.lineCursorY(0).Y1, 0))
+                    Raise(f.picGraph_ctrl, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 100, y, 0))
+                    Raise(f.picGraph_ctrl, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 100, y, 0))
+                    seen.Add(f.lblCursorA.Text)
+                    Return True
+                End Function}).Concat(Leave()).ToArray())
+            Assert.Equal("2 True", seen(0))
+            Assert.InRange(CSng(seen(1)), 5.0!, 15.0!)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub LogFilesTakeTheTitleAnd6399RowsThenGoOnInTheNextNumber()
         Dim dir As String = NewFolder()
