@@ -349,7 +349,7 @@ getUnitInfo_Close:
 
 Err_cnvUnitInfo:
 
-        cnvUnitInfo = True
+        cnvUnitInfo = False
 
     End Function
 
