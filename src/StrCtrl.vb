@@ -54,6 +54,7 @@ error_handler3:
         MsgFatalError(sRead)
         Exit Function
 error_handler1:
+        FileClose(FileNum)
         sRead = "Multi Language String Table File Open Error."
         MsgFatalError(sRead)
         Exit Function
