@@ -37,6 +37,7 @@ Public Class VisualTabControl
         ' fill the background with the parent's color
         Dim bg As Brush = New SolidBrush(Me.Parent.BackColor)
         e.Graphics.FillRectangle(bg, Me.ClientRectangle)
+        bg.Dispose()
 
         If Me.TabPages.Count = 0 Then
             Return
