@@ -67,13 +67,13 @@ Friend Class clsAlarmDef
 
     ''' <summary>
     ''' Same row mapping as getTypeAlarmSUT for units 1, 3 and 4, but with no revision shift and no
-    ''' "-" range check. Any other unit type falls through to the undefined text. iNum indexes the
-    ''' table directly, so it must be within 0..100.
+    ''' "-" range check. Any other unit type falls through to the undefined text. A number outside
+    ''' 0..100 gives the empty string.
     ''' </summary>
     Public Function getTypeAlarmSUT_MC(ByVal iTypeUnit As Integer, ByVal sRev As String, ByVal iNum As Integer) As String
         getTypeAlarmSUT_MC = ""
         If (iTypeUnit < 0) And (10 < iTypeUnit) Then Exit Function
-        If (iNum < 0) And (100 < iNum) Then Exit Function
+        If (iNum < 0) Or (100 < iNum) Then Exit Function
         ' make num
         Select Case iTypeUnit
             Case 1
@@ -113,26 +113,25 @@ Friend Class clsAlarmDef
     End Function
 
     ''' <summary>
-    ''' Always reads row 4 whatever the unit type. iNum indexes the table directly and must be
-    ''' within 0..100.
+    ''' Always reads row 4 whatever the unit type. A number outside 0..100 gives the empty string.
     ''' </summary>
     Public Function getTypeAlarmIMS(ByVal iTypeUnit As Integer, ByVal sRev As String, ByVal iNum As Integer) As String
         getTypeAlarmIMS = ""
         If (iTypeUnit < 0) And (10 < iTypeUnit) Then Exit Function
-        If (iNum < 0) And (100 < iNum) Then Exit Function
+        If (iNum < 0) Or (100 < iNum) Then Exit Function
         ' make num
         getTypeAlarmIMS = TypeAlarm(4, iNum)
         If "" = getTypeAlarmIMS Then getTypeAlarmIMS = " -  Undefined alarm No." & CStr(iNum)
     End Function
 
     ''' <summary>
-    ''' Always reads row 6 whatever the unit type. iNum must be within 0..100.
+    ''' Always reads row 6 whatever the unit type. A number outside 0..100 gives the empty string.
     ''' </summary>
     Public Function getTypeAlarmDPSL(ByRef iTypeUnit As Short, ByRef sRev As String, ByRef iNum As Short) As String
         getTypeAlarmDPSL = ""
         If (iTypeUnit < 0) And (10 < iTypeUnit) Then Exit Function
 
-        If (iNum < 0) And (100 < iNum) Then Exit Function
+        If (iNum < 0) Or (100 < iNum) Then Exit Function
 
         ' make num
         getTypeAlarmDPSL = TypeAlarm(6, iNum)
@@ -141,14 +140,14 @@ Friend Class clsAlarmDef
 
     ''' <summary>
     ''' Uses the unit type as the row of TypeAlarmEco. Only row 0 is filled (numbers 0..15 and
-    ''' 19..22), so every other row or number gives the undefined text. Both indices must stay
-    ''' within 0..10 and 0..100.
+    ''' 19..22), so every other row or number gives the undefined text. A unit type outside 0..10 or
+    ''' a number outside 0..100 gives the empty string.
     ''' </summary>
     Public Function getTypeAlarmEco(ByRef iTypeUnit As Short, ByRef sRev As String, ByRef iNum As Short) As String
         getTypeAlarmEco = ""
-        If (iTypeUnit < 0) And (10 < iTypeUnit) Then Exit Function
+        If (iTypeUnit < 0) Or (10 < iTypeUnit) Then Exit Function
 
-        If (iNum < 0) And (100 < iNum) Then Exit Function
+        If (iNum < 0) Or (100 < iNum) Then Exit Function
 
         ' make num
         getTypeAlarmEco = TypeAlarmEco(iTypeUnit, iNum)
@@ -156,8 +155,8 @@ Friend Class clsAlarmDef
     End Function
 
     ''' <summary>
-    ''' Rows 9 and 0..8 are looked up with iNum as the column, which must be within 0..299. Rows
-    ''' 10..12 decode iNum as two bytes instead. That decoding is why those rows only need entries
+    ''' Rows 9 and 0..8 are looked up with iNum as the column; there a number outside 0..299 gives
+    ''' the empty string. Rows 10..12 decode iNum as two bytes instead. That decoding is why those rows only need entries
     ''' up to column 255.
     ''' </summary>
     Public Function getTypeAlarmAkz(ByRef iTypeUnit As Short, ByRef sRev As String, ByRef iNum As Short) As String
@@ -167,7 +166,7 @@ Friend Class clsAlarmDef
         getTypeAlarmAkz = ""
         If (iTypeUnit < 0) And (10 < iTypeUnit) Then Exit Function
 
-        If (iNum < 0) And (100 < iNum) Then Exit Function
+        If ((iTypeUnit < 10) Or (12 < iTypeUnit)) And ((iNum < 0) Or (TypeAlarmAkz.GetUpperBound(1) < iNum)) Then Exit Function
 
         ' make num
         Select Case iTypeUnit
@@ -211,14 +210,14 @@ Friend Class clsAlarmDef
     End Function
 
     ''' <summary>
-    ''' No byte split here, even for rows 10..12. The unit type must be within 0..12 and the number
-    ''' within 0..299.
+    ''' No byte split here, even for rows 10..12. A unit type outside 0..12 or a number outside
+    ''' 0..299 gives the empty string.
     ''' </summary>
     Public Function getTypeWarnAkz(ByRef iTypeUnit As Short, ByRef sRev As String, ByRef iNum As Short) As String
         getTypeWarnAkz = ""
-        If (iTypeUnit < 0) And (10 < iTypeUnit) Then Exit Function
+        If (iTypeUnit < 0) Or (TypeAlarmAkz.GetUpperBound(0) < iTypeUnit) Then Exit Function
 
-        If (iNum < 0) And (100 < iNum) Then Exit Function
+        If (iNum < 0) Or (TypeAlarmAkz.GetUpperBound(1) < iNum) Then Exit Function
 
         ' make num
         getTypeWarnAkz = TypeAlarmAkz(iTypeUnit, iNum)
