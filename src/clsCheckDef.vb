@@ -68,7 +68,7 @@ Public Class clsCheckDef
             sVlcAlarmMeaDefFile = Split(.ReadValue("system", "sVlcAlarmMeaDefFile"), "|")
 
             sTypeOptionTrouble = Split(.ReadValue("system", "sTypeOptionTrouble"), "|")
-            sVlcWarningDefFile = Split(.ReadValue("system", "sVlcAlarmDefFile"), "|")
+            sVlcWarningDefFile = Split(.ReadValue("system", "sVlcWarningDefFile"), "|")
         End With
 
 
@@ -88,7 +88,7 @@ Public Class clsCheckDef
                 If sFileName = vbNullString Then
                     CommonLib.MsgFatalError("Def file error." & vbCr & vbCr & sFileName)
                 Else
-                    ret = df.ReadFileSelItem(sFileName, sLabel, LABEL_PARA_NOTHING, iLevel)
+                    ret = df.ReadFileSelItem(sFileNameFull, sLabel, LABEL_PARA_NOTHING, iLevel)
                     Select Case ret
                         ' Only these two codes are fatal. Any other result that is not NO_ERR
                         ' passes without a message.

@@ -109,9 +109,11 @@ Public Class FrmMainTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub MissingDefinitionFileEndsTheStart()
-        Dim output As String = RunFatal("checkdef", "sTypeOptionTrouble=EY04|XX99")
+    <Theory>
+    <InlineData("sTypeOptionTrouble=EY04|XX99")>
+    <InlineData("sVlcWarningDefFile=SQ09|XX99")>
+    Public Sub MissingDefinitionFileEndsTheStart(typeList As String)
+        Dim output As String = RunFatal("checkdef", typeList)
         Assert.Contains("Def file error.", output)
         Assert.DoesNotContain("returned", output)
     End Sub
