@@ -47,10 +47,10 @@ Friend Class clsCommEco
     Dim bCmdMeaStop As Boolean 'True:計測中止コマンド発行,False:発行せず
     Dim bRcvStop As Boolean 'True:計測停止コマンド受信,False:停止コマンド発行せず
     ''' <summary>
-    ''' Four no-item flags shared by monitor slots 0-3 and measurement channels 0-3. setMoniData and
-    ''' setMeaData write the same entries, and an index above 3 throws.
+    ''' Four no-item flags for monitor slots 0-3, written by setMoniData. An index above 3 throws.
     ''' </summary>
     Dim bNoData(3) As Boolean 'True:データNone
+    Dim bNoMeaData(3) As Boolean 'True:計測データNone (setMeaData)
 	
     ''' <summary>
     ''' Loads the string table and sets the edge codes. giMeaChSel gets one entry per measurement
@@ -439,7 +439,7 @@ Friend Class clsCommEco
         ' The percentage becomes a point count rounded to Short: 400 points at 25 percent gives
         ' 100, sent in OR mode as "TS400100". The OR/AND value is appended as plain decimal text,
         ' so it must be one digit.
-        iPreTrigPerData = iMeaDataNum * iPreTrigPer / 100
+        iPreTrigPerData = CInt(iMeaDataNum) * iPreTrigPer / 100
         'スタティック&パワーオン計測Dynamic計測OR,AND (TRIGGER_OR_AND)
         sComPacket = "TS4" & iTrigOrAnd & VB6.Format(iPreTrigPerData, "0000")
         setMeaTrigPreTrig = CommHyb.CommRespPacket(sComPacket, sComResp)
@@ -456,13 +456,13 @@ Friend Class clsCommEco
         Dim sComPack As String
         Dim sComResp As String
 
-        ' Item 0 is handled as in setMoniData, on the same flag array. Channel n is sent as meter
+        ' Item 0 is handled as in setMoniData, on its own flag array. Channel n is sent as meter
         ' n + 4, so channel 1 gives "MO5".
         If iSelData = 0 Then '項目なし
-            bNoData(iDataNum) = True
+            bNoMeaData(iDataNum) = True
             iSelData = 1 '値を元に戻す
         Else
-            bNoData(iDataNum) = False
+            bNoMeaData(iDataNum) = False
         End If
         sComPacket = "MO" & VB6.Format(iDataNum + MEA_INDEX2COMM_SHIFT, "0") & VB6.Format(iSelData, "00") & VB6.Format(iScaleNo, "000")
         setMeaData = CommHyb.CommRespPacket(sComPacket, sComResp)
@@ -620,10 +620,10 @@ Friend Class clsCommEco
                 If iRcvSta = 0 Then
                     ' A new row starts when the channel counter is back at 0. Its time is row
                     ' times sampling time, so row 3 at 10 gives 30.
-                    glDataTime(iChNo, 0) = iChNo * iSamplingTime
+                    glDataTime(iChNo, 0) = CInt(iChNo) * iSamplingTime
                     iChNo = iChNo + 1
                 End If
-                If bNoData(iRcvSta) Then '選択項目なし
+                If bNoMeaData(iRcvSta) Then '選択項目なし
                     ' The row is the value position divided by four. In block 5 the second value
                     ' is position 11, which is row 2, channel 3.
                     glDataBuf(((iIndex * 2) + z) \ giMeaChEnbNum, iRcvSta) = 0 'データは0にする

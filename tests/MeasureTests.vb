@@ -24,7 +24,8 @@ Public Class MeasureTests
                                              Catch ex As Exception
                                                  StepError = ex
                                              End Try
-                                             m.cmdEnd.PerformClick()
+                                             ' End is disabled while a measurement runs, as a failed one can leave it
+                                             If m.cmdEnd.Enabled Then m.cmdEnd.PerformClick() Else m.Close()
                                          End Sub)
             Dim main As frmMain = FrmMainTests.StartMain()
             If trigger Then main.cmdMeaTrig.PerformClick() Else main.cmdMeaContinue.PerformClick()
@@ -274,6 +275,44 @@ Public Class MeasureTests
         ' 25 % of the capture lies before the rising crossing of 12 MPa
         Assert.True(data(63)(1) < 12.0 AndAlso data(64)(1) >= 12.0, data(63)(1) & " " & data(64)(1))
         Assert.Equal(640.0, data(64)(0))
+    End Sub
+
+    ''' <summary>
+    ''' An ECO unit captures 3200 values, 800 rows of four channels: the pre-trigger count and the
+    ''' rows' times go past the Short range (25 % of 3200, 799 rows of 50 ms).
+    ''' </summary>
+    <Fact>
+    Public Sub EcoTriggerCaptureCountsItsPreTriggerAndTimesPastTheShortRange()
+        UseProfile()
+        Dim dir As String = NewFolder()
+        Dim preTrigger As Boolean
+        RunMeasure("eco", True,
+            Sub(m As frmMeasure, unit As UnitLink)
+                Steps(Abort(m), WhenConnected(m, Sub()
+                                           m._optSaveFileType_1.Checked = True
+                                           m.txtSaveFolder.Text = dir
+                                           m.txtSaveFileName.Text = "eco"
+                                           m.txtSamplingTime.Text = "50"
+                                           m._cmbMeaData_0.SelectedIndex = 1
+                                           m._chkTrigEnb_0.Checked = True
+                                           m._cmbTrigEdgeType_0.SelectedIndex = 1
+                                           m._udcTrigLebel_0.Text = "12"
+                                           m.txtPreTrigPer.Text = "25"
+                                           m.cmdMeasureStart.PerformClick()
+                                       End Sub),
+                      AddressOf AcceptFileDialog,
+                      Function()
+                          If Not m.cmdMeasureStart.Enabled Then Return False
+                          preTrigger = unit.JournalLines().Any(Function(l) l.EndsWith("ECO/AKZ ""TS410800"""))
+                          Return True
+                      End Function,
+                      CommStopWhenIdle(m))
+                m.cmdCommStart.PerformClick()
+            End Sub)
+        Assert.True(preTrigger)
+        Dim data As Double()() = Rows(File.ReadAllLines(Path.Combine(dir, "eco.csv")), "Time[ms]", ","c)
+        Assert.Equal(800, data.Length)
+        Assert.Equal(39950.0, data(799)(0))
     End Sub
 
     <Fact>
