@@ -289,6 +289,7 @@ L2:
             ' buffer.
             If (k + 1) * PKT_TOTAL_BYTE <= miTempByteNum Then
                 jAddrSt = checkPacket(mbTempByte, jAddrSt)
+                If jAddrSt + PKT_TOTAL_BYTE > miTempByteNum Then jAddrSt = -1
             Else
                 jAddrSt = -1
             End If
@@ -408,6 +409,7 @@ L2:
                 ' The only exit is VlcSutSetInfo succeeding, which needs all addresses 0-97
                 ' received.
                 Do
+                    Call ApiDeclare.Sleep(100)
                     readBuf(tData)
                     If IsNothing(tData) = False Then
                         VlcSutData2Info(iNums, lValues, tData)
@@ -556,10 +558,10 @@ L2:
                 Dim iGasSensorFlag As Integer = 0
                 Dim i As Integer
 
-                ' Each readFirstFtype call purges and reads again, and And evaluates both sides,
-                ' so the two bounds may test different frames. 6-15 is AKZ_ALARM_MEA1 to
-                ' AKZ_ALARM_MEA10.
-                If 6 <= readFirstFtype() And readFirstFtype() <= 15 Then
+                ' readFirstFtype purges and reads again, so one fresh frame type is tested
+                ' against both bounds. 6-15 is AKZ_ALARM_MEA1 to AKZ_ALARM_MEA10.
+                Dim iFirstFtype As Integer = readFirstFtype()
+                If 6 <= iFirstFtype And iFirstFtype <= 15 Then
                     ' Same scan as for the alarm history, but word 5 sets the flag.
                     For i = 1 To (tData.GetUpperBound(0))
                         '----- Code 縺碁｡ｺ逡ｪ縺ｫ騾∽ｿ｡縺輔ｌ縺ｦ縺上ｋ縺薙→繧貞茜逕ｨ -----
@@ -597,6 +599,7 @@ L2:
                 VlcCommAryClr(iNums)
 
                 Do
+                    Call ApiDeclare.Sleep(100)
                     readBuf(tData)
                     If IsNothing(tData) = False Then
                         VlcSutData2Info(iNums, lValues, tData)
