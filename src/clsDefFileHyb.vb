@@ -285,13 +285,12 @@ err_ReadFileSelItem:
 
     Public Function SearchIndex(ByRef iNum As Short) As Short
         Dim i As Short
-        ' Every slot up to PARA_LIST_MAX is scanned, not only the first mnItem; the first match
-        ' wins, and a match at the last slot or no match gives -1.
-        For i = 0 To PARA_LIST_MAX
+        ' Only the first mnItem slots are scanned; the first match wins, and no match gives -1.
+        For i = 0 To mnItem - 1
             If iNum = ParaList(i).iNum Then Exit For
         Next i
         SearchIndex = i
-        If i >= PARA_LIST_MAX Then SearchIndex = -1
+        If i >= mnItem Then SearchIndex = -1
     End Function
 
     Public Function SetMinMax(ByRef iMin() As Short, ByRef iMax() As Short)
@@ -350,7 +349,7 @@ err_ReadFileSelItem:
         Dim i As Integer
 
         'change through the data
-        For i = iRow To mnItem
+        For i = iRow To Math.Min(mnItem, PARA_LIST_MAX - 1)
             With ParaList(i)
                 .sGrp = ParaList(i + 1).sGrp
                 .iNum = ParaList(i + 1).iNum
