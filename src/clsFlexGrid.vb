@@ -164,9 +164,9 @@ Friend Class clsFlexGrid
                     End If
                 Case 9
                     If msDelimiter = "," Then
-                        WriteLine(fno, fg(0, r).Value, fg(1, r).Value, fg(2, r).Value, fg(3, r).Value, fg(4, r).Value, fg(5, r).Value, fg(6, r).Value, fg(7, r).Value, fg(8, r).Value)
+                        WriteLine(fno, fg(0, r).Value, fg(1, r).Value, fg(2, r).Value, fg(3, r).Value, fg(4, r).Value, fg(5, r).Value, fg(6, r).Value, fg(7, r).Value, fg(8, r).Value, fg(9, r).Value)
                     Else
-                        PrintLine(fno, fg(0, r).Value & msDelimiter & fg(1, r).Value & msDelimiter & fg(2, r).Value & msDelimiter & fg(3, r).Value & msDelimiter & fg(4, r).Value & msDelimiter & fg(5, r).Value & msDelimiter & fg(6, r).Value & msDelimiter & fg(7, r).Value & msDelimiter & fg(8, r).Value)
+                        PrintLine(fno, fg(0, r).Value & msDelimiter & fg(1, r).Value & msDelimiter & fg(2, r).Value & msDelimiter & fg(3, r).Value & msDelimiter & fg(4, r).Value & msDelimiter & fg(5, r).Value & msDelimiter & fg(6, r).Value & msDelimiter & fg(7, r).Value & msDelimiter & fg(8, r).Value & msDelimiter & fg(9, r).Value)
                     End If
                 Case 12
                     If msDelimiter = "," Then
