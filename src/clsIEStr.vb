@@ -120,13 +120,13 @@ Public Class clsIEStr
         "IEtherStr(46)" & vbTab & "ファイル読込み" & vbCrLf & _
         "IEtherStr(46)_EN" & vbTab & "Read File" & vbCrLf & _
         "IEtherStr(47)" & vbTab & "テキスト ファイル (*.txt)|*.txt|すべてのファイル (*.*)|*.*" & vbCrLf & _
-        "IEtherStr(47)_EN" & vbTab & "Text file (*.txt)|*.txt|All files (*.*)|*. *" & vbCrLf & _
+        "IEtherStr(47)_EN" & vbTab & "Text file (*.txt)|*.txt|All files (*.*)|*.*" & vbCrLf & _
         "IEtherStr(48)" & vbTab & "書き込みモードでファイルをオープンできません。" & vbCrLf & _
         "IEtherStr(48)_EN" & vbTab & "The file can not be opened in the writing mode." & vbCrLf & _
         "IEtherStr(49)" & vbTab & "ファイルの書き込み中にエラーが発生しました。" & vbCrLf & _
         "IEtherStr(49)_EN" & vbTab & "The error occurred while writing the file." & vbCrLf & _
         "IEtherStr(50)" & vbTab & "テキスト ファイル (*.txt)|*.txt|すべてのファイル (*.*)|*.*" & vbCrLf & _
-        "IEtherStr(50)_EN" & vbTab & "Text file (*.txt)|*.txt|All files (*.*)|*. *" & vbCrLf & _
+        "IEtherStr(50)_EN" & vbTab & "Text file (*.txt)|*.txt|All files (*.*)|*.*" & vbCrLf & _
         "IEtherStr(51)" & vbTab & "データファイルのフォーマットが異常です。" & vbCrLf & _
         "IEtherStr(51)_EN" & vbTab & "The format of the data file is abnormal." & vbCrLf & _
         "IEtherStr(52)" & vbTab & "コントローラタイプが異なります。" & vbCrLf & _
@@ -232,11 +232,11 @@ Public Class clsIEStr
             ElseIf sAry.GetUpperBound(0) >= 1 Then
                 setLang(Lang.JP, sAry, icurLang)
                 miIndex(icurLang) += 1
-            Else
+            ElseIf sAry(0) <> "" Then
                 ' A line without a tab continues the text of the last entry read and is joined
                 ' with vbCrLf, so IEtherStr(24) becomes two lines. A continuation before any keyed
-                ' entry would index -1 and throw. The empty piece after the final vbCrLf also
-                ' lands here and adds a line break to the last entry.
+                ' entry would index -1 and throw. The empty piece after the final vbCrLf is
+                ' skipped.
                 msLang(icurLang, miIndex(icurLang) - 1).sStr += vbCrLf & sAry(0)
             End If
         Next
