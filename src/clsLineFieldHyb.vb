@@ -69,7 +69,7 @@ Friend Class clsLineFieldHyb
             ' Markers are searched over the whole line, so a marker inside quotes still starts the
             ' comment.
             ip = InStr(sStr, msCommentStr(i))
-            If ip > 0 And ip < iComPos Then
+            If ip > 0 And ip < iComPos And Len(msCommentStr(i)) > 0 Then
                 iComPos = ip
             End If
         Next
@@ -99,7 +99,7 @@ Friend Class clsLineFieldHyb
                 se = sq & vbTab & sq & vbCrLf & sq & vbLf
 
                 '囲い文字を探す．
-                Do Until InStr(se, Mid(sStr, ip, 2)) > 0
+                Do Until InStr(se, Mid(sStr, ip, 2)) > 0 OrElse (Mid(sStr, ip, 1) = sq AndAlso InStr(msSpaceChr, Mid(sStr, ip + 1, 1)) > 0)
                     If ip >= iComPos Then Exit Do
 
                     ip = ip + 1
