@@ -159,7 +159,6 @@ Friend Class clsMeaDataInfo
 
         'True Length : FileLen() - 1
         'UPGRADE_WARNING: Couldn't resolve default property of object FileLen(sFileName). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-        ReDim utf8Buf(FileLen(sFileName) - 1)
 
         Dim nfn As Integer
         nfn = FreeFile()
@@ -184,6 +183,7 @@ Friend Class clsMeaDataInfo
             Case Else
                 ChDir(My.Application.Info.DirectoryPath & "\Measure\English")
         End Select
+        ReDim utf8Buf(FileLen(sFileName) - 1)
         FileOpen(nfn, sFileName, OpenMode.Binary, OpenAccess.Read)
         FileGet(nfn, utf8Buf)
         FileClose(nfn)
