@@ -248,6 +248,7 @@ LABEL_RAISEERROR:
         Exit Function
 
 LABEL_RAISEERROR1:
+        FileClose(nFileNo)
         'UPGRADE_WARNING: Couldn't resolve default property of object ReadFile. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         ReadFile = 1
 
