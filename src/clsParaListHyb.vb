@@ -334,12 +334,12 @@ Friend Class clsParaListHyb
     Function GetMinMax(ByVal nIndex As Short, ByRef lMin As Integer, ByRef lMax As Integer) As Integer
         ' Returns the displayed, already-scaled limits, which are not divided back by dMulti.
         ' Empty cells give Integer.MinValue.
-        If mGrid(6, nIndex + 1).Value = "" Then
+        If CStr(mGrid(6, nIndex + 1).Value) = "" Then
             lMin = Integer.MinValue
         Else
             lMin = CInt(mGrid(6, nIndex + 1).Value)
         End If
-        If mGrid(7, nIndex + 1).Value = "" Then
+        If CStr(mGrid(7, nIndex + 1).Value) = "" Then
             lMax = Integer.MinValue
         Else
             lMax = CInt(mGrid(7, nIndex + 1).Value)
