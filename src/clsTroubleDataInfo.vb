@@ -126,7 +126,6 @@ Class clsTroubleDataInfo
         'Parainfo用のバッファ(不足分はReadFile内でREDimする)
         mnItem = 0
         'Get用配列
-        ReDim sData(FileLen(sFileName) - 1)
         'ファイルからデータを取得
         iLoop = FreeFile()
 
@@ -149,6 +148,7 @@ Class clsTroubleDataInfo
         End Select
 
         ' The ChDir above makes a relative sFileName resolve inside the language folder.
+        ReDim sData(FileLen(sFileName) - 1)
         FileOpen(iLoop, sFileName, OpenMode.Binary, OpenAccess.Read)
         FileGet(iLoop, sData)
         FileClose(iLoop)
