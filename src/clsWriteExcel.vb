@@ -96,7 +96,7 @@ Friend Class clsWriteExcel
         For c = 0 To TypeCol
             ' Columns whose first cell is an image are skipped, but c still advances. Their sheet
             ' column stays blank, and later columns keep their grid positions.
-            If TypeOf fg.Item(c, 0) Is DataGridViewImageCell Then Continue For
+            If TypeRow >= 0 AndAlso TypeOf fg.Item(c, 0) Is DataGridViewImageCell Then Continue For
 
             For r = 0 To TypeRow
                 ' Item takes (column, row), and grid row 0 lands on sCell itself. The Short
@@ -154,7 +154,6 @@ Friend Class clsWriteExcel
         Dim xlBorders, xlAxisTitle, xlTitle, xlPointsLabel As Object
         Dim sCellEnd As String
 
-        xlChart = CreateObject("Excel.Chart")
         xlChart = exl.ChartObjects().Add(10, 100, 600, 330)
         ' lRowWidth moves the column letter and lColWidth the row number, as getShiftCell defines.
         sCellEnd = getShiftCell(sCellStart, lRowWidth, lColWidth)

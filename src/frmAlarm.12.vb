@@ -306,8 +306,6 @@ ErrorHandler:
         Dim lGraphLineColor() As Integer
         Dim lGraphLineStyle() As Integer
 
-        graph = VB.CreateObject("Excel.Chart", "")
-
         'データシートのデータに基づきグラフを作成する。
         graph = cExl.writeGraph2(exl, "A13", lRows, lCols, sTimeLabel, "time[ms]")
 

@@ -306,9 +306,6 @@ L_FILE_WRITE_ERR:
         Dim lngColor() As Integer
         Dim idash() As Integer
 
-        '-Chart新規作成
-        gosChart = CreateObject("Excel.Chart")
-
         '-データ書き込みチャート作成
         gosChart = cExl.writeGraph2(exl, "A13", lRows, lCols, "", "time[ms]")
 

@@ -429,7 +429,6 @@ Namespace Microsoft.Office.Interop.Excel
 
     ''' <summary>A chart: its settings and source range. Style values left Nothing are Excel's
     ''' automatic choice and are written as "auto".</summary>
-    <ProgId("Excel.Chart")>
     Public Class Chart
         Private _source As Range
         Private _plotBy As XlRowCol = XlRowCol.xlColumns
