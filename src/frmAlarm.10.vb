@@ -8,6 +8,8 @@ Partial Friend Class frmAlarm
 
 #Region "フィールド"
 
+    Private mbVlcReadOk As Boolean
+
 #End Region
 
 #Region "測定日時データファイル出力ボタン処理"
@@ -57,6 +59,8 @@ Partial Friend Class frmAlarm
 
             '待機ダイアログ
             gWaitDlg.Initialize(frmAlarmStr(35), 100)
+
+            If mbVlcReadOk = False Then GoTo userCncl
         Else
             '待機ダイアログ
             gWaitDlg.Initialize(frmAlarmStr(35), 100)
@@ -290,6 +294,8 @@ userCncl:
         Dim iSendIDBuf(100) As Integer
 
 
+        mbVlcReadOk = False
+
         'ポートオープン
         If cVlc.OpenPort(gComPort) = False Then GoTo userCncl
 
@@ -369,6 +375,8 @@ userCncl:
         gsUnitInfo(0, 0) = "ROM:" & gsCrRomType & " REV:" & gsCrRevType & " SUM:" & gsCrRomSum
         gsUnitInfo(1, 0) = "PARA:" & gsCrUnitType
         gsUnitInfo(2, 0) = CStr(Today) & " " & CStr(TimeOfDay)
+
+        mbVlcReadOk = True
 
 userCncl:
         ''待機ダイアログ終了
@@ -522,6 +530,8 @@ userCncl:
 
             '待機ダイアログ
             gWaitDlg.Initialize(frmAlarmStr(35), 100)
+
+            If mbVlcReadOk = False Then GoTo userCncl
         Else
             '待機ダイアログ
             gWaitDlg.Initialize(frmAlarmStr(35), 100)

@@ -120,7 +120,7 @@ Public Class AlarmMeasureOilconTests
 
     ''' <summary>
     ''' Over VLC an oil-con unit is known by its alarm-measure frames (types 6-15), but the read takes
-    ''' only those of the SUT and ECO units: it says so and ends as read, with ten empty records.
+    ''' only those of the SUT and ECO units: it says so and ends the read without writing records.
     ''' </summary>
     <Fact>
     Public Sub AnOilconUnitOverVlcIsKnownByItsAlarmMeasureFramesButNotRead()
@@ -131,11 +131,10 @@ Public Class AlarmMeasureOilconTests
                                         ReadToCsv(f, "vlc-oilcon")
                                     End Sub, "chkVlcEnb=1")
         End Using
-        Assert.Equal(4, texts.Count)
+        Assert.Equal(3, texts.Count)
         Assert.All(texts.Take(2), Sub(t) Assert.StartsWith("Press the send button on the unit", t))
         Assert.Equal("This unit type is not supported.", texts(2))
-        Assert.StartsWith("Reading is complete (errors: 0).", texts(3))
-        Assert.Equal("0,0,0,0,0,0,0,0", Record("vlc-oilcon", 1).Last())
+        Assert.False(File.Exists(Path.Combine(Path.GetTempPath(), "vlc-oilcon1.csv")))
     End Sub
 
     ''' <summary>
