@@ -49,7 +49,7 @@ Partial Friend Class frmAlarm
 		strData(21) = CStr(CInt(lData(14) / 10))
 		strData(22) = VB6.Format(lData(17) / 10, "0.0")
 		strData(23) = CStr(lData(21) Mod 1000)
-		strData(24) = CStr(CInt(lData(21) / 1000))
+		strData(24) = CStr(lData(21) \ 1000)
 
 		strData(25) = VB6.Format(lData(22) / 10, "0.0")
 		strData(26) = VB6.Format(lData(23) / 10, "0.0")
@@ -60,10 +60,10 @@ Partial Friend Class frmAlarm
 		' than 0 or 1 leaves entries 28 to 31 Nothing.
 		Select Case GetEHUType()
 			Case 0
-				strData(28) = CStr(CInt((lData(25) And 65535) / 256))
+				strData(28) = CStr(CInt((lData(25) And 65535) \ 256))
 				strData(29) = CStr(CInt((lData(25) And 65535) Mod 256))
 
-				strData(30) = CStr(CInt((lData(26) And 65535) / 256))
+				strData(30) = CStr(CInt((lData(26) And 65535) \ 256))
 				strData(31) = CStr(CInt((lData(26) And 65535) Mod 256))
 			Case 1
 				strData(28) = CStr(lData(25))
@@ -305,7 +305,7 @@ Partial Friend Class frmAlarm
 		lData = lData And 65535
 		strTmp = Hex(lData)
 		strTmp = VB.Right(strTmp, iLen)
-		strTmp = CStr(CLng(strTmp) And 65535L)
+		strTmp = CStr(CLng("&H" & strTmp) And 65535L)
         
 		DecHexMinus2Plus = Val(strTmp)
         
