@@ -324,6 +324,7 @@ Partial Friend Class frmAlarm
 
         ' The form stays disabled until the export finishes and is re-enabled at the end.
         Me.Enabled = False
+        Try
         '// Create excel sheet ///
         gExl = ExcelSheetCreate()
 
@@ -373,7 +374,9 @@ Partial Friend Class frmAlarm
 
         cExl.EndApp()
 
+        Finally
         gWaitDlg.CloseEx()
         Me.Enabled = True
+        End Try
     End Sub
 End Class

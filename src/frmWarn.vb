@@ -424,6 +424,7 @@ Friend Class frmWarn
         Dim wb As Excel.Workbook
         ' Keeps the form from taking clicks while Excel is being written.
         Me.Enabled = False
+        Try
 
         wb = cExl.CreateBook2
 
@@ -454,9 +455,11 @@ Friend Class frmWarn
         cExl.VisibleEnb()
         cExl.EndApp()
 
+        Finally
         gWaitDlg.CloseEx()
 
         Me.Enabled = True
+        End Try
     End Sub
     Private Function ExcelSheetCreate() As Excel.Worksheet
         Return cExl.CreateSheet(EXCEL_SHEET_ALARM)
