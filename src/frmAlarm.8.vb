@@ -171,6 +171,7 @@ ErrSection:
 			' character takes two bytes in the file.
 			binData = System.Text.Encoding.Unicode.GetBytes(sWriteStrs)
 			iFile = FreeFile()
+			System.IO.File.Delete(sFile)
 			FileOpen(iFile, sFile, OpenMode.Binary)
 			FilePut(iFile, binData)
 			FileClose(iFile)

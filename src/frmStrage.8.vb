@@ -246,6 +246,7 @@ Partial Class frmStrage
             ' PrintLine, which adds a final line break.
             If ptCsv.sFileExt = FILE_EXTENDED Then
 
+                System.IO.File.Delete(strFileName)
                 FileOpen(iFileNum, strFileName, OpenMode.Binary)
                 FilePut(iFileNum, salmon, -1)
                 FileClose(iFileNum)

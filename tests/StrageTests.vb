@@ -141,7 +141,8 @@ Public Class StrageTests
     Public Sub LoggingDrawsTheValuesAndWritesBothFilesAfterAskingToOverwrite()
         UseProfile()
         Dim dir As String = NewFolder()
-        File.WriteAllText(Path.Combine(dir, "run001.bin"), "old")
+        ' an older log, longer than the new one, which replaces it whole
+        File.WriteAllText(Path.Combine(dir, "run001.bin"), New String("o"c, 100000))
         Using unit As New UnitLink("start", "--family akz"), closer As New DialogCloser(answers:={DialogResult.No, DialogResult.Yes})
             Dim count As Integer, drawn As Integer
             RunStrage(Connect().Concat({
