@@ -357,8 +357,11 @@ L1:
                                 sum = 0
                                 len2 = Len(retPacket)
                                 ' The last two payload characters are the checksum and are left
-                                ' out of the sum. A payload shorter than two characters makes Mid
-                                ' raise an exception.
+                                ' out of the sum. A payload shorter than two characters is
+                                ' reported as SUMERR.
+                                If len2 < 2 Then
+                                    Return comResult.SUMERR
+                                End If
                                 For j = 1 To len2 - 2   '余分にエンコードした文字を除いて計算
                                     Dim tt As Integer = (Asc(Mid$(retPacket, j, 1)))
                                     ' A "?" anywhere in the payload accepts the frame as rcvack
