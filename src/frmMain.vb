@@ -663,6 +663,8 @@ Friend Class frmMain
                 formLimit(rc)
                 ' RECT を構造体に書き込む。
                 Marshal.StructureToPtr(rc, m.LParam, False)
+                MyBase.WndProc(m)
+                m.Result = New IntPtr(1)
 
             Case WM_DISPLAYCHANGE
 
@@ -674,6 +676,7 @@ Friend Class frmMain
                 If System.Windows.Forms.SystemInformation.WorkingArea.Height < Me.Height Then
                     Me.Height = System.Windows.Forms.SystemInformation.WorkingArea.Height
                 End If
+                MyBase.WndProc(m)
             Case Else
 
                 MyBase.WndProc(m)
