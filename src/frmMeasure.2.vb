@@ -415,10 +415,12 @@ L_FILE_WRITE_ERR:
                 Else
                     FileOpen(iFileNum, msCsvFilePath, OpenMode.Append)
                 End If
+                oFile = iFileNum
                 'タイトル出力
                 PrintLine(iFileNum, "TIME" & msDelimiter & cmbMeaData(0).Text & msDelimiter & cmbMeaData(1).Text & msDelimiter & cmbMeaData(2).Text & msDelimiter & cmbMeaData(3).Text & msDelimiter & "HYBRID-WIN:" & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build)
             Else
                 FileOpen(iFileNum, msCsvFilePath, OpenMode.Append)
+                oFile = iFileNum
             End If
             'データ書き込み
             dAryDisp = cnvAryData2Disp(lDataBuf)
