@@ -171,7 +171,7 @@ Partial Friend Class frmMeasure
             Case 7
                 Dim lData As Double
                 lData = dData * 16
-                cnvValue2Data = cnvCurrent2Data(dData)
+                cnvValue2Data = cnvCurrent2Data(lData)
             Case 2
                 iPumpCapa = giPumpCapaH
                 If lPumpLPres = 1 Then iPumpCapa = giPumpCapaL
