@@ -219,8 +219,8 @@ Partial Public Class frmPara
                     '         　データのカテゴリは変わっていないため、パラメータ登録時にトリガ1、2の名称を
                     '          　変更しても2TRG-L2、2TRG-L3は文字列置き換えしない。
                     nSubIndex = df.SearchIndex(CommonLib.tApp.L_TI)
-                    ' Index 0 is skipped here as well as -1.
-                    If nSubIndex > 0 Then
+                    ' Only -1 means the item is missing.
+                    If nSubIndex <> -1 Then
                         ' GetItem overwrites iNum, the range, multiplier, kind and unit, so the
                         ' SetItem for nIndex below writes the L_TI item's values under the new
                         ' name.
