@@ -242,11 +242,13 @@ L0:
                 DataValue = piddata
                 comResult2 = CommGetInvCtrlVariable2(DataType, DataIndex, DataValue)
                 piddata = DataValue
-                If comResult2 <> frmCommu.comResult.rcvack Then GoTo L0
-                ' Floating-point division by &H10000 keeps the upper 16 bits; for example
-                ' &H00050000 gives 5. Assigning to Long rounds to the nearest value, so a lower
-                ' half of &H8000 or more can change the result.
-                piddata = piddata / &H10000
+                If comResult2 <> frmCommu.comResult.rcvack Then
+                    frmCommu.comClose()
+                    GoTo L0
+                End If
+                ' Integer division by &H10000 keeps the upper 16 bits; for example
+                ' &H00050000 gives 5.
+                piddata = piddata \ &H10000
 
 
                 msAmpId = convAmpid2AmpName(CInt(piddata)) 'eeppromから読み込んだID番号からampidを表すchar値を作る】
@@ -417,6 +419,7 @@ L0:
                 Call MsgWarning(frmParaStr(8))
                 Exit Sub
             End If
+            On Error GoTo L1
 
             '/*ファイルに記載されている情報のACコマンドを取得する*/
             If gbOffLine = False Then
@@ -891,12 +894,12 @@ L0:
             If frmSMD.Visible = True Then
                 Dim smd As Object = 0
                 If frmSMD.Visible = True Then smd = 1
-                PrintLine(nFileNumB, INFO_MODEL & txtModel.Text.Replace("\r\n", ""))
-                PrintLine(nFileNumB, INFO_MODIFIER & txtModifier.Text.Replace("\r\n", ""))
-                PrintLine(nFileNumB, INFO_ORDER_NUMBER & txtOrder.Text.Replace("\r\n", ""))
-                PrintLine(nFileNumB, INFO_MODIFIER_DATE & txtModifierDate.Text.Replace("\r\n", ""))
-                PrintLine(nFileNumB, INFO_PUMP_L & txtPumpCapaL.Text.Replace("\r\n", "") & "[cc/rev]")
-                PrintLine(nFileNumB, INFO_PUMP_H & txtPumpCapaH.Text.Replace("\r\n", "") & "[cc/rev]")
+                PrintLine(nFileNumB, INFO_MODEL & txtModel.Text.Replace(vbCrLf, ""))
+                PrintLine(nFileNumB, INFO_MODIFIER & txtModifier.Text.Replace(vbCrLf, ""))
+                PrintLine(nFileNumB, INFO_ORDER_NUMBER & txtOrder.Text.Replace(vbCrLf, ""))
+                PrintLine(nFileNumB, INFO_MODIFIER_DATE & txtModifierDate.Text.Replace(vbCrLf, ""))
+                PrintLine(nFileNumB, INFO_PUMP_L & txtPumpCapaL.Text.Replace(vbCrLf, "") & "[cc/rev]")
+                PrintLine(nFileNumB, INFO_PUMP_H & txtPumpCapaH.Text.Replace(vbCrLf, "") & "[cc/rev]")
             End If
 
             cFg.WriteParaFlexGrid2Csv(nFileNumB, grdParaData)
