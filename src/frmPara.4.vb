@@ -266,6 +266,10 @@ Exit_Here:
 
 Err_Lbl:
         gWaitDlg.CloseEx()
+        If bData Then
+            bData = False
+            CommSetSpeMode(bData)
+        End If
         frmCommu.comClose()
         reDrawWithReSize()
         grdParaData.Visible = True
@@ -451,6 +455,7 @@ Err_Lbl:
                     pl.delRow(iLoop + 2)
                     df.delItem(iLoop)
                     iLoopTo = iLoopTo - 1
+                    iLoop = iLoop - 1
                 End If
             Else
                 pl.SetItemExceptMinMax(iLoop, sNumX, iFaddrX, sParaIDX, dDefaultX1, sCommentX)
@@ -559,6 +564,7 @@ Err_Lbl:
             If SelectDefFile(sInfo(0), sInfo(1), glUnitID) = False Then
                 sMsg = MakeStr(frmParaStr(60), "Type:" & sInfo(0) & "-" & sInfo(1), "0")
                 MsgInfomation(sMsg)
+                ReadDataFile = 1
                 Exit Function
             End If
             df.SetMinMax(iMin, iMax)

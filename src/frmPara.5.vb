@@ -402,8 +402,10 @@ L_EXIT:
         frmCommu.comClose()
         Exit Function
 
-' Falls through into L_CLOSE, so the display, wait dialog and port are always restored.
+' Switches special mode off again, then falls through into L_CLOSE, so the display, wait
+' dialog and port are always restored.
 ERROR_EXIT:
+        CommSetSpeMode(False)
         'パラメータのダウンロードに失敗しました。
         MsgWarning(frmParaStr(66))
 L_CLOSE:
