@@ -1708,7 +1708,7 @@ Err_Write:
 
         If dlgOpenFileSave.FileName <> "" Then
             'デフォルトパス注意
-            SaveDataFile(dlgOpenFileSave.FileName)
+            If SaveDataFile(dlgOpenFileSave.FileName) <> 0 Then Exit Sub
             Me.Activate()
             'e-CON制御ファイルセーブファイル名
             msSaveFile = dlgOpenFileSave.FileName
@@ -1820,6 +1820,7 @@ Err_File:
         'ファイルオープンエラー
         gWaitDlg.CloseEx()
         Call CommonLib.MsgWarning(IEtherStr(48))
+        SaveDataFile = -1
         Exit Function
 ' A failed address conversion closes the file, which keeps the lines written so far.
 Err_Set:
@@ -1827,6 +1828,7 @@ Err_Set:
         gWaitDlg.CloseEx()
         Call CommonLib.MsgWarning(IEtherStr(49))
         FileClose(sNo)
+        SaveDataFile = -1
         Exit Function
 
     End Function

@@ -96,6 +96,9 @@ Partial Public Class frmPara
                         setAkzSeries(sRcvBuf, gsCrRomType, gsCrRevType)
                         Exit Do
                     End If
+                    '打ち切りチェック
+                    If gWaitDlg.miState Then GoTo L_EXIT
+                    System.Windows.Forms.Application.DoEvents()
                 Loop
             Case &H35 'EX02ねじ
                 While cVlc.readProduct(iLoop) = False
@@ -134,11 +137,11 @@ Partial Public Class frmPara
                 n = 240
         End Select
 
-        ' ReDim discards the values from the product read. Slots 0 to n-1 are reset to -1 so they
+        ' ReDim discards the values from the product read. Slots 0 to n are reset to -1 so they
         ' count as not yet received.
         ReDim iGrpNum(n)
         ReDim lBeforeValues(n)
-        For iCmpIdx = 0 To n - 1
+        For iCmpIdx = 0 To n
             iGrpNum(iCmpIdx) = -1
         Next
 
@@ -318,10 +321,10 @@ L_EXIT:
                     End If
                 End If
 
+                commResult = frmCommu.comResult.rcvack
                 If ParaFlow(iSetId) Then
                     lPmcValue = ParaCnvLmin2RpmPara(j * dMulti, iSetId, iCmpNo)
-                    ' When the converted value is 0 nothing is sent, and commResult keeps the
-                    ' result of the previous item.
+                    ' When the converted value is 0 nothing is sent, and commResult stays ACK.
                     If lPmcValue <> 0 Then
                         commResult = CommSetParaData(iCmpNo, lPmcValue)      'パラメータを送信
                     End If
@@ -330,7 +333,7 @@ L_EXIT:
                     j = j + 500
                     commResult = CommSetParaData(iCmpNo, j)      'パラメータを送信
                 Else
-                    ' Nothing is sent for B_CN, and commResult keeps the previous item's result.
+                    ' Nothing is sent for B_CN, and commResult stays ACK.
                     If sLabel(iCmpNo) = "B_CN" Then
                         ' リレー先のグループは抜かせる
                     Else
@@ -459,10 +462,11 @@ L_CLOSE:
 
             Me.Enabled = False   'ウィンドウのDisable
 
-            SaveDataFile(dlgOpenFileSave.FileName)
+            iPos = SaveDataFile(dlgOpenFileSave.FileName)
 
             Me.Enabled = True   'ウィンドウのEnable化
             Call Me.Activate()
+            If iPos <> 0 Then Exit Sub
             ' Folder and file are remembered separately so the next dialog opens at the same
             ' place.
             iPos = InStrRev(dlgOpenFileSave.FileName, "\")
@@ -590,6 +594,7 @@ NON_FILE_NAME:
 ERROR_IN_PROCESS:
         gWaitDlg.CloseEx()
         MsgWarning(frmParaStr(18))
+        SaveDataFile = -1
         Exit Function
 
 ERROR_IN_PRINTLINE:
@@ -597,6 +602,7 @@ ERROR_IN_PRINTLINE:
         'ファイルへの書き込みに失敗しました
         MsgWarning(frmParaStr(19))
         FileClose(iFH)
+        SaveDataFile = -1
         Exit Function
     End Function
 
@@ -719,7 +725,7 @@ ERROR_IN_PRINTLINE:
         ' True only when an entry was found and the unit is not one Judge3AxisSpeedCtrl picks out.
         SelectDefFile = False
         If iContIndex >= 0 Then
-            If Judge3AxisSpeedCtrl(sRomType, lUnitID) = False Then
+            If Judge3AxisSpeedCtrl(sCrRomType, lUnitID) = False Then
                 SelectDefFile = True
             End If
             ' Setting SelectedIndex to its current value raises no change event, so the handler is
