@@ -295,9 +295,9 @@ Public Class frmSpline
         If rc <> frmCommu.comResult.rcvack Then
             GoTo errOut
         End If
-        ' The amp id sits in the upper 16 bits. "/" yields a Double that is rounded, not
-        ' truncated, when stored back into the Long: &H00030000 gives 3, but &H00038001 gives 4.
-        lResult = lResult / 65536
+        ' The amp id sits in the upper 16 bits. "\" truncates, so &H00030000 and &H00038001
+        ' both give 3.
+        lResult = lResult \ 65536
         Dim sAmpName As String = convAmpid2AmpName(CInt(lResult))
         Dim sNotEligibleVer As String = "RN3"
         Dim sMsgStr As String
@@ -344,7 +344,7 @@ Public Class frmSpline
         '計測ステータスチェック
 
         Dim waitDlgFirstFlg = False
-        Dim iPer = False
+        Dim iPer As Integer = 0
         gWaitDlg.Initialize(frmSplineStr(22), 10)
         gWaitDlg.cmdCancelVisible(False)
 
@@ -356,6 +356,7 @@ Public Class frmSpline
 
             rc = frmCommu.SendCommand("ST02000000000000", frmCommu.comRcvType.ACKwithpacket, sRcvData, -1)
             If rc <> frmCommu.comResult.rcvack Then
+                frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sDelvnc, -1)
                 GoTo errOut
             End If
 
@@ -365,6 +366,7 @@ Public Class frmSpline
                 Case "FFFF"
                     MsgInfomation(frmSplineStr(8))
                     lblState.Text = frmSplineStr(15)
+                    frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sDelvnc, -1)
                     GoTo errOut
                 ' Progress advances only when a "0005" reply follows a reply with another code,
                 ' and it stays at most 9 until the results are read. The bar is redrawn only on
@@ -400,7 +402,7 @@ Public Class frmSpline
             mMeaData(cnt).Vphase = Int32.Parse(Mid(sRcvData, 17, 4), NumberStyles.HexNumber) / 10
         Next
 
-        ' WG0500000 is sent again only on this path; errOut closes the port without sending it.
+        ' WG0500000 is sent again here and when the status poll fails; errOut itself closes the port without sending it.
         rc = frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sDelvnc, -1)
         If rc <> frmCommu.comResult.rcvack Then
             GoTo errOut
