@@ -38,6 +38,7 @@ Partial Friend Class frmStrage
             Next
         Else
             If tCursor(iNum).bVisible = True Then
+                tpCursor(iNum).bVisible = False
                 PicInfoClr()
                 If tpCursor(iNum).iPos = picGraph_ctrl.ClientRectangle.Width Then
                     tpCursor(iNum).iPos = picGraph_ctrl.ClientRectangle.Width - 1
@@ -80,6 +81,7 @@ Partial Friend Class frmStrage
 
             Call Me.picGraph_DrawLine(pinColor, lRedrawScaleLeft, lY1, lRedrawScaleRight, lY1)
         Next
+        pinColor.Dispose()
 
 
     End Sub
@@ -265,7 +267,7 @@ Partial Friend Class frmStrage
                 Case &H25, &H27
                     If .bXAxis = True Then
                         iDir = .iPos + 1
-                        If KeyCode = PICSCALE_Y_WIDTH Then iDir = .iPos - 1
+                        If KeyCode = &H25 Then iDir = .iPos - 1
                         ' A scroll bar can only reach Maximum - LargeChange + 1, so the limit is
                         ' that value plus the 1000-point view; Maximum 5000 and LargeChange 100
                         ' give 5901.
