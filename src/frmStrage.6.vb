@@ -414,7 +414,7 @@ Fin_Change:
             .ShowReadOnly = False
 
             .Filter = "CSV File (*.CSV)|*.CSV"
-            .ShowDialog()
+            If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then GoTo Fin_Loop
 
         End With
 
