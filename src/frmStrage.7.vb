@@ -477,8 +477,8 @@ err:
     Private Sub setDispData()
         Dim ch As Short
         Dim flx As System.Windows.Forms.DataGridView
-        For ch = 1 To 19
-            ' Loop value ch maps to tMea(0).ch(ch - 1), so channels 0 to 18 are set here.
+        For ch = 1 To 20
+            ' Loop value ch maps to tMea(0).ch(ch - 1), so channels 0 to 19 are set here.
             With tMea(0).ch(ch - 1)
                 flx = num2Flex(.iFlex)
                 .bDisp = False
@@ -592,8 +592,10 @@ err:
             PrintLine(iFile, str(i))
         Next
         FileClose(iFile)
+        Exit Function
 
 ErrReadFromPreference:
+        FileClose(iFile)
     End Function
     Private Function loadSettingFromFile(ByRef fname As String)
         Dim str As String
