@@ -66,9 +66,23 @@ Friend Class frmWaiting
 
     End Sub
 
+    Private Sub frmWaiting_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+
+        ' The form has no close box; a close by the user (Alt+F4) acts like the cancel button and
+        ' keeps the form, which is shown again for the next wait.
+        If eventArgs.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
+            eventArgs.Cancel = True
+            If miState = 0 Then
+                miState = 1
+                Call MsgWarning(frmWaitingStr(1))
+            End If
+        End If
+
+    End Sub
+
     ''' <summary>
-    ''' Closing by the user ends here, but CloseEx only hides the form, so this handler does not run
-    ''' on that path and miState stays 2.
+    ''' A close by the user is turned into a cancel in FormClosing, and CloseEx only hides the form
+    ''' (miState stays 2), so this handler runs only when the program itself closes the form.
     ''' </summary>
     Private Sub frmWaiting_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
