@@ -400,7 +400,8 @@ Public Class StrageTests
                     Return True
                 End Function}).Concat(Leave()).ToArray())
             Assert.Equal("2 True", seen(0))
-            Assert.InRange(CSng(seen(1)), 5.0!, 15.0!)
+            ' a row of the view spans about 0.1 on this scale, so the line at 15.0 can read 15.1
+            Assert.InRange(CSng(seen(1)), 4.9!, 15.1!)
         End Using
     End Sub
 
