@@ -56,8 +56,8 @@ Partial Friend Class frmAlarm
         ' Only the low 16 bits are used, scaled by 100.
         sMeaSetting(3, 0) = frmAlarmStr(20) + ": " + CStr((iFlashBuf(1004, 0) And &HFFFF&) * 100)
         Dim iTime As Integer
-        iTime = iFlashBuf(1005, 0) And &HFFFF&      '5ms
-        iTime = iTime * 5                           '[ms]
+        iTime = iFlashBuf(1005, 0) And &HFFFF&      '5s
+        iTime = iTime * 5                           '[s]
         sMeaSetting(4, 0) = frmAlarmStr(21) + ": " + CStr(iTime \ 3600) + "h" + VB6.Format((iTime Mod 3600) \ 60, "00") + "m" + VB6.Format(iTime Mod 60, "00") + "s"
 
         Select Case VB.Left(gsCrRomType, 4)
