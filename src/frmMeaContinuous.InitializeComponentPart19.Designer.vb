@@ -426,7 +426,7 @@ Partial Class frmMeaContinuous
         Me.Label24.Location = New System.Drawing.Point(215, 86)
         Me.Label24.Name = "Label24"
         Me.Label24.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label24.Size = New System.Drawing.Size(50, SCALE_V_NUM)
+        Me.Label24.Size = New System.Drawing.Size(50, 16)
         Me.Label24.TabIndex = 1039
         Me.Label24.Text = "min-1"
         Me.Label24.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -438,7 +438,7 @@ Partial Class frmMeaContinuous
         Me.Label23.Location = New System.Drawing.Point(215, 111)
         Me.Label23.Name = "Label23"
         Me.Label23.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label23.Size = New System.Drawing.Size(50, SCALE_V_NUM)
+        Me.Label23.Size = New System.Drawing.Size(50, 16)
         Me.Label23.TabIndex = 1038
         Me.Label23.Text = "L/min"
         Me.Label23.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -450,7 +450,7 @@ Partial Class frmMeaContinuous
         Me.Label20.Location = New System.Drawing.Point(215, 133)
         Me.Label20.Name = "Label20"
         Me.Label20.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label20.Size = New System.Drawing.Size(37, SCALE_V_NUM)
+        Me.Label20.Size = New System.Drawing.Size(37, 16)
         Me.Label20.TabIndex = 1037
         Me.Label20.Text = "MPa"
         Me.Label20.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -462,7 +462,7 @@ Partial Class frmMeaContinuous
         Me.Label13.Location = New System.Drawing.Point(215, 155)
         Me.Label13.Name = "Label13"
         Me.Label13.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label13.Size = New System.Drawing.Size(57, SCALE_V_NUM)
+        Me.Label13.Size = New System.Drawing.Size(57, 16)
         Me.Label13.TabIndex = 1036
         Me.Label13.Text = "cc/rev"
         Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -474,7 +474,7 @@ Partial Class frmMeaContinuous
         Me.Label12.Location = New System.Drawing.Point(216, 177)
         Me.Label12.Name = "Label12"
         Me.Label12.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label12.Size = New System.Drawing.Size(32, SCALE_V_NUM)
+        Me.Label12.Size = New System.Drawing.Size(32, 16)
         Me.Label12.TabIndex = 1035
         Me.Label12.Text = "h.m"
         Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -506,7 +506,7 @@ Partial Class frmMeaContinuous
         Me.Label11.Location = New System.Drawing.Point(40, 177)
         Me.Label11.Name = "Label11"
         Me.Label11.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label11.Size = New System.Drawing.Size(75, SCALE_V_NUM)
+        Me.Label11.Size = New System.Drawing.Size(75, 16)
         Me.Label11.TabIndex = 1032
         Me.Label11.Text = "Total Time"
         Me.Label6.AutoSize = True
@@ -517,7 +517,7 @@ Partial Class frmMeaContinuous
         Me.Label6.Location = New System.Drawing.Point(40, 155)
         Me.Label6.Name = "Label6"
         Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label6.Size = New System.Drawing.Size(42, SCALE_V_NUM)
+        Me.Label6.Size = New System.Drawing.Size(42, 16)
         Me.Label6.TabIndex = 1031
         Me.Label6.Text = "Pump"
         Me.lblAvePress.AutoSize = True
@@ -528,7 +528,7 @@ Partial Class frmMeaContinuous
         Me.lblAvePress.Location = New System.Drawing.Point(40, 133)
         Me.lblAvePress.Name = "lblAvePress"
         Me.lblAvePress.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblAvePress.Size = New System.Drawing.Size(64, SCALE_V_NUM)
+        Me.lblAvePress.Size = New System.Drawing.Size(64, 16)
         Me.lblAvePress.TabIndex = 1029
         Me.lblAvePress.Text = "Pressure"
         Me.lblAvePressData.BackColor = System.Drawing.SystemColors.Control
@@ -549,7 +549,7 @@ Partial Class frmMeaContinuous
         Me.lblAveFlow.Location = New System.Drawing.Point(40, 111)
         Me.lblAveFlow.Name = "lblAveFlow"
         Me.lblAveFlow.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblAveFlow.Size = New System.Drawing.Size(36, SCALE_V_NUM)
+        Me.lblAveFlow.Size = New System.Drawing.Size(36, 16)
         Me.lblAveFlow.TabIndex = 1027
         Me.lblAveFlow.Text = "Flow"
         Me.lblAveFlowData.BackColor = System.Drawing.SystemColors.Control

@@ -957,7 +957,7 @@ Partial Friend Class frmMeaContinuous
         Me.SSTab4.Controls.Add(Me._SSTab4_TabPage7)
         Me.SSTab4.Controls.Add(Me._SSTab4_TabPage6)
         Me.SSTab4.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 8.0!)
-        Me.SSTab4.ItemSize = New System.Drawing.Size(42, SCALE_V_NUM)
+        Me.SSTab4.ItemSize = New System.Drawing.Size(42, 16)
         Me.SSTab4.Location = New System.Drawing.Point(0, 0)
         Me.SSTab4.Multiline = True
         Me.SSTab4.Name = "SSTab4"

@@ -251,7 +251,7 @@ Partial Class frmMeaContinuous
         Me.Frame4.Controls.Add(Me.txtAlarm)
         Me.Frame4.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.Frame4.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Frame4.Location = New System.Drawing.Point(16, SCALE_V_NUM)
+        Me.Frame4.Location = New System.Drawing.Point(16, 16)
         Me.Frame4.Name = "Frame4"
         Me.Frame4.Padding = New System.Windows.Forms.Padding(0)
         Me.Frame4.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -299,13 +299,13 @@ Partial Class frmMeaContinuous
         Me.chkTrig2.AutoSize = True
         Me.chkTrig2.Location = New System.Drawing.Point(78, 63)
         Me.chkTrig2.Name = "chkTrig2"
-        Me.chkTrig2.Size = New System.Drawing.Size(SCALE_V_NUM, 14)
+        Me.chkTrig2.Size = New System.Drawing.Size(16, 14)
         Me.chkTrig2.TabIndex = 1346
         Me.chkTrig2.UseVisualStyleBackColor = True
         Me.chkTrig1.AutoSize = True
         Me.chkTrig1.Location = New System.Drawing.Point(78, 33)
         Me.chkTrig1.Name = "chkTrig1"
-        Me.chkTrig1.Size = New System.Drawing.Size(SCALE_V_NUM, 14)
+        Me.chkTrig1.Size = New System.Drawing.Size(16, 14)
         Me.chkTrig1.TabIndex = 1345
         Me.chkTrig1.UseVisualStyleBackColor = True
         Me.Label29.AutoSize = True
@@ -316,7 +316,7 @@ Partial Class frmMeaContinuous
         Me.Label29.Location = New System.Drawing.Point(217, 148)
         Me.Label29.Name = "Label29"
         Me.Label29.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label29.Size = New System.Drawing.Size(41, SCALE_V_NUM)
+        Me.Label29.Size = New System.Drawing.Size(41, 16)
         Me.Label29.TabIndex = 1344
         Me.Label29.Text = "msec"
         Me.Label28.AutoSize = True
@@ -327,7 +327,7 @@ Partial Class frmMeaContinuous
         Me.Label28.Location = New System.Drawing.Point(217, 183)
         Me.Label28.Name = "Label28"
         Me.Label28.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label28.Size = New System.Drawing.Size(41, SCALE_V_NUM)
+        Me.Label28.Size = New System.Drawing.Size(41, 16)
         Me.Label28.TabIndex = 1343
         Me.Label28.Text = "msec"
         Me.lblMaxTime.Anchor = System.Windows.Forms.AnchorStyles.Right
@@ -350,7 +350,7 @@ Partial Class frmMeaContinuous
         Me.Label27.Location = New System.Drawing.Point(70, 148)
         Me.Label27.Name = "Label27"
         Me.Label27.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label27.Size = New System.Drawing.Size(68, SCALE_V_NUM)
+        Me.Label27.Size = New System.Drawing.Size(68, 16)
         Me.Label27.TabIndex = 1341
         Me.Label27.Text = "Max Time"
         Me.Frame3.BackColor = System.Drawing.SystemColors.Control
@@ -382,7 +382,7 @@ Partial Class frmMeaContinuous
         Me._optTrigType_0.Checked = True
         Me._optTrigType_0.Cursor = System.Windows.Forms.Cursors.Default
         Me._optTrigType_0.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._optTrigType_0.Location = New System.Drawing.Point(SCALE_V_NUM, 21)
+        Me._optTrigType_0.Location = New System.Drawing.Point(16, 21)
         Me._optTrigType_0.Name = "_optTrigType_0"
         Me._optTrigType_0.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._optTrigType_0.Size = New System.Drawing.Size(39, 16)
@@ -457,7 +457,7 @@ Partial Class frmMeaContinuous
         Me.Label9.Location = New System.Drawing.Point(40, 179)
         Me.Label9.Name = "Label9"
         Me.Label9.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label9.Size = New System.Drawing.Size(98, SCALE_V_NUM)
+        Me.Label9.Size = New System.Drawing.Size(98, 16)
         Me.Label9.TabIndex = 1323
         Me.Label9.Text = "Sampling Time"
         Me.cmdMeasure.BackColor = System.Drawing.SystemColors.Control

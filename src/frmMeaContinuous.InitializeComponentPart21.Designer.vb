@@ -250,7 +250,7 @@ Partial Class frmMeaContinuous
 		Me.Label44.Name = "Label44"
 		Me.Label44.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label44.Size = New System.Drawing.Size(17, 9)
-		Me.Label44.TabIndex = CHART_X_EMPTY_BUNBO
+		Me.Label44.TabIndex = 100
 		Me.Label44.Text = "0%"
 		Me.Label44.TextAlign = System.Drawing.ContentAlignment.TopCenter
 		Me.lblTCount.BackColor = System.Drawing.SystemColors.Control
@@ -626,7 +626,7 @@ Partial Class frmMeaContinuous
 		Me.lblPswl.Cursor = System.Windows.Forms.Cursors.Default
 		Me.lblPswl.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
 		Me.lblPswl.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.lblPswl.Location = New System.Drawing.Point(SCALE_V_NUM, 45)
+		Me.lblPswl.Location = New System.Drawing.Point(16, 45)
 		Me.lblPswl.Name = "lblPswl"
 		Me.lblPswl.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.lblPswl.Size = New System.Drawing.Size(121, 17)
@@ -671,7 +671,7 @@ Partial Class frmMeaContinuous
 		Me.lblPQSel.Cursor = System.Windows.Forms.Cursors.Default
 		Me.lblPQSel.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
 		Me.lblPQSel.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.lblPQSel.Location = New System.Drawing.Point(SCALE_V_NUM, 13)
+		Me.lblPQSel.Location = New System.Drawing.Point(16, 13)
 		Me.lblPQSel.Name = "lblPQSel"
 		Me.lblPQSel.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.lblPQSel.Size = New System.Drawing.Size(113, 17)

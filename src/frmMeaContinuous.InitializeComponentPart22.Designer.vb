@@ -30,7 +30,7 @@ Partial Friend Class frmMeaContinuous
 		Me._lblHome_11.Name = "_lblHome_11"
 		Me._lblHome_11.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._lblHome_11.Size = New System.Drawing.Size(41, 17)
-		Me._lblHome_11.TabIndex = SCALE_V_NUM
+		Me._lblHome_11.TabIndex = 16
 		Me._lblHome_11.Text = "1"
 		Me._lblHome_11.TextAlign = System.Drawing.ContentAlignment.TopRight
 		Me._lblTrig_1.BackColor = System.Drawing.SystemColors.Control
@@ -106,7 +106,7 @@ Partial Friend Class frmMeaContinuous
 		Me._txtTrigF_1.TabIndex = 1334
 		Me._txtTrigF_1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
 		Me._udcTG_3.Font = New System.Drawing.Font("MS UI Gothic", 9!)
-		Me._udcTG_3.Location = New System.Drawing.Point(CHART_X_EMPTY_BUNBO, 228)
+		Me._udcTG_3.Location = New System.Drawing.Point(100, 228)
 		Me._udcTG_3.Maximum = New Decimal(New Integer(){32000, 0, 0, 0})
 		Me._udcTG_3.Minimum = New Decimal(New Integer(){32000, 0, 0, -2147483648})
 		Me._udcTG_3.Name = "_udcTG_3"
@@ -121,7 +121,7 @@ Partial Friend Class frmMeaContinuous
 		Me._txtTrigF_2.TabIndex = 1335
 		Me._txtTrigF_2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
 		Me._udcTG_2.Font = New System.Drawing.Font("MS UI Gothic", 9!)
-		Me._udcTG_2.Location = New System.Drawing.Point(CHART_X_EMPTY_BUNBO, 196)
+		Me._udcTG_2.Location = New System.Drawing.Point(100, 196)
 		Me._udcTG_2.Maximum = New Decimal(New Integer(){32000, 0, 0, 0})
 		Me._udcTG_2.Minimum = New Decimal(New Integer(){32000, 0, 0, -2147483648})
 		Me._udcTG_2.Name = "_udcTG_2"
@@ -291,7 +291,7 @@ Partial Friend Class frmMeaContinuous
 		Me.lblPower.BackColor = System.Drawing.SystemColors.Control
 		Me.lblPower.Cursor = System.Windows.Forms.Cursors.Default
 		Me.lblPower.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.lblPower.Location = New System.Drawing.Point(447, SCALE_V_NUM)
+		Me.lblPower.Location = New System.Drawing.Point(447, 16)
 		Me.lblPower.Name = "lblPower"
 		Me.lblPower.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.lblPower.Size = New System.Drawing.Size(50, 14)
@@ -359,7 +359,7 @@ Partial Friend Class frmMeaContinuous
 		Me.txtSaveFolder.Size = New System.Drawing.Size(227, 19)
 		Me.txtSaveFolder.TabIndex = 1330
 		Me.udcVal.Font = New System.Drawing.Font("MS UI Gothic", 10!)
-		Me.udcVal.Location = New System.Drawing.Point(115, SCALE_V_NUM)
+		Me.udcVal.Location = New System.Drawing.Point(115, 16)
 		Me.udcVal.Minimum = New Decimal(New Integer(){10, 0, 0, 0})
 		Me.udcVal.Name = "udcVal"
 		Me.udcVal.Size = New System.Drawing.Size(68, 21)
@@ -414,15 +414,15 @@ Partial Friend Class frmMeaContinuous
 		Me._SSTab3_TabPage0.Text = "PQ monitor"
 		Me.TextBox1.Location = New System.Drawing.Point(0, 513)
 		Me.TextBox1.Name = "TextBox1"
-		Me.TextBox1.Size = New System.Drawing.Size(CHART_X_EMPTY_BUNBO, 19)
+		Me.TextBox1.Size = New System.Drawing.Size(100, 19)
 		Me.TextBox1.TabIndex = 1376
 		Me.TextBox3.Location = New System.Drawing.Point(-4, 491)
 		Me.TextBox3.Name = "TextBox3"
-		Me.TextBox3.Size = New System.Drawing.Size(CHART_X_EMPTY_BUNBO, 19)
+		Me.TextBox3.Size = New System.Drawing.Size(100, 19)
 		Me.TextBox3.TabIndex = 1370
 		Me.TextBox4.Location = New System.Drawing.Point(114, 491)
 		Me.TextBox4.Name = "TextBox4"
-		Me.TextBox4.Size = New System.Drawing.Size(CHART_X_EMPTY_BUNBO, 19)
+		Me.TextBox4.Size = New System.Drawing.Size(100, 19)
 		Me.TextBox4.TabIndex = 1371
 		Me.GroupBox1.Controls.Add(Me.rBtnScale2)
 		Me.GroupBox1.Controls.Add(Me.rBtnScale1)
@@ -763,17 +763,17 @@ Partial Friend Class frmMeaContinuous
 		Me._hsbTimeData_1.Name = "_hsbTimeData_1"
 		Me._hsbTimeData_1.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._hsbTimeData_1.Size = New System.Drawing.Size(105, 17)
-		Me._hsbTimeData_1.SmallChange = CHART_X_EMPTY_BUNBO
+		Me._hsbTimeData_1.SmallChange = 100
 		Me._hsbTimeData_1.TabIndex = 127
 		Me._hsbTimeData_0.Cursor = System.Windows.Forms.Cursors.Default
 		Me._hsbTimeData_0.LargeChange = 500
 		Me._hsbTimeData_0.Location = New System.Drawing.Point(384, 496)
 		Me._hsbTimeData_0.Maximum = 10000
-		Me._hsbTimeData_0.Minimum = CHART_X_EMPTY_BUNBO
+		Me._hsbTimeData_0.Minimum = 100
 		Me._hsbTimeData_0.Name = "_hsbTimeData_0"
 		Me._hsbTimeData_0.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._hsbTimeData_0.Size = New System.Drawing.Size(105, 17)
-		Me._hsbTimeData_0.SmallChange = CHART_X_EMPTY_BUNBO
+		Me._hsbTimeData_0.SmallChange = 100
 		Me._hsbTimeData_0.TabIndex = 126
 		Me._hsbTimeData_0.Value = 5000
 		Me._vsbDataFS_1.Cursor = System.Windows.Forms.Cursors.Default
@@ -783,7 +783,7 @@ Partial Friend Class frmMeaContinuous
 		Me._vsbDataFS_1.Minimum = -32000
 		Me._vsbDataFS_1.Name = "_vsbDataFS_1"
 		Me._vsbDataFS_1.Size = New System.Drawing.Size(17, 105)
-		Me._vsbDataFS_1.SmallChange = CHART_X_EMPTY_BUNBO
+		Me._vsbDataFS_1.SmallChange = 100
 		Me._vsbDataFS_1.TabIndex = 124
 		Me._vsbDataFS_1.Value = -30100
 		Me.cmdReDisp.BackColor = System.Drawing.SystemColors.Control
@@ -800,14 +800,14 @@ Partial Friend Class frmMeaContinuous
 		Me._vsbDataFS_0.LargeChange = 200
 		Me._vsbDataFS_0.Location = New System.Drawing.Point(24, 49)
 		Me._vsbDataFS_0.Maximum = 32000
-		Me._vsbDataFS_0.Minimum = CHART_X_EMPTY_BUNBO
+		Me._vsbDataFS_0.Minimum = 100
 		Me._vsbDataFS_0.Name = "_vsbDataFS_0"
 		Me._vsbDataFS_0.Size = New System.Drawing.Size(17, 104)
-		Me._vsbDataFS_0.SmallChange = CHART_X_EMPTY_BUNBO
+		Me._vsbDataFS_0.SmallChange = 100
 		Me._vsbDataFS_0.TabIndex = 2
 		Me._vsbDataFS_0.Value = 30900
 		Me.hsbTime.Cursor = System.Windows.Forms.Cursors.Default
-		Me.hsbTime.LargeChange = CHART_X_EMPTY_BUNBO
+		Me.hsbTime.LargeChange = 100
 		Me.hsbTime.Location = New System.Drawing.Point(200, 472)
 		Me.hsbTime.Maximum = 9000
 		Me.hsbTime.Name = "hsbTime"
@@ -834,7 +834,7 @@ Partial Friend Class frmMeaContinuous
 		Me.Label14.Location = New System.Drawing.Point(16, 296)
 		Me.Label14.Name = "Label14"
 		Me.Label14.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label14.Size = New System.Drawing.Size(38, SCALE_V_NUM)
+		Me.Label14.Size = New System.Drawing.Size(38, 16)
 		Me.Label14.TabIndex = 130
 		Me.Label14.Text = "/DIV"
 		Me.lblAxisSep.BackColor = System.Drawing.SystemColors.Control

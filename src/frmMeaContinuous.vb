@@ -7,11 +7,6 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Partial Friend Class frmMeaContinuous
     Inherits System.Windows.Forms.Form
 
-    ' Height of the scale labels and row step of the trigger and scale panels (designer).
-    Private Const SCALE_V_NUM As Integer = 16
-    ' Width of the spare text boxes and step of the time and full-scale scroll bars (designer).
-    Private Const CHART_X_EMPTY_BUNBO As Integer = 100
-
     Private components As System.ComponentModel.IContainer
     Public ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents cmdRCV As System.Windows.Forms.Button
@@ -245,7 +240,7 @@ Partial Friend Class frmMeaContinuous
         End If
 
         ' Continuous measurement is refused for comm type 1, as in frmMeasure.
-        If giCommType = 1 Then
+        If giCommType = COMM_TYPE_ECO Then
             Call MsgInfomation(frmMeasureStr(42))
             Exit Sub
         End If
@@ -397,7 +392,7 @@ Partial Friend Class frmMeaContinuous
         tmrChartCDisp.Enabled = False
         Call tmrChartCDisp_Tick(tmrChartCDisp, New System.EventArgs())
 
-        If gsCrSeries = "EY" And (giCrAppNum = 1 Or giCrAppNum = 4) Then
+        If gsCrSeries = "EY" And (giCrAppNum = APP_EY01 Or giCrAppNum = APP_EY04) Then
             CommHyb.CommSetAlarmMeaStart()
         End If
         Call SetMeasureRun(False)
@@ -454,7 +449,7 @@ Partial Friend Class frmMeaContinuous
                     Next
                 Next
                 Call tmrChartCDisp_Tick(tmrChartCDisp, New System.EventArgs())
-                If gsCrSeries = "EY" And (giCrAppNum = 1 Or giCrAppNum = 4 Or giCrAppNum = 10) Then
+                If gsCrSeries = "EY" And (giCrAppNum = APP_EY01 Or giCrAppNum = APP_EY04 Or giCrAppNum = APP_EY10) Then
                     CommHyb.CommSetAlarmMeaStart()
                 End If
             End If
