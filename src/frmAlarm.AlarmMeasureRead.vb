@@ -22,7 +22,7 @@ Partial Friend Class frmAlarm
         Dim i As String
         Dim j As Object
         Dim sName As String
-        Dim iCnt As Short
+        Dim iRet As Short
         Dim wk1 As String
         Dim ret As Short
         Dim iadr2 As Short
@@ -32,7 +32,7 @@ Partial Friend Class frmAlarm
         Dim J1 As Short
         Dim k As Short
         Dim m As Short
-        Dim iWriteAddr As Integer
+        Dim iFlagWord As Integer
         Dim iData As Integer
         Dim sWork As String
         Dim aWork() As String
@@ -87,7 +87,7 @@ Partial Friend Class frmAlarm
         Dim J3 As Short
         For J3 = 0 To 9
             If gbVlcMode = True Then
-                For j = 0 To 1023
+                For j = 0 To FLASH_SIZE_WD - 1
                     ' Row J3+1 of iMeaData holds record J3. Row 0 is filled by the same read but
                     ' is not a record.
                     iFlashBuf(j, 0) = iMeaData(J3 + 1, j)
@@ -107,12 +107,12 @@ Partial Friend Class frmAlarm
 
                     ' Only a return of 1 counts as success. Any other value abandons the whole
                     ' read, including records already written.
-                    iCnt = CommHyb.CommGetAlarmMeaData(J3, J1, i)
+                    iRet = CommHyb.CommGetAlarmMeaData(J3, J1, i)
 
                     ' Sequence or Command error or NG response ?
                     itmp = Strings.Left(i, 256)
 
-                    If iCnt = 1 Then
+                    If iRet = frmCommu.comResult.rcvack Then
                         For m = 1 To 255 Step 4
                             ' Each 256-character reply holds 64 four-digit hex words, and 16
                             ' replies fill words 0..1023. For example, J1 = 2 and m = 5 give k = 1
@@ -130,11 +130,11 @@ Partial Friend Class frmAlarm
             'Timer値設定
             For J1 = 0 To 249
                 ' Word 1000 is the sample interval. If it is 20, sample 3 is stamped 60.
-                lAryTime(J1, 0) = J1 * iFlashBuf(1000, 0)
+                lAryTime(J1, 0) = J1 * iFlashBuf(AUTO_ADR_CYCLE, 0)
             Next
 
             '測定データ設定
-            J2 = iFlashBuf(1003, 0)
+            J2 = iFlashBuf(AUTO_ADR_MEA_DATA_TOP, 0)
 
             ' Cancel is only seen between records, not while a record is being fetched.
             If gWaitDlg.miState <> 0 Then
@@ -164,14 +164,14 @@ Partial Friend Class frmAlarm
                         lMeaData(J2, 0) = iFlashBuf(j, 0)                               '測定時間
                         lMeaData(J2, 1) = iFlashBuf(j + 250, 0)                         '回転数（下１６ｂｉｔ）
                         lMeaData(J2, 2) = iFlashBuf(j + 500, 0)                         '噴射量 or 噴射期間
-                        iWriteAddr = iFlashBuf(j + 750, 0)
+                        iFlagWord = iFlashBuf(j + 750, 0)
                         '測定フラグ（０～８ｂｉｔ）
-                        lMeaData(J2, 3) = iWriteAddr And &H1FFS
+                        lMeaData(J2, 3) = iFlagWord And &H1FFS
                         ' Bits 9..12 are shifted down by 9, so &H0600 gives 3. The two shot bits
                         ' become 0 or 10 so they show up on the chart scale.
-                        lMeaData(J2, 4) = CShort(iWriteAddr And &H1E00S) / &H200       '回転数（上１ｂｉｔ）
-                        lMeaData(J2, 5) = CShort(iWriteAddr And &H2000) / &H2000S * 10 'Active-Shot
-                        lMeaData(J2, 6) = CShort(iWriteAddr And &H4000S) / &H4000S * 10  'S-Shot
+                        lMeaData(J2, 4) = CShort(iFlagWord And &H1E00S) / &H200       '回転数（上１ｂｉｔ）
+                        lMeaData(J2, 5) = CShort(iFlagWord And &H2000) / &H2000S * 10 'Active-Shot
+                        lMeaData(J2, 6) = CShort(iFlagWord And &H4000S) / &H4000S * 10  'S-Shot
 
                         J2 = J2 + 1
                         If 250 <= J2 Then J2 = 0
@@ -189,13 +189,13 @@ Partial Friend Class frmAlarm
                         lMeaData(J2, 1) = CInt((iData And &HFF00) / 256)                '噴射量
                         lMeaData(J2, 2) = iData And &HFF                                '噴射時間
                         lMeaData(J2, 3) = iFlashBuf(j + 500, 0)                         '回転数（下１６ｂｉｔ）
-                        iWriteAddr = iFlashBuf(j + 750, 0)
+                        iFlagWord = iFlashBuf(j + 750, 0)
                         '測定フラグ（０～８ｂｉｔ）
-                        lMeaData(J2, 4) = iWriteAddr And &H1FFS
-                        lMeaData(J2, 5) = CShort(iWriteAddr And &H1E00S) / &H200       '回転数（上１ｂｉｔ）
-                        lMeaData(J2, 6) = CShort(iWriteAddr And &H2000S) / &H2000S * 10  'Active-Shot
+                        lMeaData(J2, 4) = iFlagWord And &H1FFS
+                        lMeaData(J2, 5) = CShort(iFlagWord And &H1E00S) / &H200       '回転数（上１ｂｉｔ）
+                        lMeaData(J2, 6) = CShort(iFlagWord And &H2000S) / &H2000S * 10  'Active-Shot
                         ' Here the S-Shot flag scales to 100 rather than 10.
-                        lMeaData(J2, 7) = CShort(iWriteAddr And &H4000S) / &H4000S * 100 'S-Shot
+                        lMeaData(J2, 7) = CShort(iFlagWord And &H4000S) / &H4000S * 100 'S-Shot
 
                         J2 = J2 + 1
                         If 250 <= J2 Then J2 = 0
@@ -208,12 +208,12 @@ Partial Friend Class frmAlarm
                         lMeaData(J2, 0) = iFlashBuf(j, 0)                               '測定時間
                         lMeaData(J2, 1) = iFlashBuf(j + 250, 0)                         '噴射量
                         lMeaData(J2, 2) = iFlashBuf(j + 500, 0)                         '回転数（下１６ｂｉｔ）
-                        iWriteAddr = iFlashBuf(j + 750, 0)
+                        iFlagWord = iFlashBuf(j + 750, 0)
                         '測定フラグ（０～８ｂｉｔ）
-                        lMeaData(J2, 3) = iWriteAddr And &HFFS
-                        lMeaData(J2, 4) = CShort(iWriteAddr And &H700S) / &H100       '回転数（上１ｂｉｔ）
-                        lMeaData(J2, 5) = CShort(iWriteAddr And &H3800S) / &H800S   'Active-Shot
-                        lMeaData(J2, 6) = CShort(iWriteAddr And &H4000S) / &H4000S * 10   'S-Shot
+                        lMeaData(J2, 3) = iFlagWord And &HFFS
+                        lMeaData(J2, 4) = CShort(iFlagWord And &H700S) / &H100       '回転数（上１ｂｉｔ）
+                        lMeaData(J2, 5) = CShort(iFlagWord And &H3800S) / &H800S   'Active-Shot
+                        lMeaData(J2, 6) = CShort(iFlagWord And &H4000S) / &H4000S * 10   'S-Shot
 
                         J2 = J2 + 1
                         If 250 <= J2 Then J2 = 0
@@ -249,9 +249,7 @@ Partial Friend Class frmAlarm
         frmCommu.comClose()
 
         'Information message 
-        Dim str As String
-        str = MakeStr(frmAlarmStr(51), "[" & cmdRead.Text & "],[" & cmdSave.Text & "]", "0")
-        MsgInfomation(str)
+        MsgInfomation(MakeStr(frmAlarmStr(51), "[" & cmdRead.Text & "],[" & cmdSave.Text & "]", "0"))
 
         '入力操作許可
         Me.Enabled = True
@@ -282,15 +280,13 @@ userCncl:
     ''' </summary>
     Private Sub VclGetAlarmMea(ByVal iFlash(,) As Integer)
         Dim tdata() As typVLCdata
-        Dim sBuf As String
-        Dim rcvadrmax As Integer
+        Dim iParaMcSutCmS As Integer
         Dim iCommCnt As Integer
-        Dim iRet As Boolean
         Dim i As Integer
 
-        Dim stMsgTitle As String
-        Dim iFlashBuf(11, 1024) As Integer
-        Dim iSendIDboard(100) As Integer
+        Dim sRcvAdrMax As String
+        Dim iNums(11, 1024) As Integer
+        Dim iSendIDFlag(100) As Integer
         Dim iSendIDBuf(100) As Integer
 
 
@@ -333,7 +329,7 @@ userCncl:
         cVlc.VlcSetCommType(miFtype)
 
         '各ROMタイプ毎のフラグリセット
-        Call SetFlashInfoMaskAMea(iFlashBuf)
+        Call SetFlashInfoMaskAMea(iNums)
 
         Do
             'カウンタリセット
@@ -341,20 +337,17 @@ userCncl:
 
             cVlc.readBuf(tdata)
 
-            sBuf = getEmptyMax(iFlashBuf)
-
-            gWaitDlg.lblMsg.Text = MakeStr(frmAlarmStr(66), stMsgTitle, sBuf)
+            gWaitDlg.lblMsg.Text = MakeStr(frmAlarmStr(66), sRcvAdrMax, getEmptyMax(iNums))
 
             '受信データをbuffing
             If Not IsNothing(tdata) Then
-                VlcSutData2AMea(iFlashBuf, iFlash, tdata, stMsgTitle)
+                VlcSutData2AMea(iNums, iFlash, tdata, sRcvAdrMax)
             End If
 
             'Check loop receive end?
-            iRet = VclJudgeCommFin(iFlashBuf, iCommCnt, 10)
             ' Ends once every word of rows 0..10 is flagged. Without a cancel, the loop keeps
             ' waiting for missing frames.
-            If iRet Then Exit Do
+            If VclJudgeCommFin(iNums, iCommCnt, 10) Then Exit Do
 
             gWaitDlg.SetProgress(iCommCnt + 1)
 
@@ -365,11 +358,11 @@ userCncl:
 
         ' Row 0, words 0..99, is handed on as the identification block.
         For i = 0 To 99
-            iSendIDboard(i) = 1
+            iSendIDFlag(i) = 1
             iSendIDBuf(i) = iFlash(0, i)
         Next
 
-        cVlc.VlcSutSetInfo(iSendIDboard, iSendIDBuf, rcvadrmax)
+        cVlc.VlcSutSetInfo(iSendIDFlag, iSendIDBuf, iParaMcSutCmS)
 
         'ＥＣＵ識別コード読み込み  ROM-RevNo.（８バイト）ユニット識別コード（１５バイト）-----
         gsUnitInfo(0, 0) = "ROM:" & gsCrRomType & " REV:" & gsCrRevType & " SUM:" & gsCrRomSum
@@ -407,7 +400,7 @@ userCncl:
     Private Function getEmptyMax(ByRef iNums(,) As Integer) As String
         Dim i As Integer
         Dim j As Integer
-        Dim iMax As Integer = &HFFFF
+        Dim iMinScore As Integer = &HFFFF
         Dim buf As Integer
         Dim iret As Integer
 
@@ -421,48 +414,48 @@ userCncl:
                     ' The lowest score is kept.
                     buf = (iNums.GetUpperBound(0) + 1) * (i + 1) + j + 1
 
-                    If (iMax > buf) And (buf <> 0) Then
+                    If (iMinScore > buf) And (buf <> 0) Then
 
-                        iMax = buf
+                        iMinScore = buf
                         iret = i
                     End If
                 End If
             Next j
         Next i
         ' If no slot is empty, the result is "0-65535".
-        getEmptyMax = CType(iret, String) & "-" & iMax
+        getEmptyMax = CType(iret, String) & "-" & iMinScore
     End Function
 
     '構造体に値を代入（数を＋１している）
     Private Sub VlcSutData2AMea(ByVal iNums As Object, ByVal lValues As Object, ByVal tData As Object, ByRef piRcvAdrMax As Object)
-        Dim iStart, i, j, iend As Integer
+        Dim lIdx, i, j, iAdr As Integer
         Dim k As Long
 
         'Data set in Buffer area
-        For iStart = 0 To tData.GetUpperBound(0)
+        For lIdx = 0 To tData.GetUpperBound(0)
             ' Only frames with a nonzero type and an Ecode of four spaces carry data. All other
             ' frames are ignored.
-            If (tData(iStart).bFtype <> &H0) And (tData(iStart).sEcode = "    ") Then
+            If (tData(lIdx).bFtype <> &H0) And (tData(lIdx).sEcode = "    ") Then
                 ' The low 11 bits give the start address and bits 12..15 give the row. &H3010
                 ' gives row 3, and its seven words fill addresses 16..22.
-                j = tData(iStart).iWd(0) And &H7FF
-                k = (tData(iStart).iWd(0) >> 12) And &HF
+                j = tData(lIdx).iWd(0) And &H7FF
+                k = (tData(lIdx).iWd(0) >> 12) And &HF
 
                 For i = 0 To 6
-                    iend = j + i
+                    iAdr = j + i
 
                     '8dwはFlashAddressの最大値を超える
-                    If iend < 1024 Then
-                        iNums(k, iend) = 1
-                        lValues(k, iend) = tData(iStart).iWd(i + 1)
+                    If iAdr < 1024 Then
+                        iNums(k, iAdr) = 1
+                        lValues(k, iAdr) = tData(lIdx).iWd(i + 1)
 
                         ' Records the last position stored, which the caller shows in the wait
                         ' dialog.
-                        piRcvAdrMax = (CType(k, String) & "-" & iend)
+                        piRcvAdrMax = (CType(k, String) & "-" & iAdr)
                     End If
                 Next i
             End If
-        Next iStart
+        Next lIdx
     End Sub
 
     '全てのエラーが反映しているかを判断（判断は１Clock、つまり８ＥＣＵしか見ていない）
@@ -491,7 +484,7 @@ userCncl:
         Dim i As String
         Dim j As Object
         Dim sName As String
-        Dim iCnt As Short
+        Dim iRet As Short
         Dim ret As Short
         Dim iadr2 As Short
         Dim sBuf As New QPString
@@ -500,7 +493,7 @@ userCncl:
         Dim J1 As Short
         Dim k As Short
         Dim m As Short
-        Dim iWriteAddr As Integer
+        Dim iFlagWord As Integer
         Dim iData As Integer
         Dim sFile As String
         Dim iCntWk As Short
@@ -559,7 +552,7 @@ userCncl:
         For J3 = 0 To 9
             If gbVlcMode = True Then
                 '受信データをコピー
-                For j = 0 To 1023
+                For j = 0 To FLASH_SIZE_WD - 1
                     iFlashBuf(j, 0) = iMeaData(J3 + 1, j)
                 Next
 
@@ -573,12 +566,12 @@ userCncl:
                     gWaitDlg.SetProgress((J3 * 10) + (10 * (J1 / 15)))
 
 
-                    iCnt = CommHyb.CommGetAlarmMeaData(J3, J1, i)
+                    iRet = CommHyb.CommGetAlarmMeaData(J3, J1, i)
 
                     ' Sequence or Command error or NG response ?
                     itmp = Strings.Left(i, 256)
 
-                    If iCnt = 1 Then
+                    If iRet = frmCommu.comResult.rcvack Then
                         For m = 1 To 255 Step 4
                             k = m \ 4 + (J1 * 64)
                             iFlashBuf(k, 0) = Val("&H" & Mid(itmp, m, 4))
@@ -592,11 +585,11 @@ userCncl:
 
             'Timer値設定
             For J1 = 0 To 249
-                lAryTime(J1, 0) = J1 * iFlashBuf(1000, 0)
+                lAryTime(J1, 0) = J1 * iFlashBuf(AUTO_ADR_CYCLE, 0)
             Next
 
             '測定データ設定
-            J2 = iFlashBuf(1003, 0)
+            J2 = iFlashBuf(AUTO_ADR_MEA_DATA_TOP, 0)
 
             If gWaitDlg.miState <> 0 Then
                 'キャンセル操作
@@ -622,14 +615,14 @@ userCncl:
                         lMeaData(J2, 0) = iFlashBuf(j, 0)                               '測定時間
                         lMeaData(J2, 1) = iFlashBuf(j + 250, 0)                         '回転数（下１６ｂｉｔ）
                         lMeaData(J2, 2) = iFlashBuf(j + 500, 0)                         '噴射量 or 噴射期間
-                        iWriteAddr = iFlashBuf(j + 750, 0)
+                        iFlagWord = iFlashBuf(j + 750, 0)
 
                         '測定フラグ（０～８ｂｉｔ）
-                        lMeaData(J2, 3) = iWriteAddr And &H1FFS
+                        lMeaData(J2, 3) = iFlagWord And &H1FFS
 
-                        lMeaData(J2, 4) = CShort(iWriteAddr And &H1E00S) / &H200       '回転数（上１ｂｉｔ）
-                        lMeaData(J2, 5) = CShort(iWriteAddr And &H2000) / &H2000S * 10 'Active-Shot
-                        lMeaData(J2, 6) = CShort(iWriteAddr And &H4000S) / &H4000S * 10  'S-Shot
+                        lMeaData(J2, 4) = CShort(iFlagWord And &H1E00S) / &H200       '回転数（上１ｂｉｔ）
+                        lMeaData(J2, 5) = CShort(iFlagWord And &H2000) / &H2000S * 10 'Active-Shot
+                        lMeaData(J2, 6) = CShort(iFlagWord And &H4000S) / &H4000S * 10  'S-Shot
 
                         J2 = J2 + 1
                         If 250 <= J2 Then J2 = 0
@@ -644,13 +637,13 @@ userCncl:
                         lMeaData(J2, 1) = CInt((iData And &HFF00) / &H100)              '噴射量
                         lMeaData(J2, 2) = iData And &HFFS                               '噴射時間
                         lMeaData(J2, 3) = iFlashBuf(j + 500, 0)                         '回転数（下１６ｂｉｔ）
-                        iWriteAddr = iFlashBuf(j + 750, 0)
+                        iFlagWord = iFlashBuf(j + 750, 0)
 
                         '測定フラグ（０～８ｂｉｔ）
-                        lMeaData(J2, 4) = iWriteAddr And &H1FFS
-                        lMeaData(J2, 5) = CShort(iWriteAddr And &H1E00S) / &H200        '回転数（上１ｂｉｔ）
-                        lMeaData(J2, 6) = CShort(iWriteAddr And &H2000S) / &H2000S * 10 'Active-Shot
-                        lMeaData(J2, 7) = CShort(iWriteAddr And &H4000S) / &H4000S * 100 'S-Shot
+                        lMeaData(J2, 4) = iFlagWord And &H1FFS
+                        lMeaData(J2, 5) = CShort(iFlagWord And &H1E00S) / &H200        '回転数（上１ｂｉｔ）
+                        lMeaData(J2, 6) = CShort(iFlagWord And &H2000S) / &H2000S * 10 'Active-Shot
+                        lMeaData(J2, 7) = CShort(iFlagWord And &H4000S) / &H4000S * 100 'S-Shot
 
                         J2 = J2 + 1
                         If 250 <= J2 Then J2 = 0
@@ -662,13 +655,13 @@ userCncl:
                         lMeaData(J2, 0) = iFlashBuf(j, 0)                               '測定時間
                         lMeaData(J2, 1) = iFlashBuf(j + 250, 0)                         '噴射量
                         lMeaData(J2, 2) = iFlashBuf(j + 500, 0)                         '回転数（下１６ｂｉｔ）
-                        iWriteAddr = iFlashBuf(j + 750, 0)
+                        iFlagWord = iFlashBuf(j + 750, 0)
 
                         '測定フラグ（０～８ｂｉｔ）
-                        lMeaData(J2, 3) = iWriteAddr And &HFFS
-                        lMeaData(J2, 4) = CShort(iWriteAddr And &H700S) / &H100        '回転数（上１ｂｉｔ）
-                        lMeaData(J2, 5) = CShort(iWriteAddr And &H3800S) / &H800S      'Active-Shot
-                        lMeaData(J2, 6) = CShort(iWriteAddr And &H4000S) / &H4000S * 10   'S-Shot
+                        lMeaData(J2, 3) = iFlagWord And &HFFS
+                        lMeaData(J2, 4) = CShort(iFlagWord And &H700S) / &H100        '回転数（上１ｂｉｔ）
+                        lMeaData(J2, 5) = CShort(iFlagWord And &H3800S) / &H800S      'Active-Shot
+                        lMeaData(J2, 6) = CShort(iFlagWord And &H4000S) / &H4000S * 10   'S-Shot
 
 
                         J2 = J2 + 1
@@ -715,10 +708,8 @@ userCncl:
         frmCommu.comClose()
 
         ''Information message 
-        Dim str As String
         '"Save 'FileName'"  Complete ?
-        str = MakeStr(frmAlarmStr(51), "[" & cmdRead.Text & "],[" & cmdSave.Text & "]", "0")
-        MsgInfomation(str)
+        MsgInfomation(MakeStr(frmAlarmStr(51), "[" & cmdRead.Text & "],[" & cmdSave.Text & "]", "0"))
 
         '入力操作許可
         Me.Enabled = True

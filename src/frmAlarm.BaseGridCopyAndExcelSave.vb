@@ -14,12 +14,12 @@ Partial Friend Class frmAlarm
         Dim i As Short
         Dim j As Short
 
-        i = 1
+        i = COL_ALM_FIX_NAME
         If miFtype = EnumFtypeLorvirioAkz.piCapa Then
-            flxAlarmName(CInt(1), CInt(0)).Value = frmAlarmStr(4)
+            flxAlarmName(COL_AN_NAME, 0).Value = frmAlarmStr(4)
             flxAlarmInfo(i, 1).Value = frmAlarmStr(8)
         Else
-            flxAlarmName(CInt(1), CInt(0)).Value = frmAlarmStr(42)
+            flxAlarmName(COL_AN_NAME, 0).Value = frmAlarmStr(42)
             flxAlarmInfo(i, 1).Value = frmAlarmStr(39)
         End If
 
@@ -56,20 +56,20 @@ Partial Friend Class frmAlarm
         flxAlarmInfo(i, 22).Value = frmAlarmStrAkz(19)
         flxAlarmInfo(i, 23).Value = frmAlarmStrAkz(20)
         flxAlarmInfo(i, 24).Value = frmAlarmStrAkz(20)
-        flxAlarmInfo(i, CInt(COMM_NECOR_DC_EXCITAITION__SAFETY_TIME)).Value = frmAlarmStrAkz(20)
+        flxAlarmInfo(i, 25).Value = frmAlarmStrAkz(20)
         flxAlarmInfo(i, 26).Value = frmAlarmStrAkz(21)
         flxAlarmInfo(i, 27).Value = frmAlarmStrAkz(21)
-        flxAlarmInfo(i, CInt(ALM_NECOR_DC_EXCITAITION__SAFETY_TIME)).Value = frmAlarmStrAkz(21)
+        flxAlarmInfo(i, 28).Value = frmAlarmStrAkz(21)
         flxAlarmInfo(i, 29).Value = frmAlarmStrAkz(22)
         flxAlarmInfo(i, 30).Value = frmAlarmStrAkz(22)
         flxAlarmInfo(i, 31).Value = frmAlarmStrAkz(22)
-        flxAlarmInfo(i, 32).Value = frmAlarmStrAkz(COMM_NECOR_DC_EXCITAITION__SAFETY_TIME)
+        flxAlarmInfo(i, 32).Value = frmAlarmStrAkz(25)
 
         ' Row 32 was set above and is replaced in both branches, so this branch fixes its final
         ' text.
         If miFtype = EnumFtypeLorvirioAkz.piCapa Then
-            flxAlarmInfo(i, 32).Value = frmAlarmStrAkz(COMM_NECOR_DC_EXCITAITION__SAFETY_TIME)  '2009/3/31 add for check error
-            For j = 33 To 34
+            flxAlarmInfo(i, 32).Value = frmAlarmStrAkz(25)  '2009/3/31 add for check error
+            For j = 33 To ALM_INFO_TOTAL
                 flxAlarmInfo(i, j).Value = STR_NO_DATA
             Next j
         Else
@@ -78,7 +78,7 @@ Partial Friend Class frmAlarm
             flxAlarmInfo(i, 34).Value = frmAlarmStrAkz(23)
         End If
 
-        i = 2
+        i = COL_ALM_FIX_UNIT
         flxAlarmInfo(i, 2).Value = frmAlarmStr(36)
         flxAlarmInfo(i, 3).Value = frmAlarmStr(36)
         flxAlarmInfo(i, 4).Value = frmAlarmStr(36)
@@ -88,28 +88,28 @@ Partial Friend Class frmAlarm
         flxAlarmInfo(i, 8).Value = frmAlarmStr(36)
         flxAlarmInfo(i, 9).Value = frmAlarmStr(36)
 
-        flxAlarmInfo(i, CInt(10)).Value = frmAlarmStr(36)  '2009/3/31 add for check error
-        flxAlarmInfo(i, CInt(11)).Value = frmAlarmStr(36)  '2009/3/31 add for check error
-        flxAlarmInfo(i, CInt(12)).Value = "rps"
-        flxAlarmInfo(i, CInt(13)).Value = "pulse"
-        flxAlarmInfo(i, CInt(14)).Value = "pulse"
-        flxAlarmInfo(i, CInt(15)).Value = "min-1"
-        flxAlarmInfo(i, CInt(16)).Value = "V"
-        flxAlarmInfo(i, CInt(17)).Value = "A"
-        flxAlarmInfo(i, CInt(18)).Value = frmAlarmStr(26)  '2009/3/31 add for check error
-        flxAlarmInfo(i, CInt(19)).Value = frmAlarmStr(26)  '2009/3/31 add for check error
-        flxAlarmInfo(i, CInt(20)).Value = "m(s:#8)"
-        flxAlarmInfo(i, CInt(21)).Value = "h(m:#8)"
-        flxAlarmInfo(i, CInt(22)).Value = "day"
-        flxAlarmInfo(i, CInt(23)).Value = "m"
-        flxAlarmInfo(i, CInt(24)).Value = "h"
-        flxAlarmInfo(i, CInt(COMM_NECOR_DC_EXCITAITION__SAFETY_TIME)).Value = "day"
-        flxAlarmInfo(i, CInt(26)).Value = "m"
-        flxAlarmInfo(i, CInt(27)).Value = "h"
-        flxAlarmInfo(i, CInt(ALM_NECOR_DC_EXCITAITION__SAFETY_TIME)).Value = "day"
-        flxAlarmInfo(i, CInt(29)).Value = "s"
-        flxAlarmInfo(i, CInt(30)).Value = "m"
-        flxAlarmInfo(i, CInt(31)).Value = "h"
+        flxAlarmInfo(i, 10).Value = frmAlarmStr(36)  '2009/3/31 add for check error
+        flxAlarmInfo(i, 11).Value = frmAlarmStr(36)  '2009/3/31 add for check error
+        flxAlarmInfo(i, 12).Value = "rps"
+        flxAlarmInfo(i, 13).Value = "pulse"
+        flxAlarmInfo(i, 14).Value = "pulse"
+        flxAlarmInfo(i, 15).Value = "min-1"
+        flxAlarmInfo(i, 16).Value = "V"
+        flxAlarmInfo(i, 17).Value = "A"
+        flxAlarmInfo(i, 18).Value = frmAlarmStr(26)  '2009/3/31 add for check error
+        flxAlarmInfo(i, 19).Value = frmAlarmStr(26)  '2009/3/31 add for check error
+        flxAlarmInfo(i, 20).Value = "m(s:#8)"
+        flxAlarmInfo(i, 21).Value = "h(m:#8)"
+        flxAlarmInfo(i, 22).Value = "day"
+        flxAlarmInfo(i, 23).Value = "m"
+        flxAlarmInfo(i, 24).Value = "h"
+        flxAlarmInfo(i, 25).Value = "day"
+        flxAlarmInfo(i, 26).Value = "m"
+        flxAlarmInfo(i, 27).Value = "h"
+        flxAlarmInfo(i, 28).Value = "day"
+        flxAlarmInfo(i, 29).Value = "s"
+        flxAlarmInfo(i, 30).Value = "m"
+        flxAlarmInfo(i, 31).Value = "h"
         flxAlarmInfo(i, 32).Value = "m"  '2009/3/31 add for check error
         flxAlarmInfo(i, 33).Value = "h"  '2009/3/31 add for check error
         flxAlarmInfo(i, 34).Value = "day"  '2009/3/31 add for check error
@@ -117,7 +117,7 @@ Partial Friend Class frmAlarm
         ' This must stay after the unit assignments for rows 32-34, which it replaces with "-" for
         ' piCapa.
         If miFtype = EnumFtypeLorvirioAkz.piCapa Then
-            For j = 32 To 34
+            For j = 32 To ALM_INFO_TOTAL
                 flxAlarmInfo(i, j).Value = "-"
             Next j
         End If
@@ -154,7 +154,7 @@ Partial Friend Class frmAlarm
         For c = 1 To 10
             flxAlarmName(0, c).Value = CStr(c) & frmAlarmStr(3)
         Next c
-        flxAlarmName(1, 0).Value = frmAlarmStr(4)
+        flxAlarmName(COL_AN_NAME, 0).Value = frmAlarmStr(4)
 
 
         '// AlarmList
@@ -169,29 +169,29 @@ Partial Friend Class frmAlarm
         For r = 0 To (flxAlarmInfo.RowCount - 1)
             flxAlarmInfo.Rows(r).Height = 15
         Next r
-        flxAlarmInfo.Columns(0).Width = COMM_NECOR_DC_EXCITAITION__SAFETY_TIME
+        flxAlarmInfo.Columns(0).Width = 25
         flxAlarmInfo.Columns(1).Width = 141
         flxAlarmInfo.Columns(2).Width = 45
         flxAlarmInfo.Height = mcClsFlxGrid2.CalcHeight(flxAlarmInfo)
         flxAlarmInfo.Width = mcClsFlxGrid2.CalcWidth(flxAlarmInfo)
-        ' The group box is 25 pixels taller than the grid, via the shared constant.
-        frmAlarmHistory.Height = flxAlarmInfo.Height + CInt(COMM_NECOR_DC_EXCITAITION__SAFETY_TIME)
+        ' The group box is 25 pixels taller than the grid.
+        frmAlarmHistory.Height = flxAlarmInfo.Height + 25
         For c = 0 To (flxAlarmInfo.ColumnCount - 1)
             flxAlarmInfo.Columns(c).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Next c
         flxAlarmInfo.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
         flxAlarmInfo(0, 0).Value = "No"
-        flxAlarmInfo(1, 0).Value = frmAlarmStr(5)
-        flxAlarmInfo(2, 0).Value = frmAlarmStr(6)
+        flxAlarmInfo(COL_ALM_FIX_NAME, 0).Value = frmAlarmStr(5)
+        flxAlarmInfo(COL_ALM_FIX_UNIT, 0).Value = frmAlarmStr(6)
         For r = 1 To 10
             ' The record headers go in columns 3..12, for example r = 1 lands in column 3.
             flxAlarmInfo(r + 2, 0).Value = r & frmAlarmStr(7)
         Next r
-        For r = 1 To 34
+        For r = 1 To ALM_INFO_TOTAL
             flxAlarmInfo(0, r).Value = r
         Next r
         Dim l As Short
-        l = 1
+        l = COL_ALM_FIX_NAME
         flxAlarmInfo(l, 1).Value = frmAlarmStr(8)
         ' Rows 2-4 do not follow string index order (row 2 takes entry 12, row 4 takes entry 9).
         ' The unit rows at 231-234 use the same row mapping.
@@ -211,11 +211,11 @@ Partial Friend Class frmAlarm
         flxAlarmInfo(l, 15).Value = frmAlarmStr(22)
         flxAlarmInfo(l, 16).Value = frmAlarmStr(23)
         flxAlarmInfo(l, 17).Value = frmAlarmStr(24)
-        flxAlarmInfo(l, 18).Value = frmAlarmStr(COMM_NECOR_DC_EXCITAITION__SAFETY_TIME)
+        flxAlarmInfo(l, 18).Value = frmAlarmStr(25)
         flxAlarmInfo(l, 19).Value = frmAlarmStr(40)
         ' Rows 20-34 default to "No Data" and "-". The EY block after each loop overrides only
         ' rows 20-26, so the loop must run first.
-        For c = 20 To 34
+        For c = 20 To ALM_INFO_TOTAL
             flxAlarmInfo(l, c).Value = STR_NO_DATA
         Next c
         ' Only the first two characters of gsCrRomType are compared.
@@ -225,11 +225,11 @@ Partial Friend Class frmAlarm
             flxAlarmInfo(l, 22).Value = frmAlarmStr(47)
             flxAlarmInfo(l, 23).Value = frmAlarmStr(48)
             flxAlarmInfo(l, 24).Value = frmAlarmStr(49)
-            flxAlarmInfo(l, CInt(COMM_NECOR_DC_EXCITAITION__SAFETY_TIME)).Value = frmAlarmStr(75) '2009/3/31 add for check error
+            flxAlarmInfo(l, 25).Value = frmAlarmStr(75) '2009/3/31 add for check error
             flxAlarmInfo(l, 26).Value = frmAlarmStr(76) '2009/3/31 add for check error
         End If
 
-        l = 2
+        l = COL_ALM_FIX_UNIT
         flxAlarmInfo(l, 1).Value = "-"
         flxAlarmInfo(l, 4).Value = "MPa"
         flxAlarmInfo(l, 3).Value = "min-1"
@@ -249,7 +249,7 @@ Partial Friend Class frmAlarm
         flxAlarmInfo(l, 17).Value = frmAlarmStr(36)
         flxAlarmInfo(l, 18).Value = frmAlarmStr(36)
         flxAlarmInfo(l, 19).Value = "deg."
-        For c = 20 To 34
+        For c = 20 To ALM_INFO_TOTAL
             flxAlarmInfo(l, c).Value = "-"
         Next c
         If VB.Left(gsCrRomType, 2) = "EY" Then
@@ -258,7 +258,7 @@ Partial Friend Class frmAlarm
             flxAlarmInfo(l, 22).Value = "Apeak"     '2011-03-14
             flxAlarmInfo(l, 23).Value = "-"         '2011-03-14
             flxAlarmInfo(l, 24).Value = "0:H,1:L"   '2011-03-14
-            flxAlarmInfo(l, CInt(COMM_NECOR_DC_EXCITAITION__SAFETY_TIME)).Value = "uF"      '2011-03-14
+            flxAlarmInfo(l, 25).Value = "uF"      '2011-03-14
             flxAlarmInfo(l, 26).Value = "ohm"       '2011-03-14
         End If
 
@@ -276,17 +276,17 @@ Partial Friend Class frmAlarm
         flxPresentInfo.Width = mcClsFlxGrid2.CalcWidth(flxPresentInfo)
 
         flxPresentInfo.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
-        flxPresentInfo(0, 0).Value = frmAlarmStr(27)
-        flxPresentInfo(1, 0).Value = frmAlarmStr(ALM_NECOR_DC_EXCITAITION__SAFETY_TIME)
-        flxPresentInfo(0, 1).Value = frmAlarmStr(12)
-        flxPresentInfo(0, 2).Value = frmAlarmStr(22)
-        flxPresentInfo(0, 3).Value = frmAlarmStr(23)
-        flxPresentInfo(0, 4).Value = frmAlarmStr(29)
-        flxPresentInfo(0, 5).Value = frmAlarmStr(30)
-        flxPresentInfo(0, 6).Value = frmAlarmStr(31)
-        flxPresentInfo(0, 7).Value = frmAlarmStr(32)
-        flxPresentInfo(0, 8).Value = frmAlarmStr(33)
-        flxPresentInfo(0, 9).Value = frmAlarmStr(34)
+        flxPresentInfo(COL_PRE_NAME, 0).Value = frmAlarmStr(27)
+        flxPresentInfo(COL_PRE_DATA, 0).Value = frmAlarmStr(28)
+        flxPresentInfo(COL_PRE_NAME, PRE_POWER_ON_COUNT).Value = frmAlarmStr(12)
+        flxPresentInfo(COL_PRE_NAME, PRE_SUM_REV_MADE).Value = frmAlarmStr(22)
+        flxPresentInfo(COL_PRE_NAME, PRE_SUM_TIME_MADE).Value = frmAlarmStr(23)
+        flxPresentInfo(COL_PRE_NAME, PRE_PROGRAM_ID).Value = frmAlarmStr(29)
+        flxPresentInfo(COL_PRE_NAME, PRE_PROGRAM_VERSION).Value = frmAlarmStr(30)
+        flxPresentInfo(COL_PRE_NAME, PRE_CHECK_SUM).Value = frmAlarmStr(31)
+        flxPresentInfo(COL_PRE_NAME, PRE_PARAMETER_NUMBER).Value = frmAlarmStr(32)
+        flxPresentInfo(COL_PRE_NAME, PRE_DATE).Value = frmAlarmStr(33)
+        flxPresentInfo(COL_PRE_NAME, PRE_TIME).Value = frmAlarmStr(34)
     End Sub
 
     Private Sub cmdCopyScreen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCopyScreen.Click
@@ -320,7 +320,7 @@ Partial Friend Class frmAlarm
         Dim str(0, 0) As String
         ' This holds two labels (entries 77 and 78) in column 0 and their values with units in
         ' column 1.
-        Dim clrstr(1, 1) As String
+        Dim sPumpCapa(1, 1) As String
 
         ' The form stays disabled until the export finishes and is re-enabled at the end.
         Me.Enabled = False
@@ -359,12 +359,12 @@ Partial Friend Class frmAlarm
         ' The capacity block is written only when the low capacity is nonzero. The high value is
         ' not checked.
         If mdPumpCapaL <> 0 Then
-            clrstr(0, 0) = frmAlarmStr(VLC_AREA_DRIVE_DATA)
-            clrstr(1, 0) = frmAlarmStr(78)
+            sPumpCapa(0, 0) = frmAlarmStr(77)
+            sPumpCapa(1, 0) = frmAlarmStr(78)
 
-            clrstr(0, 1) = mdPumpCapaL.ToString() & " [cc/rev]"
-            clrstr(1, 1) = mdPumpCapaH.ToString() & " [cc/rev]"
-            cExl.writeRangeStr(gExl, clrstr, "H4")
+            sPumpCapa(0, 1) = mdPumpCapaL.ToString() & " [cc/rev]"
+            sPumpCapa(1, 1) = mdPumpCapaH.ToString() & " [cc/rev]"
+            cExl.writeRangeStr(gExl, sPumpCapa, "H4")
         End If
 
 

@@ -38,10 +38,10 @@ Partial Friend Class frmAlarm
 				' the line is built by hand.
 				If mdPumpCapaL <> 0 Then
 					If msDelimiter = "," Then
-						WriteLine(iFile, frmAlarmStr(VLC_AREA_DRIVE_DATA), mdPumpCapaL.ToString & " [cc/rev]")
+						WriteLine(iFile, frmAlarmStr(77), mdPumpCapaL.ToString & " [cc/rev]")
 						WriteLine(iFile, frmAlarmStr(78), mdPumpCapaH.ToString & " [cc/rev]")
 					Else
-						PrintLine(iFile, frmAlarmStr(VLC_AREA_DRIVE_DATA) & msDelimiter & mdPumpCapaL.ToString & " [cc/rev]")
+						PrintLine(iFile, frmAlarmStr(77) & msDelimiter & mdPumpCapaL.ToString & " [cc/rev]")
 						PrintLine(iFile, frmAlarmStr(78) & msDelimiter & mdPumpCapaH.ToString & " [cc/rev]")
 						
 					End If
@@ -58,9 +58,9 @@ Partial Friend Class frmAlarm
 				
 				' InStrRev returns 0 when there is no backslash, and the remembered folder is then
 				' left unchanged.
-				Dim iLoop As Integer = InStrRev(sFileName, "\")
-				If iLoop Then
-					msFileOpenCurDir = Microsoft.VisualBasic.Left(sFileName, iLoop - 1)
+				Dim iPos As Integer = InStrRev(sFileName, "\")
+				If iPos Then
+					msFileOpenCurDir = Microsoft.VisualBasic.Left(sFileName, iPos - 1)
 				End If
 
 			End If
@@ -87,7 +87,7 @@ ErrSection:
 	
 	''' <summary>プロファイルの読込み</summary>
 	Function ReadProfile() As Short
-		Dim msFileOpenLastDir() As String 'UPGRADE_WARNING: 配列宣言は初期化されていません。
+		Dim sFileOpenLastDir() As String 'UPGRADE_WARNING: 配列宣言は初期化されていません。
 		
 		On Error Resume Next
 		
@@ -108,11 +108,11 @@ ErrSection:
 		If ApiDeclare.ExistFolder(msFileOpenCurDir) = False Then
 			' Mono's folder has "/" separators; split as "\" (MONO_IOMAP reads it back), or the result
 			' is Nothing, which the profile write cannot pass.
-			msFileOpenLastDir = Split(My.Application.Info.DirectoryPath.Replace("/", "\"), "\")
+			sFileOpenLastDir = Split(My.Application.Info.DirectoryPath.Replace("/", "\"), "\")
 			' Falls back to the parent of the application folder, e.g. "C:\Tool\bin" becomes
 			' "C:\Tool".
-			ReDim Preserve msFileOpenLastDir(UBound(msFileOpenLastDir) - 1)
-			msFileOpenCurDir = Join(msFileOpenLastDir, "\")
+			ReDim Preserve sFileOpenLastDir(UBound(sFileOpenLastDir) - 1)
+			msFileOpenCurDir = Join(sFileOpenLastDir, "\")
 		End If
 		
 	End Function
@@ -161,11 +161,9 @@ ErrSection:
 			sWriteStrs = sPresentStrs & "HYBRID-WIN" & msDelimiter & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & vbCrLf & vbCrLf & sAlarmStrs
 			If SaveWarnEnb() Then
 				Dim sWarn() As String
-				Dim sWarnTmp As String
 				
 				sWarn = cFg.getFlex2Strs(frmWarn.flxWarnInfo)
-				sWarnTmp = Join(sWarn, " ")
-				sWriteStrs = sWriteStrs & vbCrLf & sWarnTmp
+				sWriteStrs = sWriteStrs & vbCrLf & Join(sWarn, " ")
 			End If
 			' Encoding.Unicode gives UTF-16 little-endian bytes with no byte-order mark, so every
 			' character takes two bytes in the file.
@@ -213,7 +211,7 @@ ErrSection:
         ' level 1 and comm type 2.
         If gbVlcMode = True Then
             FileSaveOnly = False
-        ElseIf giSuperUser = 1 And giCommType = 2 Then
+        ElseIf giSuperUser = 1 And giCommType = COMM_TYPE_AKZ Then
             FileSaveOnly = True
         End If
 		
@@ -223,7 +221,7 @@ ErrSection:
 	''' The warning history (frmWarn) exists for the AKZ units 9 to 12 only, as frmWarn lays it out.
 	''' </summary>
 	Private Function SaveWarnEnb() As Boolean
-		SaveWarnEnb = (giCommType = 2 And giCrAppNum >= 9 And giCrAppNum <= 12)
+		SaveWarnEnb = (giCommType = COMM_TYPE_AKZ And giCrAppNum >= BRAND_MODE.MODE_CNR And giCrAppNum <= BRAND_MODE.MODE_NRP2)
 	End Function
 	
 	Private Sub setCtrlDisp(ByRef bVisible As Boolean)
@@ -232,7 +230,7 @@ ErrSection:
 		cmdSave.Visible = bVisible
 		mbFormVisible = bVisible
 		
-        If giCommType <> 2 Then
+        If giCommType <> COMM_TYPE_AKZ Then
             cmdAlarmClr.Visible = False
         Else
             cmdAlarmClr.Visible = bVisible
@@ -244,7 +242,7 @@ ErrSection:
 			'アラーム履歴クリアボタン制御
 			cmdAlarmClr.Visible = False
 			' RS232の時は情報そのものを表示しない。
-			If giCommType = 2 Then
+			If giCommType = COMM_TYPE_AKZ Then
 				Me.frmPresentInfo.Visible = False
 			End If
 		End If
@@ -346,13 +344,13 @@ ErrSection:
 	'* FlexGrid4 -->Alarm.試運転状況表示
 	
 	Private Sub flxAlarmName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles flxAlarmName.Click
-		Dim iLoop As Short
+		Dim iRow As Short
 		Dim sAlarmName As String
 		
 		' 選択中の行を取得
-		iLoop = flxAlarmName.CurrentCell.RowIndex
+		iRow = flxAlarmName.CurrentCell.RowIndex
 		' アラーム名称 取得
-		sAlarmName = CStr(flxAlarmName(1, iLoop).Value)
+		sAlarmName = CStr(flxAlarmName(COL_AN_NAME, iRow).Value)
 		
 		With frmTroubleShooting
 			' 設定

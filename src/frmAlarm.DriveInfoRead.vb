@@ -39,62 +39,62 @@ Partial Friend Class frmAlarm
         ' Room for up to 250 records and 1024 raw flash words.
         ReDim lMeaData(250 - 1, MEA_DATA_NUM)
         ReDim sDataName(0, MEA_DATA_NUM + 1)
-        ReDim iFlashBuf(1024 - 1, 0)
+        ReDim iFlashBuf(FLASH_SIZE_WD - 1, 0)
         ReDim lAryTime(250 - 1, 0)
     End Sub
 
     Private Sub setMeaInfo()
         Dim iTemp As Integer
-        iTemp = iFlashBuf(1001, 0)
+        iTemp = iFlashBuf(AUTO_ADR_ALARM_NAME, 0)
         ' Negative alarm codes are looked up by their absolute value.
-        If iFlashBuf(1001, 0) < 0 Then
-            iTemp = -iFlashBuf(1001, 0)
+        If iFlashBuf(AUTO_ADR_ALARM_NAME, 0) < 0 Then
+            iTemp = -iFlashBuf(AUTO_ADR_ALARM_NAME, 0)
         End If
         sMeaSetting(0, 0) = "Alarm: " + CommGetAlarmName(iTemp)
-        sMeaSetting(1, 0) = frmAlarmStr(12) + ": " + CStr(iFlashBuf(1002, 0))
-        sMeaSetting(2, 0) = "SamplingTime[ms]: " + CStr(iFlashBuf(1000, 0))
+        sMeaSetting(1, 0) = frmAlarmStr(12) + ": " + CStr(iFlashBuf(AUTO_ADR_B_CN, 0))
+        sMeaSetting(2, 0) = "SamplingTime[ms]: " + CStr(iFlashBuf(AUTO_ADR_CYCLE, 0))
         ' Only the low 16 bits are used, scaled by 100.
-        sMeaSetting(3, 0) = frmAlarmStr(20) + ": " + CStr((iFlashBuf(1004, 0) And &HFFFF&) * 100)
+        sMeaSetting(3, 0) = frmAlarmStr(20) + ": " + CStr((iFlashBuf(AUTO_ADR_A_REV, 0) And &HFFFF&) * 100)
         Dim iTime As Integer
-        iTime = iFlashBuf(1005, 0) And &HFFFF&      '5s
+        iTime = iFlashBuf(AUTO_ADR_A_TIME, 0) And &HFFFF&      '5s
         iTime = iTime * 5                           '[s]
         sMeaSetting(4, 0) = frmAlarmStr(21) + ": " + CStr(iTime \ 3600) + "h" + VB6.Format((iTime Mod 3600) \ 60, "00") + "m" + VB6.Format(iTime Mod 60, "00") + "s"
 
         Select Case VB.Left(gsCrRomType, 4)
             Case "EY01", "EY10"
                 sDataName(0, 0) = "Time[ms]"
-                sDataName(0, 1) = iFlashBuf(1008, 0) & ":Rotation speed[min-1]"
-                sDataName(0, 2) = iFlashBuf(1009, 0) & ":Speed command to base[min-1]"
-                sDataName(0, 3) = iFlashBuf(1010, 0) & ":Current of q axis[0.1Apeak]"
-                sDataName(0, 4) = iFlashBuf(1011, 0) & ":Pressure[0.1MPa]"
-                sDataName(0, 5) = iFlashBuf(1011, 0) & ":PQ number"
-                sDataName(0, 6) = iFlashBuf(1011, 0) & ":Pump double"
-                sDataName(0, 7) = iFlashBuf(1011, 0) & ":Alarm"
+                sDataName(0, 1) = iFlashBuf(AUTO_ADR_DATA_NAME1, 0) & ":Rotation speed[min-1]"
+                sDataName(0, 2) = iFlashBuf(AUTO_ADR_DATA_NAME2, 0) & ":Speed command to base[min-1]"
+                sDataName(0, 3) = iFlashBuf(AUTO_ADR_DATA_NAME3, 0) & ":Current of q axis[0.1Apeak]"
+                sDataName(0, 4) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":Pressure[0.1MPa]"
+                sDataName(0, 5) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":PQ number"
+                sDataName(0, 6) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":Pump double"
+                sDataName(0, 7) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":Alarm"
 
             Case "EY04"
-                sMeaSetting(5, 0) = "PMAX: " + CStr(iFlashBuf(1012, 0))
-                sMeaSetting(6, 0) = "QMAX: " + CStr(iFlashBuf(1013, 0))
+                sMeaSetting(5, 0) = "PMAX: " + CStr(iFlashBuf(INJ_AUTO_ADR_PMAX, 0))
+                sMeaSetting(6, 0) = "QMAX: " + CStr(iFlashBuf(INJ_AUTO_ADR_QMAX, 0))
                 sDataName(0, 0) = "Time[ms]"
 
-                sDataName(0, 1) = iFlashBuf(1008, 0) & ":Rotation speed[min-1]"
-                sDataName(0, 2) = iFlashBuf(1009, 0) & ":Pressure command[0.1V]"
-                sDataName(0, 3) = iFlashBuf(1009, 0) & ":Flow command[0.1V]"
-                sDataName(0, 4) = iFlashBuf(1010, 0) & ":Current of q axis[0.1Apeak]"
-                sDataName(0, 5) = iFlashBuf(1011, 0) & ":Pressure[0.1MPa]"
-                sDataName(0, 6) = iFlashBuf(1011, 0) & ":PQ number"
-                sDataName(0, 7) = iFlashBuf(1011, 0) & ":Pump double"
-                sDataName(0, 8) = iFlashBuf(1011, 0) & ":Alarm"
+                sDataName(0, 1) = iFlashBuf(AUTO_ADR_DATA_NAME1, 0) & ":Rotation speed[min-1]"
+                sDataName(0, 2) = iFlashBuf(AUTO_ADR_DATA_NAME2, 0) & ":Pressure command[0.1V]"
+                sDataName(0, 3) = iFlashBuf(AUTO_ADR_DATA_NAME2, 0) & ":Flow command[0.1V]"
+                sDataName(0, 4) = iFlashBuf(AUTO_ADR_DATA_NAME3, 0) & ":Current of q axis[0.1Apeak]"
+                sDataName(0, 5) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":Pressure[0.1MPa]"
+                sDataName(0, 6) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":PQ number"
+                sDataName(0, 7) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":Pump double"
+                sDataName(0, 8) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":Alarm"
 
             Case "EY06"
                 sDataName(0, 0) = "Time[ms]"
 
-                sDataName(0, 1) = iFlashBuf(1008, 0) & ":Rotation speed[min-1]"
-                sDataName(0, 2) = iFlashBuf(1009, 0) & ":DC voltage[V]"
-                sDataName(0, 3) = iFlashBuf(1010, 0) & ":current dq axis[0.01Arms]"
-                sDataName(0, 4) = iFlashBuf(1011, 0) & ":Pressure[0.1MPa]"
-                sDataName(0, 5) = iFlashBuf(1011, 0) & ":step out FB"
-                sDataName(0, 6) = iFlashBuf(1011, 0) & ":step out load angle"
-                sDataName(0, 7) = iFlashBuf(1011, 0) & ":Alarm"
+                sDataName(0, 1) = iFlashBuf(AUTO_ADR_DATA_NAME1, 0) & ":Rotation speed[min-1]"
+                sDataName(0, 2) = iFlashBuf(AUTO_ADR_DATA_NAME2, 0) & ":DC voltage[V]"
+                sDataName(0, 3) = iFlashBuf(AUTO_ADR_DATA_NAME3, 0) & ":current dq axis[0.01Arms]"
+                sDataName(0, 4) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":Pressure[0.1MPa]"
+                sDataName(0, 5) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":step out FB"
+                sDataName(0, 6) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":step out load angle"
+                sDataName(0, 7) = iFlashBuf(AUTO_ADR_DATA_NAME4, 0) & ":Alarm"
 
         End Select
     End Sub
@@ -115,7 +115,7 @@ Partial Friend Class frmAlarm
         gWaitDlg.Initialize(frmAlarmStr(35), 100)
 
         ' Entry 256 of row 0 is the index of the last, partly filled page.
-        iPageAll = iFlashVlc(0, 256)
+        iPageAll = iFlashVlc(0, VLC_FLASH_DRIVE_BLOCK)
         iLineEep = iFlashVlc(0, VLC_FLASH_DRIVE_PAGE)
 
         setAryNumDriveInfo()
@@ -176,9 +176,9 @@ Partial Friend Class frmAlarm
         Dim sData As String
         Dim i As Short
         Dim iAdr As Short, iBuf As Short
-        Dim iLine As Short, iProgress As Integer
-        Dim dtCrTime As String
-        Dim sAns As String
+        Dim iLine As Short, iLastRec As Integer
+        Dim sCsvFile As String
+        Dim sCmd As String
         Dim sBuf As String
         Dim sFlash As String
         Dim iEepNfor As Object
@@ -201,10 +201,10 @@ Partial Friend Class frmAlarm
         Dim iEepEvDriveBlock As Integer
         Dim iEepEvDrivePage As Integer
         Dim iFlashVlc(7, 1024) As Integer
-        Dim iEepTop As Short
+        Dim iRet As Short
         Dim iEndAdr As Short
         ' A line of 256 "0" characters is treated as the end of recorded data.
-        Dim sFlashBuf As String = New String("0"c, 256)
+        Dim sZeroLine As String = New String("0"c, 256)
 
 
         'データ格納配列用
@@ -215,7 +215,7 @@ Partial Friend Class frmAlarm
         Enabled = False
 
         ' If the save dialog is cancelled, nothing is read.
-        If getSaveFileCsv(dtCrTime) = False Then
+        If getSaveFileCsv(sCsvFile) = False Then
             MsgBox(frmAlarmStr(50), MsgBoxStyle.Information, "Information")
 
         Else
@@ -252,8 +252,8 @@ Partial Friend Class frmAlarm
 
                 ' Builds a read request from "RE" and a 4-digit hex address, e.g. 656 gives
                 ' "RE0290".
-                sAns = "RE" & Microsoft.VisualBasic.Right("0000" & Hex(iEepEvDriveBlock), 4)
-                If CommRespPacket(sAns, sData) <> frmCommu.comResult.rcvack Then
+                sCmd = "RE" & Microsoft.VisualBasic.Right("0000" & Hex(iEepEvDriveBlock), 4)
+                If CommRespPacket(sCmd, sData) <> frmCommu.comResult.rcvack Then
                     GoTo PRG_ABORT
                 End If
                 iEepNum = CInt(Val("&H" & sData.Substring(0, 4)))
@@ -268,8 +268,8 @@ Partial Friend Class frmAlarm
                 End If
 
                 '測定(EV)のページを取得
-                sAns = "RE" & Microsoft.VisualBasic.Right("0000" & Hex(iEepEvDrivePage), 4)
-                If CommRespPacket(sAns, sData) <> frmCommu.comResult.rcvack Then
+                sCmd = "RE" & Microsoft.VisualBasic.Right("0000" & Hex(iEepEvDrivePage), 4)
+                If CommRespPacket(sCmd, sData) <> frmCommu.comResult.rcvack Then
                     GoTo PRG_ABORT
                 End If
 
@@ -295,19 +295,19 @@ Partial Friend Class frmAlarm
                         ' blocks.
                         gWaitDlg.SetProgress(CInt(i * 10 + 10 * iLine / 15))
 
-                        iEepTop = CommGetFlashData(i, iLine, sFlashDrive)        'Flash情報取得
+                        iRet = CommGetFlashData(i, iLine, sFlashDrive)        'Flash情報取得
 
                         ' A reply starting with "Z0", or an all-zero line, ends the line loop. The
                         ' check after the copy then ends the block loop too.
                         If VB.Left(sFlashDrive, 2) = "Z0" _
-                                Or sFlashDrive = sFlashBuf Then
+                                Or sFlashDrive = sZeroLine Then
                             Exit For
                         End If
 
                         sFlash = VB.Left(sFlashDrive, 256)
 
                         ' Any return other than 1 from CommGetFlashData aborts the read.
-                        If iEepTop = 1 Then
+                        If iRet = frmCommu.comResult.rcvack Then
                             For iAdr = 1 To 255 Step 4
                                 ii = CType(iAdr \ 4 + (iLine * 64) + iTop, Short)
                                 ' Each word is kept as an unsigned 16-bit value from 0 to 65535.
@@ -348,7 +348,7 @@ Partial Friend Class frmAlarm
 
                     If _
                         VB.Left(sFlashDrive, 2) = "Z0" _
-                        Or sFlashDrive = sFlashBuf Then
+                        Or sFlashDrive = sZeroLine Then
                         Exit For
                     End If
 
@@ -386,12 +386,12 @@ Partial Friend Class frmAlarm
 
             ' Index of the last record (flash count plus EEP count minus one), passed on as the
             ' amount to write.
-            iProgress = iPoint + iEepNum
+            iLastRec = iPoint + iEepNum
 
             setDriveInfo()
 
             'Excel 書き込み(CSV)
-            WriteCsv(dtCrTime, iProgress)
+            WriteCsv(sCsvFile, iLastRec)
 
             gWaitDlg.CloseEx()
             frmCommu.comClose()
@@ -422,9 +422,9 @@ PRG_TIMEOUT:
         Dim sData As String
         Dim i As Short
         Dim iAdr As Short, iBuf As Short
-        Dim iLine As Short, iProgress As Integer
-        Dim dtCrTime As String
-        Dim sAns As String
+        Dim iLine As Short, iLastRec As Integer
+        Dim sCsvFile As String
+        Dim sCmd As String
         Dim sBuf As String
         Dim sFlash As String
         Dim iEepNum As Integer
@@ -448,10 +448,10 @@ PRG_TIMEOUT:
         Dim iEepEvDriveBlock As Integer
         Dim iEepEvDrivePage As Integer
         Dim iFlashVlc(7, 1024) As Integer
-        Dim iEepTop As Short
+        Dim iRet As Short
         Dim iEndAdr As Short
         Dim iLineCheck As Integer
-        Dim sFlashBuf As String = New String("0"c, 256)
+        Dim sZeroLine As String = New String("0"c, 256)
 
         'Excel 出力準備
         Dim xlsBook As Excel.Workbook = cExl.CreateBook2
@@ -495,8 +495,8 @@ PRG_TIMEOUT:
                 iEepEvDrivePage = EHUR_EEP_DRIVE_PAGE
             End If
 
-            sAns = "RE" & Microsoft.VisualBasic.Right("0000" & Hex(iEepEvDriveBlock), 4)
-            If CommRespPacket(sAns, sData) <> frmCommu.comResult.rcvack Then
+            sCmd = "RE" & Microsoft.VisualBasic.Right("0000" & Hex(iEepEvDriveBlock), 4)
+            If CommRespPacket(sCmd, sData) <> frmCommu.comResult.rcvack Then
                 GoTo PRG_ABORT
             End If
             iEepNum = CInt(Val("&H" & sData.Substring(0, 4)))
@@ -509,8 +509,8 @@ PRG_TIMEOUT:
             End If
 
             '測定(EV)のページを取得
-            sAns = "RE" & Microsoft.VisualBasic.Right("0000" & Hex(iEepEvDrivePage), 4)
-            If CommRespPacket(sAns, sData) <> frmCommu.comResult.rcvack Then
+            sCmd = "RE" & Microsoft.VisualBasic.Right("0000" & Hex(iEepEvDrivePage), 4)
+            If CommRespPacket(sCmd, sData) <> frmCommu.comResult.rcvack Then
                 GoTo PRG_ABORT
             End If
 
@@ -530,16 +530,16 @@ PRG_TIMEOUT:
 
                     gWaitDlg.SetProgress(CInt(i * 10 + 10 * iLine / 15))
 
-                    iEepTop = CommGetFlashData(i, iLine, sFlashDrive)        'Flash情報取得
+                    iRet = CommGetFlashData(i, iLine, sFlashDrive)        'Flash情報取得
 
                     If VB.Left(sFlashDrive, 2) = "Z0" _
-                            Or sFlashDrive = sFlashBuf Then
+                            Or sFlashDrive = sZeroLine Then
                         Exit For
                     End If
 
                     sFlash = VB.Left(sFlashDrive, 256)
 
-                    If iEepTop = 1 Then
+                    If iRet = frmCommu.comResult.rcvack Then
                         For iAdr = 1 To 255 Step 4
                             ii = CType(iAdr \ 4 + (iLine * 64) + iTop, Short)
                             iFlashBuf(ii, 0) = CInt(Val("&H" & Microsoft.VisualBasic.Mid(sFlash, iAdr, 4)) And &HFFFF&)
@@ -572,7 +572,7 @@ PRG_TIMEOUT:
 
                 If _
                     VB.Left(sFlashDrive, 2) = "Z0" _
-                    Or sFlashDrive = sFlashBuf Then
+                    Or sFlashDrive = sZeroLine Then
                     Exit For
                 End If
 
@@ -606,16 +606,16 @@ PRG_TIMEOUT:
         End If
 
         ' Index of the last record. The graph below is given this value plus one.
-        iProgress = iPoint + iEepRecordNum
+        iLastRec = iPoint + iEepRecordNum
 
         setDriveInfo()
 
         'Excel 表示
         WriteExcelMeaDataInfo(sheetData)
         WriteExcelMeaData(sheetData, lAryTime, lMeaData)
-        ' The chart uses rows starting at 4 as drawn by WriteExcelMeaData, covering iProgress + 1
+        ' The chart uses rows starting at 4 as drawn by WriteExcelMeaData, covering iLastRec + 1
         ' records.
-        WriteExcelGraph(sheetData, 4, iProgress + 1, "time[h]")
+        WriteExcelGraph(sheetData, 4, iLastRec + 1, "time[h]")
 
 PRG_END:
         WriteExcelEnd()

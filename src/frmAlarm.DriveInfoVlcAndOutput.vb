@@ -25,9 +25,7 @@ Partial Friend Class frmAlarm
         Dim tData() As moduleCommVlc.typVLCdata
         Dim iNums(6, 1024) As Integer
 
-        Dim sAdrMax As String
         Dim piRcvAdrMax As String
-        Dim bEnd As Boolean
 
         Dim iRcvNums As Integer
         Dim iRcvValues(100) As Integer
@@ -75,17 +73,14 @@ Partial Friend Class frmAlarm
             lRcd = 0
 
             cVlc.readBuf(tData)
-            sAdrMax = getEmptyMax(iNums)
-            gWaitDlg.lblMsg.Text = MakeStr(frmAlarmStr(66), piRcvAdrMax, sAdrMax)
+            gWaitDlg.lblMsg.Text = MakeStr(frmAlarmStr(66), piRcvAdrMax, getEmptyMax(iNums))
 
             ' tData stays Nothing when no response came in; the completion check still runs.
             If Not VB.IsNothing(tData) Then
                 Call VlcSutData2Drive(iNums, iFlash, tData, piRcvAdrMax)
             End If
 
-            bEnd = VclJudgeCommFin(iNums, lRcd, 6)
-
-            If bEnd = True Then Exit Do
+            If VclJudgeCommFin(iNums, lRcd, 6) = True Then Exit Do
 
             gWaitDlg.SetProgress(lRcd + 1)
             If gWaitDlg.miState <> 0 Then GoTo SUB_EXIT
@@ -148,7 +143,7 @@ SUB_EXIT:
         Dim lIdx As Integer
         Dim iCnt As Integer
         Dim iAddr As Integer
-        Dim lAddr As Long
+        Dim lRow As Long
         Dim iAdr As Integer
         ' The S suffix makes a Short literal; 2047 is the same mask as &H7FF.
         Const MASK_ADDR As Integer = 2047S
@@ -162,7 +157,7 @@ SUB_EXIT:
 
                 ' The top nibble of the address word picks the row and the low 11 bits the start
                 ' address; for example &H2005 gives row 2 and address 5.
-                lAddr = ((tData(lIdx).iWd(0)) >> 12) And &HF
+                lRow = ((tData(lIdx).iWd(0)) >> 12) And &HF
 
                 For iCnt = 0 To 6
                     iAdr = iAddr + iCnt
@@ -170,12 +165,12 @@ SUB_EXIT:
                     ' addresses; any that reach 1024 or beyond are dropped.
                     If (iAdr < 1024) Then
 
-                        iNums(lAddr, iAdr) = 1
-                        lValues(lAddr, iAdr) = tData(lIdx).iWd(iCnt + 1)
+                        iNums(lRow, iAdr) = 1
+                        lValues(lRow, iAdr) = tData(lIdx).iWd(iCnt + 1)
 
                         ' Holds the last stored row-address pair, which the next loop pass shows
                         ' in the wait dialog.
-                        piRcvAdrMax = CStr(lAddr) & "-" & iAdr
+                        piRcvAdrMax = CStr(lRow) & "-" & iAdr
 
                     End If
 
@@ -264,7 +259,7 @@ ErrorHandler:
         ReDim lMeaData(DRIVE_INFO_DATA_TOTAL - 1, 3)
         ReDim sDataName(0 To 0, 0 To MEA_DATA_NUM + 1)
 
-        ReDim iFlashBuf(6143, 0)
+        ReDim iFlashBuf(DRIVE_INFO_FLASH_SIZE_WD - 1, 0)
 
         ReDim lAryTime(DRIVE_INFO_DATA_TOTAL - 1, 0)
     End Sub
@@ -304,13 +299,13 @@ ErrorHandler:
 
         Dim iColor(20) As Integer
         Dim lGraphLineColor() As Integer
-        Dim lGraphLineStyle() As Integer
+        Dim lGraphLineWeight() As Integer
 
         'データシートのデータに基づきグラフを作成する。
         graph = cExl.writeGraph2(exl, "A13", lRows, lCols, sTimeLabel, "time[ms]")
 
         ReDim lGraphLineColor(MEA_DATA_NUM - 1)
-        ReDim lGraphLineStyle(MEA_DATA_NUM - 1)
+        ReDim lGraphLineWeight(MEA_DATA_NUM - 1)
 
         iColor(0) = &HFF0000 '青
         iColor(1) = &HFF '赤
@@ -327,13 +322,13 @@ ErrorHandler:
         Next iGrpRow
 
         For iGrpRow = 0 To MEA_DATA_NUM - 1
-            lGraphLineStyle(iGrpRow) = -4138
+            lGraphLineWeight(iGrpRow) = -4138
         Next iGrpRow
 
         '''''''''''''''''''''''''''''''''''''''''
         'グラフラインのカラー＆スタイル設定
         '''''''''''''''''''''''''''''''''''''''''
-        cExl.writeGraphLineSet(graph, lGraphLineColor, lGraphLineStyle)
+        cExl.writeGraphLineSet(graph, lGraphLineColor, lGraphLineWeight)
 
     End Sub
 
@@ -480,14 +475,11 @@ ErrorHandler:
     ''' </summary>
     Private Function GetEHUType() As Short
 
-        Dim sHWID As String
-
-        sHWID = Mid(gsCrRomType, 3, 2)
-        Select Case sHWID
+        Select Case Mid(gsCrRomType, 3, 2)
             Case "06"
-                GetEHUType = 0
+                GetEHUType = EHU_40
             Case "10"
-                GetEHUType = 1
+                GetEHUType = EHU_R40
         End Select
 
     End Function
@@ -500,14 +492,14 @@ ErrorHandler:
         Dim sAlarmName As String
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 sAlarmName = cAlarmDef.getTypeAlarmEco(giCrAppNum, gsCrRevType, CType(Val(CStr(lAlmNum Mod 100)), Short))
 
-            Case 0
+            Case COMM_TYPE_SUT
 
                 sAlarmName = cAlarmDef.getTypeAlarmSUT(giCrAppNum, gsCrRevType, CType(Val(CStr(lAlmNum Mod 100)), Short))
 
-            Case 4
+            Case COMM_TYPE_MC
 
                 ' Application 4 maps to 4 and application 1 maps to 1; every other application
                 ' maps to 3.
@@ -520,16 +512,16 @@ ErrorHandler:
                 End If
 
 
-            Case 5
+            Case COMM_TYPE_NECO
                 sAlarmName = cAlarmDef.getTypeAlarmNEco(0, gsCrRevType, CType(Val(CStr(lAlmNum Mod 100)), Short))
 
-            Case 3
+            Case COMM_TYPE_IMS
                 sAlarmName = (cAlarmDef.getTypeAlarmIMS(giCrAppNum, gsCrRevType, CType(Val(CStr(lAlmNum)), Short)))
 
-            Case 2
+            Case COMM_TYPE_AKZ
                 sAlarmName = cAlarmDef.getTypeAlarmAkz(giCrAppNum, gsCrRevType, CType(Val(CStr(lAlmNum)), Short))
 
-            Case 6
+            Case COMM_TYPE_DPSL
                 sAlarmName = cAlarmDef.getTypeAlarmDPSL(giCrAppNum, gsCrRevType, CType(Val(CStr(lAlmNum)), Short))
         End Select
 

@@ -19,7 +19,7 @@ Partial Class frmAlarm
         ' not written here. The grid needs at least 3 columns and 35 rows, or Item throws
         ' ArgumentOutOfRangeException.
         With flxAlarmInfo
-            Dim iColNum As Integer = 1
+            Dim iColNum As Integer = COL_ALM_FIX_NAME
             ' Rows are written in string-table order, not row order: indexes 8 to 14 land on rows
             ' 1, 4, 3, 5, 2, 6, 7. When moving a row, move its unit line in the second block by
             ' row number, not by position in the list.
@@ -55,12 +55,12 @@ Partial Class frmAlarm
             .Item(iColNum, 30).Value = frmAlarmStr(57) '  "Supply Curr rms"
             .Item(iColNum, 31).Value = frmAlarmStr(58) '  "Supply Speed"
             ' Row 32 is never written here, so it keeps whatever it held before this call.
-            For i = 33 To 34
+            For i = 33 To ALM_INFO_TOTAL
                 .Item(iColNum, i).Value = STR_NO_DATA
             Next
             ' frmAlarmStr(26) and frmAlarmStr(36) are shared unit texts taken from the language
             ' table, while the other units are fixed literals.
-            iColNum = 2
+            iColNum = COL_ALM_FIX_UNIT
             .Item(iColNum, 1).Value = "-"
             .Item(iColNum, 4).Value = "MPa"
             .Item(iColNum, 3).Value = "min-1"
@@ -92,7 +92,7 @@ Partial Class frmAlarm
             .Item(iColNum, 29).Value = "%"
             .Item(iColNum, 30).Value = "-"
             .Item(iColNum, 31).Value = "-"
-            For i = 33 To 34
+            For i = 33 To ALM_INFO_TOTAL
                 .Item(iColNum, i).Value = "-"
             Next
         End With
@@ -107,7 +107,7 @@ Partial Class frmAlarm
         'NecoRF Alarm 초기화
         Dim i As Integer
         With flxAlarmInfo
-            Dim iColNum As Integer = 1
+            Dim iColNum As Integer = COL_ALM_FIX_NAME
             .Item(iColNum, 1).Value = frmAlarmStr(8) '  "Hyd. Press."
             .Item(iColNum, 4).Value = frmAlarmStr(9)
             .Item(iColNum, 3).Value = frmAlarmStr(10)
@@ -138,10 +138,10 @@ Partial Class frmAlarm
             .Item(iColNum, 28).Value = frmAlarmStr(73)
             .Item(iColNum, 29).Value = frmAlarmStr(75) '  "CapOhmic"
             .Item(iColNum, 30).Value = frmAlarmStr(76) '  "DC-Link Res"
-            For i = 33 To 34
+            For i = 33 To ALM_INFO_TOTAL
                 .Item(iColNum, i).Value = STR_NO_DATA
             Next
-            iColNum = 2
+            iColNum = COL_ALM_FIX_UNIT
             .Item(iColNum, 1).Value = "-"
             .Item(iColNum, 4).Value = "MPa"
             .Item(iColNum, 3).Value = "min-1"
@@ -172,7 +172,7 @@ Partial Class frmAlarm
             .Item(iColNum, 28).Value = "ms"
             .Item(iColNum, 29).Value = "uF"
             .Item(iColNum, 30).Value = "ohm"
-            For i = 33 To 34
+            For i = 33 To ALM_INFO_TOTAL
                 .Item(iColNum, i).Value = "-"
             Next
         End With
@@ -185,7 +185,7 @@ Partial Class frmAlarm
     Private Sub setInitImsFlexGrid()
         Dim i As Integer
         With flxAlarmInfo
-            Dim iColNum As Integer = 1
+            Dim iColNum As Integer = COL_ALM_FIX_NAME
             .Item(iColNum, 1).Value = frmAlarmStrIMS(1)
             .Item(iColNum, 2).Value = frmAlarmStrIMS(2)
             .Item(iColNum, 3).Value = frmAlarmStrIMS(3)
@@ -206,10 +206,10 @@ Partial Class frmAlarm
             .Item(iColNum, 18).Value = frmAlarmStrIMS(18)
             ' Rows 19 to 34 get "No Data" in both columns, whereas the NEco grids put "-" in the
             ' unit column.
-            For i = 19 To 34
+            For i = 19 To ALM_INFO_TOTAL
                 .Item(iColNum, i).Value = STR_NO_DATA
             Next
-            iColNum = 2
+            iColNum = COL_ALM_FIX_UNIT
             .Item(iColNum, 1).Value = "-"
             .Item(iColNum, 2).Value = "-"
             .Item(iColNum, 3).Value = frmAlarmStr(26)
@@ -228,7 +228,7 @@ Partial Class frmAlarm
             .Item(iColNum, 16).Value = "Vdc"
             .Item(iColNum, 17).Value = "deg."
             .Item(iColNum, 18).Value = "%"
-            For i = 19 To 34
+            For i = 19 To ALM_INFO_TOTAL
                 .Item(iColNum, i).Value = STR_NO_DATA
             Next
         End With
@@ -240,7 +240,7 @@ Partial Class frmAlarm
     Private Sub setInitDpslFlexGrid()
         Dim i As Integer
         With flxAlarmInfo
-            Dim iColNum As Integer = 1
+            Dim iColNum As Integer = COL_ALM_FIX_NAME
             .Item(iColNum, 1).Value = frmAlarmStrDPSL(1)
             .Item(iColNum, 2).Value = frmAlarmStrDPSL(2)
             .Item(iColNum, 3).Value = frmAlarmStrDPSL(3)
@@ -257,10 +257,10 @@ Partial Class frmAlarm
             .Item(iColNum, 14).Value = frmAlarmStrDPSL(14)
             .Item(iColNum, 15).Value = frmAlarmStrDPSL(15)
             ' Rows 16 to 34 get "No Data" in both columns.
-            For i = 16 To 34
+            For i = 16 To ALM_INFO_TOTAL
                 .Item(iColNum, i).Value = STR_NO_DATA
             Next
-            iColNum = 2
+            iColNum = COL_ALM_FIX_UNIT
             .Item(iColNum, 1).Value = "-"
             .Item(iColNum, 2).Value = "-"
             .Item(iColNum, 3).Value = "-"
@@ -276,7 +276,7 @@ Partial Class frmAlarm
             .Item(iColNum, 13).Value = "-"
             .Item(iColNum, 14).Value = "-"
             .Item(iColNum, 15).Value = "-"
-            For i = 16 To 34
+            For i = 16 To ALM_INFO_TOTAL
                 .Item(iColNum, i).Value = STR_NO_DATA
             Next
         End With
@@ -292,8 +292,8 @@ Partial Class frmAlarm
         Dim j As Object
         ' i is the column (1 for labels, 2 for units), not a row.
         Dim i As Short
-        If CommonLib.giCrAppNum = 0 Then       ' ADEC
-            i = 1
+        If CommonLib.giCrAppNum = BRAND_MODE.MODE_STD Then       ' ADEC
+            i = COL_ALM_FIX_NAME
             flxAlarmInfo(i, 2).Value = frmAlarmStrAkz(1) '  "Start Mode"
             flxAlarmInfo(i, 3).Value = frmAlarmStrAkz(2) '  "State-Name"
             flxAlarmInfo(i, 4).Value = frmAlarmStrAkz(3) '  "State-Code"
@@ -308,10 +308,10 @@ Partial Class frmAlarm
             flxAlarmInfo(i, 13).Value = frmAlarmStrAkz(12) '  "Ext.Shutdown"
 
             ' ADEC uses rows 2 to 13, and rows 14 to 34 are marked unused.
-            For j = 14 To 34
+            For j = 14 To ALM_INFO_TOTAL
                 flxAlarmInfo(i, j).Value = STR_NO_DATA
             Next
-            i = 2
+            i = COL_ALM_FIX_UNIT
             flxAlarmInfo(i, 2).Value = frmAlarmStr(36)
             flxAlarmInfo(i, 3).Value = frmAlarmStr(36)
             flxAlarmInfo(i, 4).Value = frmAlarmStr(36)
@@ -324,14 +324,14 @@ Partial Class frmAlarm
             flxAlarmInfo(i, 11).Value = "V"
             flxAlarmInfo(i, 12).Value = "A"
             flxAlarmInfo(i, 13).Value = "min"
-            For j = 14 To 34
+            For j = 14 To ALM_INFO_TOTAL
                 flxAlarmInfo(i, j).Value = "-"
             Next
         Else          ' UNIC,IncontActrics
             ' String indexes skip around in this branch. Entries 13 and 14 sit on rows 10 and 11,
             ' and entries 15 and 16 sit on rows 14 and 15. Row 6 has no entry and shows "No Data",
             ' with a unit still written beside it.
-            i = 1
+            i = COL_ALM_FIX_NAME
             flxAlarmInfo(i, 2).Value = frmAlarmStrAkz(1)
             flxAlarmInfo(i, 3).Value = frmAlarmStrAkz(2)
             flxAlarmInfo(i, 4).Value = frmAlarmStrAkz(3)
@@ -363,7 +363,7 @@ Partial Class frmAlarm
 
             ' This branch writes only rows 2 to 27, so rows 28 to 34 keep whatever they held
             ' before in both columns.
-            i = 2
+            i = COL_ALM_FIX_UNIT
             flxAlarmInfo(i, 2).Value = frmAlarmStr(36)
             flxAlarmInfo(i, 3).Value = frmAlarmStr(36)
             flxAlarmInfo(i, 4).Value = frmAlarmStr(36)

@@ -27,7 +27,7 @@ Partial Friend Class frmAlarm
         If CommHyb.getUnitInfo() = frmCommu.comResult.rcvack Then
 
             '選択領域の判定
-            If giCommType <> 2 Then
+            If giCommType <> COMM_TYPE_AKZ Then
 
                 '比較再生モデルより選択してください
                 s = MakeStr(frmAlarmStr(43), "Type:" + gsCrRomType + "-" + gsCrRevType, 0)
@@ -56,14 +56,14 @@ Partial Friend Class frmAlarm
 
                     ' The progress maximum is adred - adrst, and the loop below runs inclusive
                     ' from adrst to adred, so the last SetProgress call equals the maximum.
-                    gWaitDlg.Initialize(frmAlarmStr(38), CShort(adred - adrst))
+                    gWaitDlg.Initialize(frmAlarmStr(38), adred - adrst)
                     gWaitDlg.cmdCancelVisible(False)
                     gWaitDlg.Show()
                     For i = adrst To adred
                         ' Any non-ACK write aborts at once, so the remaining addresses, the
                         ' checksum and the SPE-mode reset are all skipped.
                         If CommHyb.CommSetParaData(i, 0) <> frmCommu.comResult.rcvack Then GoTo ExitHandler
-                        gWaitDlg.SetProgress(CShort(i - adrst))
+                        gWaitDlg.SetProgress(i - adrst)
                     Next
                     'チェックサム
                     If giCrAppNum = BRAND_MODE.MODE_STD Then
@@ -126,12 +126,12 @@ ExitHandler:
         '機種ごとの表示項目と警報履歴データ数
         Call setInitFlexGrid()
         Select Case giCommType
-            Case 0
+            Case COMM_TYPE_SUT
                 iCommDataTotal = COMM_DATA_TOTAL_SUT
-            Case 1
+            Case COMM_TYPE_ECO
                 iCommDataTotal = COMM_DATA_TOTAL_ECO
                 If CommHyb.cnvRev2Num(gsCrRevType) >= CommHyb.cnvRev2Num(CStr(ECO_REV_HISTORY2)) Then iCommDataTotal = COMM_DATA_TOTAL_ECO2
-            Case 2
+            Case COMM_TYPE_AKZ
                 Call setInitAkzFlexGrid()
                 Select Case giCrAppNum
                     Case BRAND_MODE.MODE_CNR
@@ -141,15 +141,15 @@ ExitHandler:
                     Case Else
                         iCommDataTotal = COMM_DATA_TOTAL_AKZ
                 End Select
-            Case 3
+            Case COMM_TYPE_IMS
                 Call setInitImsFlexGrid()
                 iCommDataTotal = COMM_DATA_TOTAL_IMS
-            Case 4
+            Case COMM_TYPE_MC
                 iCommDataTotal = COMM_DATA_TOTAL_MC_SUT
-            Case 5
+            Case COMM_TYPE_NECO
                 If GetEHUType() = EHU_R40 Then Call setInitNEcoRFlexGrid() Else Call setInitNEcoFlexGrid()
                 iCommDataTotal = COMM_DATA_TOTAL_NECO
-            Case 6
+            Case COMM_TYPE_DPSL
                 Call setInitDpslFlexGrid()
                 iCommDataTotal = COMM_DATA_TOTAL_DPSL
         End Select
@@ -199,7 +199,7 @@ ExitHandler:
             If gbVlcMode Then
                 ReDim lData(iCommDataTotal)
                 Array.Copy(lValues, i * (iCommDataTotal + 1), lData, 0, iCommDataTotal + 1)
-            ElseIf giCommType = 2 Then
+            ElseIf giCommType = COMM_TYPE_AKZ Then
                 ANo = giCrAppNum * cAlarmDef.AKZ_SERIES + i
                 If ReadAlarmAkz(ANo, lData) <> 1 Then GoTo ExitHandler
             Else
@@ -329,7 +329,7 @@ ExitHandler:
         ' アラーム情報 
 
         Me.flxAlarmInfo.ColumnCount = 13
-        Me.flxAlarmInfo.RowCount = ALM_NECOR_DC_EXCITAITION__SAFETY_TIME
+        Me.flxAlarmInfo.RowCount = 28
 
         'iniファイル処理
 
@@ -380,17 +380,17 @@ ExitHandler:
 
     Private Function ReadDefFile(ByRef sFileName As String) As Object
 
-        Dim llang As String
+        Dim sLang As String
 
-        llang = prof.ReadValue("user", "LanguageSetting")
+        sLang = prof.ReadValue("user", "LanguageSetting")
 
 
         ' "0" selects English, "1" selects Japanese, and any other value falls back to English.
-        If llang = "0" Then
+        If sLang = "0" Then
 
             ChDir(My.Application.Info.DirectoryPath + "\VLC\AlarmHistory\English")
 
-        ElseIf llang = "1" Then
+        ElseIf sLang = "1" Then
 
             ChDir(My.Application.Info.DirectoryPath + "\VLC\AlarmHistory\Japanese")
         Else
@@ -452,10 +452,7 @@ ExitHandler:
         Dim iAlmStatData(8) As Integer  'アラームステータス
         '全アラーム分
 
-        Dim iAlarmDataNum As Integer
-
-        iAlarmDataNum = tData.GetUpperBound(0)
-        For i = 0 To iAlarmDataNum
+        For i = 0 To tData.GetUpperBound(0)
 
             '未使用の測定タイプを破棄
             If tData(i).bFtype = miFtype And tData(i).sEcode = "    " Then
@@ -515,7 +512,7 @@ ExitHandler:
                         End Select
 
                         'アラーム表示内容フォーマット
-                        flxAlarmInfo.Item(3 + p, 1).Value = sData(1)
+                        flxAlarmInfo.Item(COL_ALM_FIX_DATA + p, 1).Value = sData(1)
 
                     End If
 
@@ -523,7 +520,7 @@ ExitHandler:
                     ' status 32 needs at least 33 columns.
                     If iAlmStatData(j) > 0 And iAlmStatData(j) <= iNums.GetUpperBound(1) Then
                         '内容フォーマット
-                        flxAlarmInfo.Item(3 + p, iAlmStatData(j)).Value = sData(iAlmStatData(j))
+                        flxAlarmInfo.Item(COL_ALM_FIX_DATA + p, iAlmStatData(j)).Value = sData(iAlmStatData(j))
                         iNums(p, iAlmStatData(j)) = 1
                     End If
                 Next

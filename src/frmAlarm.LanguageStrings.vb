@@ -62,13 +62,10 @@ Partial Friend Class frmAlarm
         frmAlarmStr(22) = GetStrTbl("frmAlarmStr(22)")
         frmAlarmStr(23) = GetStrTbl("frmAlarmStr(23)")
         frmAlarmStr(24) = GetStrTbl("frmAlarmStr(24)")
-        ' &H19 is 25, so the key and the index still agree. The same constant places
-        ' frmAlarmStrAkz(25) further down.
-        frmAlarmStr(COMM_NECOR_DC_EXCITAITION__SAFETY_TIME) = GetStrTbl("frmAlarmStr(25)")
+        frmAlarmStr(25) = GetStrTbl("frmAlarmStr(25)")
         frmAlarmStr(26) = GetStrTbl("frmAlarmStr(26)")
         frmAlarmStr(27) = GetStrTbl("frmAlarmStr(27)")
-        ' &H1C is 28, matching the frmAlarmStr(28) key.
-        frmAlarmStr(ALM_NECOR_DC_EXCITAITION__SAFETY_TIME) = GetStrTbl("frmAlarmStr(28)")
+        frmAlarmStr(28) = GetStrTbl("frmAlarmStr(28)")
         frmAlarmStr(29) = GetStrTbl("frmAlarmStr(29)")
         frmAlarmStr(30) = GetStrTbl("frmAlarmStr(30)")
         '0i-C用/0i-Asp/0i-Bsp  2001-Jun-01/2001-May-28追加
@@ -87,9 +84,7 @@ Partial Friend Class frmAlarm
         frmAlarmStr(41) = GetStrTbl("frmAlarmStr(41)")
         frmAlarmStr(42) = GetStrTbl("frmAlarmStr(42)") '0107
         frmAlarmStr(43) = GetStrTbl("frmAlarmStr(43)") '0108
-        ' VK_SNAPSHOT is only used as an index here. &H2C is 44, which puts the frmAlarmStr(44)
-        ' text in slot 44.
-        frmAlarmStr(VK_SNAPSHOT) = GetStrTbl("frmAlarmStr(44)") 'xx 0 xx 00 0 1 0 0 00 IMSエラー
+        frmAlarmStr(44) = GetStrTbl("frmAlarmStr(44)") 'xx 0 xx 00 0 1 0 0 00 IMSエラー
         frmAlarmStr(45) = GetStrTbl("frmAlarmStr(45)") 'xx 0 xx 00 0 0 1xxから↓に変更
         frmAlarmStr(46) = GetStrTbl("frmAlarmStr(46)") 'xx 1 xx 0x0 0 0 x x x x
         frmAlarmStr(47) = GetStrTbl("frmAlarmStr(47)")
@@ -127,9 +122,7 @@ Partial Friend Class frmAlarm
         frmAlarmStr(75) = GetStrTbl("frmAlarmStr(75)") '0121
         '0122        2016-3-3追加
         frmAlarmStr(76) = GetStrTbl("frmAlarmStr(76)") '0122 xx 1 xx 000 0 1 x x
-        ' &H4D is 77, so this fills slot 77 from the frmAlarmStr(77) key. The key number and the
-        ' index must stay equal.
-        frmAlarmStr(VLC_AREA_DRIVE_DATA) = GetStrTbl("frmAlarmStr(77)") '0123 xx x xx xx1 0 x x x
+        frmAlarmStr(77) = GetStrTbl("frmAlarmStr(77)") '0123 xx x xx xx1 0 x x x
         frmAlarmStr(78) = GetStrTbl("frmAlarmStr(78)") '0124 xx 1 xx 000 0 0 x x
 
         frmAlarmStrAkz(1) = GetStrTbl("frmAlarmStrAkz(1)")
@@ -156,9 +149,8 @@ Partial Friend Class frmAlarm
         frmAlarmStrAkz(22) = GetStrTbl("frmAlarmStrAkz(22)")
         frmAlarmStrAkz(23) = GetStrTbl("frmAlarmStrAkz(23)")
         frmAlarmStrAkz(24) = GetStrTbl("frmAlarmStrAkz(24)")
-        ' Only slots 1 to 25 of frmAlarmStrAkz are filled. The last one comes through the
-        ' constant, which is &H19 = 25.
-        frmAlarmStrAkz(COMM_NECOR_DC_EXCITAITION__SAFETY_TIME) = GetStrTbl("frmAlarmStrAkz(25)")
+        ' Only slots 1 to 25 of frmAlarmStrAkz are filled.
+        frmAlarmStrAkz(25) = GetStrTbl("frmAlarmStrAkz(25)")
 
 
         '90i 2001-May-12追加。'ウォームアップ暖機運転初期化

@@ -9,7 +9,7 @@ Partial Friend Class frmAlarm
 	Public Function convAlarmInfoNEco(ByRef lData() As Integer) As String()
 
 		' Entries 0 to 34 exist, and any entry not assigned below is returned as Nothing.
-		Dim strData(34) As String
+		Dim strData(ALM_INFO_TOTAL) As String
 		Dim cQPString As New QPString
 		Dim cQPUtility As New QPUtility
         
@@ -59,13 +59,13 @@ Partial Friend Class frmAlarm
 		' With type 0, entries 28 to 31 hold the high and low bytes of two words. Any type other
 		' than 0 or 1 leaves entries 28 to 31 Nothing.
 		Select Case GetEHUType()
-			Case 0
-				strData(28) = CStr(CInt((lData(25) And 65535) \ 256))
-				strData(29) = CStr(CInt((lData(25) And 65535) Mod 256))
+			Case EHU_40
+				strData(28) = CStr((lData(25) And 65535) \ 256)
+				strData(29) = CStr((lData(25) And 65535) Mod 256)
 
-				strData(30) = CStr(CInt((lData(26) And 65535) \ 256))
-				strData(31) = CStr(CInt((lData(26) And 65535) Mod 256))
-			Case 1
+				strData(30) = CStr((lData(26) And 65535) \ 256)
+				strData(31) = CStr((lData(26) And 65535) Mod 256)
+			Case EHU_R40
 				strData(28) = CStr(lData(25))
 				strData(29) = CStr(lData(26))
 				strData(30) = CStr(lData(27) / 100)
@@ -75,7 +75,7 @@ Partial Friend Class frmAlarm
         
 		Dim lSecTmp As Integer
 		' The counter ticks every 5 seconds. Example: 1000 gives 5000 s, shown as "1h23m20s".
-		lSecTmp = CInt(lData(2) * 5)
+		lSecTmp = lData(2) * 5
         
 		lHour = lSecTmp \ 3600
 		lMin = (lSecTmp Mod 3600) \ 60
@@ -109,7 +109,7 @@ Partial Friend Class frmAlarm
 
 	Public Function convAlarmInfoECO(ByRef lData() As Integer) As String()
         
-		Dim ret(34) As String
+		Dim ret(ALM_INFO_TOTAL) As String
         
 		Dim lHour As Integer
 		Dim lMin As Integer
@@ -130,7 +130,7 @@ Partial Friend Class frmAlarm
 		ret(13) = CStr(lData(1) * 100)
         
 		Dim lSecTmp As Integer
-		lSecTmp = CInt(lData(2) * 5)
+		lSecTmp = lData(2) * 5
         
 		lHour = lSecTmp \ 3600
 		lMin = (lSecTmp Mod 3600) \ 60
@@ -139,7 +139,7 @@ Partial Friend Class frmAlarm
         
 		' Entries 3 and 16 to 19 are filled only from revision 4900 on. Older revisions leave them
 		' Nothing.
-		If Not (CommHyb.cnvRev2Num(CommHyb.cnvRev2Num(gsCrRevType)) < CommHyb.cnvRev2Num(CommHyb.cnvRev2Num(4900))) Then
+		If Not (CommHyb.cnvRev2Num(CommHyb.cnvRev2Num(gsCrRevType)) < CommHyb.cnvRev2Num(CommHyb.cnvRev2Num(ECO_REV_HISTORY2))) Then
             
 			lData(3) = lData(3) And 65535
 			lData(4) = lData(4) And 65535
@@ -174,7 +174,7 @@ Partial Friend Class frmAlarm
 
 	Public Function convAlarmInfoAKZ(ByRef lData() As Integer, ByRef iAlmNum As Object) As String()
         
-		Dim strData(34) As String
+		Dim strData(ALM_INFO_TOTAL) As String
         
 		Dim cQPUtility As New QPUtility
         
@@ -184,7 +184,7 @@ Partial Friend Class frmAlarm
         
 		' iAlmNum is an Object, so this comparison is resolved at run time under Option Strict
 		' Off.
-		If giCrAppNum = 0 And iAlmNum = 0 Then
+		If giCrAppNum = BRAND_MODE.MODE_STD And iAlmNum = 0 Then
             
 			strData(2) = VB6.Format(cQPUtility.signed(lData(1)) / 10, "0.0")
 			strData(3) = VB6.Format(cQPUtility.signed(lData(2)) / 10, "0.0")
@@ -204,7 +204,7 @@ Partial Friend Class frmAlarm
             
 			strData(13) = CStr(lData(12) \ 60)
             
-        ElseIf (giCrAppNum = 9) Then
+        ElseIf (giCrAppNum = BRAND_MODE.MODE_CNR) Then
 
             strData(2) = VB6.Format(cQPUtility.signed(lData(1)) / 10, "0.0")
             strData(3) = VB6.Format(cQPUtility.signed(lData(2)) / 10, "0.0")
@@ -289,9 +289,9 @@ Partial Friend Class frmAlarm
 		strData = convAlarmInfo(lData, iAlmNum)
 		' Preserve keeps the entries already converted and extends the result to 30 entries. lData
 		' must hold at least 29 words.
-		ReDim Preserve strData(29)
-		strData(28) = CommHyb.convData2hm(lData(27))
-		strData(29) = CStr(lData(28))
+		ReDim Preserve strData(WARN_TOTAL_AKZ9)
+		strData(WARN_AKZ9_WARNING_TTIME_L) = CommHyb.convData2hm(lData(COMM9_WARN_TIME_L))
+		strData(WARN_AKZ9_WARNING_TTIME_H) = CStr(lData(COMM9_WARN_TIME_H))
         
 		convWarnInfoAKZ9 = VB6.CopyArray(strData)
         

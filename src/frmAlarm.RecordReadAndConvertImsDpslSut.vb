@@ -14,7 +14,7 @@ Partial Friend Class frmAlarm
 	'<<RET: -1:NG, 1:OK
 	'''''''''''''''''''''''''''''''
 	Public Function ReadAlarm(ByRef ANo As Short, ByRef lData() As Integer) As Short
-		Dim hr As Short
+		Dim iItem As Short
 		Dim lBuf() As Integer
 		' Stays -1 on any failed reply, and lData is then left untouched.
 		ReadAlarm = -1
@@ -22,21 +22,21 @@ Partial Friend Class frmAlarm
 		'警報履歴読込み
 		If ANo >= 1 And ANo <= 10 Then
 			ReDim lBuf(iCommDataTotal)
-			For hr = 0 To iCommDataTotal
-				If hr >= 22 Then
-					' From hr 22 on, addresses run from 260 upward, so 120, 190, 200 and 250 are
-					' never read, e.g. hr 22 reads 260.
-					If CommHyb.CommGetAlarmHistory(ANo, ((hr + 1 + 2 + 1) * 10), lBuf(hr)) <> frmCommu.comResult.rcvack Then Exit Function
-				ElseIf hr >= 18 Then
-					' hr 18 to 21 read addresses 210 to 240.
-					If CommHyb.CommGetAlarmHistory(ANo, ((hr + 1 + 2) * 10), lBuf(hr)) <> frmCommu.comResult.rcvack Then Exit Function
-				ElseIf hr >= 12 Then
-					' hr 12 to 17 read addresses 130 to 180, so hr 12 reads 130.
-					If CommHyb.CommGetAlarmHistory(ANo, ((hr + 1) * 10), lBuf(hr)) <> frmCommu.comResult.rcvack Then Exit Function
+			For iItem = 0 To iCommDataTotal
+				If iItem >= 22 Then
+					' From iItem 22 on, addresses run from 260 upward, so 120, 190, 200 and 250 are
+					' never read, e.g. iItem 22 reads 260.
+					If CommHyb.CommGetAlarmHistory(ANo, ((iItem + 1 + 2 + 1) * 10), lBuf(iItem)) <> frmCommu.comResult.rcvack Then Exit Function
+				ElseIf iItem >= 18 Then
+					' iItem 18 to 21 read addresses 210 to 240.
+					If CommHyb.CommGetAlarmHistory(ANo, ((iItem + 1 + 2) * 10), lBuf(iItem)) <> frmCommu.comResult.rcvack Then Exit Function
+				ElseIf iItem >= 12 Then
+					' iItem 12 to 17 read addresses 130 to 180, so iItem 12 reads 130.
+					If CommHyb.CommGetAlarmHistory(ANo, ((iItem + 1) * 10), lBuf(iItem)) <> frmCommu.comResult.rcvack Then Exit Function
 				Else
-					If CommHyb.CommGetAlarmHistory(ANo, (hr * 10), lBuf(hr)) <> frmCommu.comResult.rcvack Then Exit Function
+					If CommHyb.CommGetAlarmHistory(ANo, (iItem * 10), lBuf(iItem)) <> frmCommu.comResult.rcvack Then Exit Function
 				End If
-			Next hr
+			Next iItem
 		Else
 			' Any ANo outside 1 to 10 reads revision, power-on time and power-on count instead.
 			ReDim lBuf(2)
@@ -56,8 +56,8 @@ Partial Friend Class frmAlarm
 	'<<RET: -1:NG, 1:OK
 	'''''''''''''''''''''''''''''''
 	Public Function ReadAlarmAkz(ByRef ANo As Short, ByRef lData() As Integer) As Short
-		Dim hr As Short
-		Dim kaz As Short
+		Dim iItem As Short
+		Dim iAkzSeries As Short
 		Dim iStartAdd As Short
 		ReadAlarmAkz = -1
 		
@@ -67,8 +67,8 @@ Partial Friend Class frmAlarm
 		If ANo \ cAlarmDef.AKZ_SERIES = 0 Then
 			'０系列の場合は直接読み込み
 			If ANo = 0 Then
-				For hr = 0 To iCommDataTotal
-					If CommHyb.CommGetAlarmHistory(ANo, hr, lBuf1(hr)) <> frmCommu.comResult.rcvack Then Exit Function
+				For iItem = 0 To iCommDataTotal
+					If CommHyb.CommGetAlarmHistory(ANo, iItem, lBuf1(iItem)) <> frmCommu.comResult.rcvack Then Exit Function
 				Next 
 			Else
 				' Only the first item is read, and the rest stay zero.
@@ -76,13 +76,13 @@ Partial Friend Class frmAlarm
 			End If
 			
 		Else
-			For hr = 0 To iCommDataTotal
+			For iItem = 0 To iCommDataTotal
 				'さらにCPU系列の番号を設定
-				kaz = cAlarmDef.AKZ_SERIES
+				iAkzSeries = cAlarmDef.AKZ_SERIES
 				' Each record in a series starts iCommDataTotal+1 addresses after the one before
-				' it, e.g. ANo = 2*kaz+3 gives 2*kaz + 3*(iCommDataTotal+1).
-				iStartAdd = (ANo \ kaz) * kaz + (ANo Mod kaz) * (iCommDataTotal + 1)
-				If CommHyb.CommGetAlarmHistory(iStartAdd, hr, lBuf1(hr)) <> frmCommu.comResult.rcvack Then Exit Function
+				' it, e.g. ANo = 2*iAkzSeries+3 gives 2*iAkzSeries + 3*(iCommDataTotal+1).
+				iStartAdd = (ANo \ iAkzSeries) * iAkzSeries + (ANo Mod iAkzSeries) * (iCommDataTotal + 1)
+				If CommHyb.CommGetAlarmHistory(iStartAdd, iItem, lBuf1(iItem)) <> frmCommu.comResult.rcvack Then Exit Function
 			Next 
 		End If
 		
@@ -99,39 +99,39 @@ Partial Friend Class frmAlarm
 	'<<RET: -1:NG, 1:OK
 	'''''''''''''''''''''''''''''''
 	Public Function ReadWarnAkz(ByRef ANo As Short, ByRef lData() As Integer) As Short
-		Dim hr As Short
-		Dim kaz As Short
+		Dim iItem As Short
+		Dim iAkzSeries As Short
 		Dim iStartAdd As Short
 		Dim lBuf1() As Integer
 		ReadWarnAkz = -1
 		
 		Dim iDataMount As Short
-		iDataMount = ALM_NECOR_DC_EXCITAITION__SAFETY_TIME
+		iDataMount = COMM_DATA_TOTAL_AKZ9_WARN
 		' 29 items, indexes 0 to 28.
 		ReDim lBuf1(iDataMount)
 		
 		' Only series 9 to 12 are read; any other series still returns 1 with 29 zeroed items.
-		Select Case CShort(ANo \ cAlarmDef.AKZ_SERIES)
-			Case 9
-				iDataMount = ALM_NECOR_DC_EXCITAITION__SAFETY_TIME
+		Select Case ANo \ cAlarmDef.AKZ_SERIES
+			Case BRAND_MODE.MODE_CNR
+				iDataMount = COMM_DATA_TOTAL_AKZ9_WARN
 				ReDim lBuf1(iDataMount)
 				'警報履歴読込み
-				For hr = 0 To iDataMount
+				For iItem = 0 To iDataMount
 					'さらにCPU系列の番号を設定
-					kaz = cAlarmDef.AKZ_SERIES
+					iAkzSeries = cAlarmDef.AKZ_SERIES
 					' The stride of 29 equals iDataMount+1, the number of items read per record.
-					iStartAdd = (ANo \ kaz) * kaz + (ANo Mod kaz) * 29S
-					If CommHyb.CommGetWarnHistory(iStartAdd, hr, lBuf1(hr)) <> frmCommu.comResult.rcvack Then Exit Function
+					iStartAdd = (ANo \ iAkzSeries) * iAkzSeries + (ANo Mod iAkzSeries) * 29S
+					If CommHyb.CommGetWarnHistory(iStartAdd, iItem, lBuf1(iItem)) <> frmCommu.comResult.rcvack Then Exit Function
 				Next 
-			Case 10, 11, 12
-				iDataMount = ALM_NECOR_DC_EXCITAITION__SAFETY_TIME
+			Case BRAND_MODE.MODE_LNDS, BRAND_MODE.MODE_NRP1, BRAND_MODE.MODE_NRP2
+				iDataMount = COMM_DATA_TOTAL_AKZ10_WARN
 				ReDim lBuf1(iDataMount)
 				'警報履歴読込み
-				For hr = 0 To iDataMount
+				For iItem = 0 To iDataMount
 					'さらにCPU系列の番号を設定
-					kaz = cAlarmDef.AKZ_SERIES
-					iStartAdd = (ANo \ kaz) * kaz + (ANo Mod kaz) * 29S
-					If CommHyb.CommGetWarnHistory(iStartAdd, hr, lBuf1(hr)) <> frmCommu.comResult.rcvack Then Exit Function
+					iAkzSeries = cAlarmDef.AKZ_SERIES
+					iStartAdd = (ANo \ iAkzSeries) * iAkzSeries + (ANo Mod iAkzSeries) * 29S
+					If CommHyb.CommGetWarnHistory(iStartAdd, iItem, lBuf1(iItem)) <> frmCommu.comResult.rcvack Then Exit Function
 				Next 
 		End Select
 		
@@ -149,19 +149,19 @@ Partial Friend Class frmAlarm
 		
 		' An unknown type returns Nothing, and iAlmNo is used only by the AKZ conversion.
 		Select Case giCommType
-			Case 1
+			Case COMM_TYPE_ECO
 				convAlarmInfo = convAlarmInfoECO(lData)
-			Case 0
+			Case COMM_TYPE_SUT
 				convAlarmInfo = convAlarmInfoSUT(lData)
-			Case 4
+			Case COMM_TYPE_MC
 				convAlarmInfo = convAlarmInfoMC_SUT(lData)
-			Case 5
+			Case COMM_TYPE_NECO
 				convAlarmInfo = convAlarmInfoNEco(lData)
-			Case 2
+			Case COMM_TYPE_AKZ
 				convAlarmInfo = convAlarmInfoAKZ(lData, iAlmNo)
-			Case 3
+			Case COMM_TYPE_IMS
 				convAlarmInfo = convAlarmInfoIMS(lData)
-			Case 6
+			Case COMM_TYPE_DPSL
 				convAlarmInfo = convAlarmInfoDPSL(lData)
 		End Select
 	End Function
@@ -172,7 +172,7 @@ Partial Friend Class frmAlarm
 		Dim util As New QPUtility
 		
 		' Slots that are not filled stay Nothing.
-		ReDim sAll(34)
+		ReDim sAll(ALM_INFO_TOTAL)
 		
 		'不要なbit削除
 		lData(1) = lData(1) And &HFFFF
@@ -222,7 +222,7 @@ Partial Friend Class frmAlarm
 	End Function
 	
 	Function convAlarmInfoDPSL(ByVal lData() As Integer) As String()
-		Dim sAll(34) As String
+		Dim sAll(ALM_INFO_TOTAL) As String
 		Dim lTime As Long
 		
 		'不要なbit削除
@@ -275,7 +275,7 @@ Partial Friend Class frmAlarm
 		Dim QPS As New QPString
 		Dim util As New QPUtility
 		
-		ReDim sAll(34)
+		ReDim sAll(ALM_INFO_TOTAL)
 		
 		'不要なbit削除
 		lData(0) = lData(0) And &HFFFF
@@ -333,7 +333,7 @@ Partial Friend Class frmAlarm
 		Dim QPS As New QPString
 		Dim util As New QPUtility
 		
-		ReDim sAll(34)
+		ReDim sAll(ALM_INFO_TOTAL)
 		
 		'不要なbit削除
 		lData(1) = lData(1) And &HFFFF
@@ -368,8 +368,7 @@ Partial Friend Class frmAlarm
 		
 		sAll(24) = CStr(lData(21) \ 1000)
 		
-		' This constant's value is 25.
-		sAll(COMM_NECOR_DC_EXCITAITION__SAFETY_TIME) = CStr(lData(22))
+		sAll(ALM_MAINCIRCUIT_CAPACITOR_DEDUCE) = CStr(lData(22))
 		sAll(26) = CStr(lData(23) / 100)
 		
 		sAll(13) = CStr(lData(1) * 100)

@@ -59,7 +59,6 @@ Friend Class frmTroubleShooting
 
     Private Sub frmTroubleShooting_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
-        Dim sIniFilePath As String
         Dim sFormWidth As String
         Dim sFormHeight As String
         Dim scrW, scrH As Integer  'スクリーンサイズ
@@ -79,8 +78,7 @@ Friend Class frmTroubleShooting
         'ウインドウリサイズ対応ここまで
 
         '***** INI ファイル パス取得 *****
-        sIniFilePath = My.Application.Info.DirectoryPath & INI_FILE_NAME
-        If prof.SetFilePath(sIniFilePath) = False Then
+        If prof.SetFilePath(My.Application.Info.DirectoryPath & INI_FILE_NAME) = False Then
             CommonLib.MsgFatalError("System definition file is not found.")
         End If
         sFormWidth = prof.ReadValue("user", "ifrmTroubleShootingWidth")
@@ -106,18 +104,14 @@ Friend Class frmTroubleShooting
     End Sub
 
     Public Function ReadTroubleDefFile(ByRef sFileName As String, ByRef iSuperUser As Short, ByRef sSelType As String)
-        Dim sIniFilePath As String
-        Dim LanguageType As String
         '---< フォームファイルの取得 >---
-        sIniFilePath = My.Application.Info.DirectoryPath & INI_FILE_NAME
-        If prof.SetFilePath(sIniFilePath) = False Then
+        If prof.SetFilePath(My.Application.Info.DirectoryPath & INI_FILE_NAME) = False Then
             CommonLib.MsgFatalError("System definition file is not found.")
         End If
-        LanguageType = prof.ReadValue("user", "LanguageSetting")
 
         ' LanguageSetting "1" selects Japanese; "0", any other value or a missing entry selects
         ' English.
-        Select Case LanguageType
+        Select Case prof.ReadValue("user", "LanguageSetting")
             Case "0"
                 ChDir(My.Application.Info.DirectoryPath & "\Trouble\English")
             Case "1"
@@ -177,21 +171,21 @@ Friend Class frmTroubleShooting
             '###### Cause ###########################################################
             If mt.sCauses(lNo) <> vbNullString Then
                 '2010/02/16 Mod Start 1145対応
-                rTxtCause(lLoop Mod 5).Text = mt.sCauses(lNo)
+                rTxtCause(lLoop Mod DISP_MAX).Text = mt.sCauses(lNo)
                 '2010/02/16 Mod End
             Else
                 '2010/02/16 Mod Start 1145対応
-                rTxtCause(lLoop Mod 5).Text = ""
+                rTxtCause(lLoop Mod DISP_MAX).Text = ""
                 '2010/02/16 Mod End
             End If
             '###### Step ###########################################################
             If mt.sSteps(lNo) <> vbNullString Then
                 '2010/02/16 Mod Start 1145対応
-                rTxtStep(lLoop Mod 5).Text = mt.sSteps(lNo)
+                rTxtStep(lLoop Mod DISP_MAX).Text = mt.sSteps(lNo)
                 '2010/02/16 Mod End
             Else
                 '2010/02/16 Mod Start 1145対応
-                rTxtStep(lLoop Mod 5).Text = ""
+                rTxtStep(lLoop Mod DISP_MAX).Text = ""
                 '2010/02/16 Mod End
             End If
         Next

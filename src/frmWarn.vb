@@ -38,9 +38,9 @@ Friend Class frmWarn
 	'AKZ9
     Const WARN_AKZ9_NUM As Short = 0
     ''' <summary>
-    ''' These constants are grid row numbers for flxWarnInfo, and WARN_AKZ9_NAME is also the name
-    ''' column. The chain runs from 1 to 29 and must end at WARN_INFO_TOTAL. Adding a row means
-    ''' raising that total and the RowCount of 30 in setInitAkzFlexGrid.
+    ''' These constants are grid row numbers for flxWarnInfo. The chain runs from 1 to 29 and must
+    ''' end at WARN_INFO_TOTAL. Adding a row means raising that total and the RowCount of 30 in
+    ''' setInitAkzFlexGrid.
     ''' </summary>
     Const WARN_AKZ9_NAME As Short = 1
     Const WARN_AKZ9_TH_SYNC As Short = WARN_AKZ9_NAME + 1
@@ -101,7 +101,7 @@ Friend Class frmWarn
 
             ' Warning columns start after the No, name and unit columns, so iAlmNo 0 goes to
             ' column 3 (headed "1") and iAlmNo 9 to column 12, the last of the 13 columns.
-            iColNo = 3 + iAlmNo
+            iColNo = COL_WARN_FIX_DATA + iAlmNo
             '-------------------------------------------------
             '警報情報データが存在する場合
             '-------------------------------------------------
@@ -120,9 +120,9 @@ Friend Class frmWarn
                 '警報情報データが存在しない場合(正常の場合)
                 '全てNo Dataに上書き
                 '-------------------------------------------------
-                flxWarnInfo.Item(iColNo, COL_WARN_FIX_NAME).Value = STR_SYSTEM_NORMAL
+                flxWarnInfo.Item(iColNo, WARN_AKZ9_NAME).Value = STR_SYSTEM_NORMAL
                 ' Row 1 now holds "Normal", so only rows 2 to 29 are set to No Data.
-                For i = COL_WARN_FIX_UNIT To WARN_INFO_TOTAL
+                For i = WARN_AKZ9_TH_SYNC To WARN_INFO_TOTAL
                     flxWarnInfo.Item(iColNo, i).Value = STR_NO_DATA
                 Next
             End If
@@ -132,25 +132,25 @@ Friend Class frmWarn
 
     Public Sub setFlxWarnName(ByRef iAlmNo As Short, ByRef sWarnName As String)
         ' Row 0 is the header, so iAlmNo 0 to 9 fills rows 1 to 10 of the 11 rows.
-        flxWarnName.Item(WARN_AKZ9_NAME, iAlmNo + 1).Value = sWarnName
+        flxWarnName.Item(COL_WN_NAME, iAlmNo + 1).Value = sWarnName
     End Sub
 
     ''' <summary>
     ''' Blanks both grids but keeps their row counts, then restores the header and label cells.
     ''' </summary>
     Public Sub ClearFlxWarnInfo()
-        Dim ColCnt As Integer
+        Dim iRowCnt As Integer
         '１行に初期化
-        ColCnt = flxWarnInfo.RowCount
+        iRowCnt = flxWarnInfo.RowCount
         ' Shrinking to the header row drops every data row and its values. Growing back gives the
         ' same number of blank rows, and setInitAkzFlexGrid then rewrites the headers and labels.
         flxWarnInfo.RowCount = 1
         'データ行数に拡張
-        flxWarnInfo.RowCount = ColCnt
+        flxWarnInfo.RowCount = iRowCnt
 
-        ColCnt = flxWarnName.RowCount
+        iRowCnt = flxWarnName.RowCount
         flxWarnName.RowCount = 1
-        flxWarnName.RowCount = ColCnt
+        flxWarnName.RowCount = iRowCnt
 
         setInitAkzFlexGrid()
     End Sub
@@ -188,8 +188,8 @@ Friend Class frmWarn
             flxWarnName.Width = obj.CalcWidth(flxWarnName)
 
             '各列のデフォルトセルスタイル設定
-            .Columns(COL_WARN_FIX_NAME - 1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-            .Columns(COL_WARN_FIX_UNIT - 1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+            .Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            .Columns(COL_WN_NAME).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
 
             '文字列設定
             .Item(WARN_AKZ9_NUM, 0).Value = frmAlarmStr(2) '区分
@@ -250,13 +250,13 @@ Friend Class frmWarn
                 flxWarnInfo.Item(0, iRow).Value = iRow
             Next
             'AKZ9用情報表示項目名設定
-            If (giCrAppNum >= 9 And giCrAppNum <= 12) Then
+            If (giCrAppNum >= BRAND_MODE.MODE_CNR And giCrAppNum <= BRAND_MODE.MODE_NRP2) Then
 
                 With flxWarnInfo
                     For iRow = 1 To WARN_INFO_TOTAL
                         flxWarnInfo.Item(0, iRow).Value = iRow
                     Next
-                    iCol = WARN_AKZ9_NAME
+                    iCol = COL_WARN_FIX_NAME
                     .Item(iCol, WARN_AKZ9_NAME).Value = frmAlarmStr(39) '表示項目    'name
                     .Item(iCol, WARN_AKZ9_TH_SYNC).Value = frmAlarmStrAkz(1)
                     .Item(iCol, WARN_AKZ9_TH_OUT).Value = frmAlarmStrAkz(2)
@@ -290,9 +290,7 @@ Friend Class frmWarn
                     .Item(iCol, WARN_AKZ9_WARNING_TTIME_L).Value = frmAlarmStrAkz(23) '警報表示累積時間
                     .Item(iCol, WARN_AKZ9_WARNING_TTIME_H).Value = frmAlarmStrAkz(23) '警報表示累積時間
 
-                    ' WARN_AKZ9_TH_SYNC equals 2, which is the unit column (COL_WARN_FIX_UNIT), so
-                    ' this block fills units for the same rows.
-                    iCol = WARN_AKZ9_TH_SYNC
+                    iCol = COL_WARN_FIX_UNIT
                     .Item(iCol, WARN_AKZ9_NAME).Value = "-"
                     .Item(iCol, WARN_AKZ9_TH_SYNC).Value = frmAlarmStr(36)
                     .Item(iCol, WARN_AKZ9_TH_OUT).Value = frmAlarmStr(36)
@@ -476,7 +474,7 @@ Friend Class frmWarn
 
         ' Column 1 holds the warning name set by setFlxWarnName, and that name is passed as the
         ' code for the cause and remedy lookup.
-        Dim Errcode As String = flxWarnName(WARN_AKZ9_NAME, row).Value
+        Dim Errcode As String = flxWarnName(COL_WN_NAME, row).Value
         With frmTroubleShooting
             .SetData(Errcode)
             .SetDisp()
