@@ -31,8 +31,8 @@ Friend Class frmCommu
     End Enum
 
     ''' <summary>
-    ''' comPacket and its variants test rtn = 0 and rtn = 1 as SUCCESS and rcvack, so these two
-    ''' values must keep their numbers.
+    ''' Callers of comOpen test its result as a Boolean (any nonzero value is a failure), so SUCCESS
+    ''' must stay 0.
     ''' </summary>
     Enum comResult
         FAIL = -1
@@ -152,7 +152,7 @@ L1:
 
         For cnt = 0 To 2
             rtn = sendPacket(cmd)
-            If Not rtn = 0 Then
+            If Not rtn = comResult.SUCCESS Then
                 comPacket = rtn
                 comBusy = False
                 Exit Function
@@ -165,7 +165,7 @@ L1:
                 Exit Function
             End If
             rtn = rcvPacket(RcvType, retPacket)
-            If rtn = 1 Then
+            If rtn = comResult.rcvack Then
                 comBusy = False
                 Return rtn
             End If
@@ -184,14 +184,14 @@ L1:
 
         For cnt = 0 To 2
             rtn = sendPacketEco(cmd)
-            If Not rtn = 0 Then
+            If Not rtn = comResult.SUCCESS Then
                 comPacketEco = rtn
                 comBusy = False
                 Exit Function
             End If
 
             rtn = rcvPacketEco(retPacket)
-            If rtn = 1 Then
+            If rtn = comResult.rcvack Then
                 comBusy = False
                 Return rtn
             End If
@@ -210,14 +210,14 @@ L1:
 
         For cnt = 0 To 2
             rtn = sendPacketAkz(cmd)
-            If Not rtn = 0 Then
+            If Not rtn = comResult.SUCCESS Then
                 comPacketAkz = rtn
                 comBusy = False
                 Exit Function
             End If
 
             rtn = rcvPacketAkz(retPacket)
-            If rtn = 1 Then
+            If rtn = comResult.rcvack Then
                 comBusy = False
                 Return rtn
             End If
@@ -237,7 +237,7 @@ L1:
             sum += Asc(Mid$(cmd, i, 1))
         Next
         sum = sum And &HFF&
-        sndPacket = Chr(&H2) + cmd + temp.NumToBase(sum, &H10, &H2) + Chr(&H3)
+        sndPacket = Chr(comCode.STX) + cmd + temp.NumToBase(sum, &H10, &H2) + Chr(comCode.ETX)
 
         With ComRs
             If Not .IsOpen Then
@@ -271,8 +271,8 @@ L1:
         For i = 1 To cnt
             sum += Asc(Mid$(cmd, i, 1))
         Next
-        sum = (sum + &H2 + &H3) And &HFF&
-        sndPacket = Chr(&H2) + cmd + Chr(&H3) + temp.NumToBase(sum, &H10, &H2)
+        sum = (sum + comCode.STX + comCode.ETX) And &HFF&
+        sndPacket = Chr(comCode.STX) + cmd + Chr(comCode.ETX) + temp.NumToBase(sum, &H10, &H2)
         If ComRs.IsOpen Then
             ComRs.Write(sndPacket)
         Else
@@ -291,8 +291,8 @@ L1:
         For i = 1 To cnt
             sum += Asc(Mid$(cmd, i, 1))
         Next
-        sum = (sum + &H2 + &H3) And &HFF&
-        sndPacket = Chr(&H2) + cmd + Chr(&H3) + temp.NumToBase(sum, &H10, &H2)
+        sum = (sum + comCode.STX + comCode.ETX) And &HFF&
+        sndPacket = Chr(comCode.STX) + cmd + Chr(comCode.ETX) + temp.NumToBase(sum, &H10, &H2)
         If ComRs.IsOpen Then
             ComRs.Write(sndPacket)
         Else
@@ -461,7 +461,7 @@ L1:
                                 For j = 1 To len2
                                     sum += Asc(Mid$(retPacket, j, 1))
                                 Next
-                                sum = (sum + &H2 + &H3) And &HFF&
+                                sum = (sum + comCode.STX + comCode.ETX) And &HFF&
                                 If temp.BaseToNum(sBcc, &H10) = sum Then
                                     Return comResult.rcvack
                                 Else
@@ -532,7 +532,7 @@ L1:
                                 For j = 1 To len2
                                     sum += Asc(Mid$(retPacket, j, 1))
                                 Next
-                                sum = (sum + &H2 + &H3) And &HFF&
+                                sum = (sum + comCode.STX + comCode.ETX) And &HFF&
                                 If temp.BaseToNum(sBcc, &H10) = sum Then
                                     ' A verified payload starting with "F+" is reported as cmdErr.
                                     ' Otherwise its first two characters are dropped, so "12ABC"

@@ -14,12 +14,12 @@ Partial Friend Class frmStrage
     Private Sub GraphShiftY(ByRef lTopIdx As Integer, ByRef iTotal As Short, ByRef iShift As Short)
 
         Dim lDiff As Object
-        Dim lShit As Integer
+        Dim lShift As Integer
         Dim fTmp As Single
 
-        lShit = lTopIdx + iShift
+        lShift = lTopIdx + iShift
 
-        lDiff = lShit - iTotal
+        lDiff = lShift - iTotal
 
         fTmp = CSng(lGraphVisibleWidthY / 1000)
 
@@ -27,7 +27,7 @@ Partial Friend Class frmStrage
         ' 6000 limit.
         If lDiff < -1000 Then
             picGraph_ctrl.Top = 0
-        ElseIf 6000 < lShit Then
+        ElseIf 6000 < lShift Then
             picGraph_ctrl.Top = Microsoft.VisualBasic.Compatibility.VB6.TwipsToPixelsY(-(6000 - iTotal) * fTmp)
         Else
             picGraph_ctrl.Top = Microsoft.VisualBasic.Compatibility.VB6.TwipsToPixelsY(-lDiff * fTmp)
@@ -111,7 +111,7 @@ Partial Friend Class frmStrage
         '　備考　：　・GRAPH:99~160で実装
         '********************************************************************
 
-        SetCtrlEnable(3, False)
+        SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, False)
 
         ' During file loading gbFlgInit is False, so nothing is redrawn. Controls are still
         ' re-enabled at Fin_Change.
@@ -131,7 +131,7 @@ Partial Friend Class frmStrage
         End If
 
 Fin_Change:
-        SetCtrlEnable(0, True)
+        SetCtrlEnable(enumGraphCtrl.STATCommStart, True)
         ' Updated last, so the previous index is still available while the change is being
         ' processed.
         tZoomY.iPreRangeCmb = CShort(cmbScaleAxsisY.SelectedIndex)
@@ -144,7 +144,7 @@ Fin_Change:
         '　機能説明：　・横軸のレンジコンボをいじった時に実行される関数
         '　備考　：
         '********************************************************************
-        SetCtrlEnable(3, False)
+        SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, False)
 
         If gbFlgInit Then
             If Not bChangeCmbAxsisXOnly Then
@@ -161,7 +161,7 @@ Fin_Change:
         ' Cleared on every change, including when the redraw was skipped.
         bZoomXTrue = False
 
-        SetCtrlEnable(0, True)
+        SetCtrlEnable(enumGraphCtrl.STATCommStart, True)
         tZoomX.iPreRangeCmb = CShort(cmbScaleAxsisX.SelectedIndex)
     End Sub
 
@@ -391,7 +391,7 @@ Fin_Change:
 
         Dim strPath As String
         Dim bWaitIdxEnable As Boolean
-        Dim sGraphInterval As Short
+        Dim iSaveDataNew As Short
         Dim iSearchIdx As Short
         Const CTRL_HARD_DISABLE As Short = 3
 
@@ -475,7 +475,7 @@ Fin_Change:
 
         '初期処理を装っているだけなので
 
-        sGraphInterval = CShort(tIdx.lDataNew)
+        iSaveDataNew = CShort(tIdx.lDataNew)
 
         ' The data count is parked and zeroed while both combo handlers run, then restored. CShort
         ' throws OverflowException above 32767 samples.
@@ -483,7 +483,7 @@ Fin_Change:
         cmbScaleAxsisX_SelectedIndexChanged(cmbScaleAxsisX, New System.EventArgs())
         cmbScaleAxsisY_SelectedIndexChanged(cmbScaleAxsisY, New System.EventArgs())
 
-        tIdx.lDataNew = sGraphInterval
+        tIdx.lDataNew = iSaveDataNew
 
         gWaitDlg.CloseEx()
         gWaitDlg.Timer1.Enabled = bWaitIdxEnable
@@ -527,7 +527,7 @@ err_Popen:
 
 Fin_Loop:
         bCtrlEnableFixed = False
-        SetCtrlEnable(0, True)
+        SetCtrlEnable(enumGraphCtrl.STATCommStart, True)
 
         '終了
         bFileReading = False
@@ -539,7 +539,7 @@ Fin_Loop:
         Dim iTmpDrawIdx As Integer
         Dim bCursorVisible As Boolean
         'ボタンを無効化
-        SetCtrlEnable(3, False)
+        SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, False)
 
         ' Captured before the picture is cleared so the cursor can be redrawn afterwards if it was
         ' showing.
@@ -552,7 +552,7 @@ Fin_Loop:
 
         iTmpDrawIdx = CalcDrawIdxDataNum()
 
-        If stdGraphDef.sSaveDataMeasure(2) = 1 Then
+        If stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_SamplingMode) = 1 Then
             DrawLineReDraw(iTmpDrawIdx, True, False)
         Else
             DrawLineReDraw(iTmpDrawIdx, False, False)
@@ -566,7 +566,7 @@ Fin_Loop:
 
 Fin_Redraw:
         'ボタンを元に戻す
-        SetCtrlEnable(0, True)
+        SetCtrlEnable(enumGraphCtrl.STATCommStart, True)
 
     End Sub
 
@@ -596,7 +596,7 @@ Fin_Redraw:
         '　備考　：
         '********************************************************************
 
-        SetCtrlEnable(3, False)
+        SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, False)
         bCtrlEnableFixed = True
 
         btnFileSave.Enabled = False 'ボタンを無効にする
@@ -614,7 +614,7 @@ Fin_Redraw:
 
         'ボタンを元に戻す
         bCtrlEnableFixed = False
-        SetCtrlEnable(0, True)
+        SetCtrlEnable(enumGraphCtrl.STATCommStart, True)
     End Sub
 
     Private Sub btnGraphClr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnGraphClr.Click
@@ -625,7 +625,7 @@ Fin_Redraw:
         '　備考　：
         '********************************************************************
 
-        SetCtrlEnable(3, False)
+        SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, False)
 
         AddtMea(tMea, True)
 
@@ -647,7 +647,7 @@ Fin_Redraw:
 
         SetPVMax()
 
-        SetCtrlEnable(0, True)
+        SetCtrlEnable(enumGraphCtrl.STATCommStart, True)
     End Sub
 
 
@@ -668,7 +668,7 @@ Fin_Redraw:
             gbFlg.CommuRunning = True
 
             'ボタンを無効化
-            SetCtrlEnable(0, False)
+            SetCtrlEnable(enumGraphCtrl.STATCommStart, False)
 
             InitOilconAdr(giCrAppNum)
 
@@ -776,7 +776,7 @@ Fin_Redraw:
             Loop
 
             'ボタンを無効化解除
-            SetCtrlEnable(4, False)
+            SetCtrlEnable(enumGraphCtrl.STATCommStop, False)
 
             gbFlg.SamplingStart = False
             gbFlg.SamplingStop = False
@@ -803,7 +803,7 @@ QUIT:
 
             btnCommStop_Click(btnCommStop, New System.EventArgs())
 
-            SetCtrlEnable(4, False)
+            SetCtrlEnable(enumGraphCtrl.STATCommStop, False)
 
             gbFlg.SamplingStart = False
 
@@ -832,7 +832,7 @@ QUIT:
             Me.Enabled = True 'モーダレスにする
 
             'ボタンを無効化
-            SetCtrlEnable(0, False)
+            SetCtrlEnable(enumGraphCtrl.STATCommStart, False)
 
             InitOilconAdr(giCrAppNum)
 
@@ -937,7 +937,7 @@ QUIT:
             End If
 
             'ボタンを無効化解除
-            SetCtrlEnable(4, False)
+            SetCtrlEnable(enumGraphCtrl.STATCommStop, False)
 
             gbFlg.SamplingStart = False
             gbFlg.SamplingStop = False
@@ -962,7 +962,7 @@ QUIT_HYB:
 
             btnCommStop_Click(btnCommStop, New System.EventArgs())
 
-            SetCtrlEnable(4, False)
+            SetCtrlEnable(enumGraphCtrl.STATCommStop, False)
 
             gbFlg.SamplingStart = False
 
@@ -1016,7 +1016,7 @@ QUIT_HYB:
     End Function
     Private Function SetSpePara(ByRef sRom As String) As Boolean
 
-        giMoni(2) = 138
+        giMoni(MONI_E_DRIVE_MODE) = SPE_U_UNTEN_MODE
         sDriveMode(0) = "0-Standby"
         sDriveMode(1) = "1-Press"
 
@@ -1048,19 +1048,15 @@ QUIT_HYB:
     End Function
     Private Function addSaveData(ByRef sStr As String) As String
 
-        Dim sTMp As String
-
         ' Only the first character of lblDrive is saved; an empty label adds an empty field.
-        sTMp = Microsoft.VisualBasic.Left(lblDrive.Text, 1) & msDelimiter & _
+        addSaveData = sStr & Microsoft.VisualBasic.Left(lblDrive.Text, 1) & msDelimiter & _
                           lblTargetAbsValue.Text
-
-        addSaveData = sStr & sTMp
 
     End Function
 
     Private Sub btnCommStop_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCommStop.Click
 
-        SetCtrlEnable(3, False)
+        SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, False)
 
         ' Only flags and timers change here. The loop in btnCommStart_Click sees CommuRunning
         ' False and does the port and file cleanup.
@@ -1093,7 +1089,7 @@ QUIT_HYB:
         WriteCsvStart()
 
         cmbSampleMode.SelectedIndex = 4
-        giSamplingState = 2
+        giSamplingState = enmCommuState.SAMPLING_Run
 
         '初期チェック　TRIG値最大数割り込みスレッド
         If Not JudgeTrigValue() Then
@@ -1101,12 +1097,12 @@ QUIT_HYB:
         End If
 
         'ボタンを無効化
-        SetCtrlEnable(3, False)
+        SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, False)
         bCtrlEnableFixed = True
 
         If Not JudgeInputData() Then '正常
             bCtrlEnableFixed = False
-            SetCtrlEnable(0, True)
+            SetCtrlEnable(enumGraphCtrl.STATCommStart, True)
             Exit Sub
         End If
 
@@ -1146,7 +1142,7 @@ QUIT_HYB:
         gbFlg.bDrawTimer = False
 
         'START、STOPトグルボタン変更、その他トグル
-        tmrGraphDraw.Interval = CInt(txtSampleInterval.Text) * 1000
+        tmrGraphDraw.Interval = CInt(txtSampleInterval.Text) * UNIT_MS2SEC
 
         tOverWrite.iMeaCount = 0
 
@@ -1165,7 +1161,7 @@ QUIT_HYB:
 
         bCtrlEnableFixed = False
         'ボタンを無効化
-        SetCtrlEnable(1, False)
+        SetCtrlEnable(enumGraphCtrl.STATSamplingStart, False)
 
         SetPVMax()
 
@@ -1195,7 +1191,7 @@ QUIT_HYB:
         strFileName = strFileName & txtSaveFileName.Text & "001.bin"
 
         If ExistFile(strFileName) Then
-            If MsgQuestion(frmStrageStr(PICSCALE_Y_WIDTH)) = MsgBoxResult.No Then
+            If MsgQuestion(frmStrageStr(37)) = MsgBoxResult.No Then
                 Exit Function
             End If
         End If
@@ -1212,7 +1208,7 @@ QUIT_HYB:
         '　備考　：
         '********************************************************************
 
-        SetCtrlEnable(3, False)
+        SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, False)
 
         ' The CSV files are written out before SampleStop runs.
         OutPutFile(tCsv)

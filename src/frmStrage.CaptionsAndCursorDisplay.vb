@@ -85,9 +85,7 @@ Partial Friend Class frmStrage
         frmStrageStr(14) = GetStrGraph("frmStrageStr(14)")
         frmStrageStr(15) = GetStrGraph("frmStrageStr(15)")
         frmStrageStr(16) = GetStrGraph("frmStrageStr(16)")
-        ' The slot comes from PICSCALE_X_HEIGHT but the key names entry 17, so this caption lands
-        ' in slot 17 only while that constant equals 17.
-        frmStrageStr(PICSCALE_X_HEIGHT) = GetStrGraph("frmStrageStr(17)")
+        frmStrageStr(17) = GetStrGraph("frmStrageStr(17)")
         frmStrageStr(18) = GetStrGraph("frmStrageStr(18)")
         frmStrageStr(19) = GetStrGraph("frmStrageStr(19)")
         frmStrageStr(20) = GetStrGraph("frmStrageStr(20)")
@@ -100,21 +98,15 @@ Partial Friend Class frmStrage
         frmStrageStr(26) = GetStrGraph("frmStrageStr(26)")
         frmStrageStr(27) = GetStrGraph("frmStrageStr(27)")
         frmStrageStr(28) = GetStrGraph("frmStrageStr(28)")
-        ' The slot comes from NUM_SaveData while the key names entry 29; both must stay equal for
-        ' the caption to land in slot 29.
-        frmStrageStr(NUM_SaveData) = GetStrGraph("frmStrageStr(29)")
+        frmStrageStr(29) = GetStrGraph("frmStrageStr(29)")
         frmStrageStr(30) = GetStrGraph("frmStrageStr(30)")
         frmStrageStr(31) = GetStrGraph("frmStrageStr(31)")
         frmStrageStr(32) = GetStrGraph("frmStrageStr(32)")
-        ' The slot comes from PICINFO_Y_WIDTH while the key names entry 33; both must stay equal
-        ' for the caption to land in slot 33.
-        frmStrageStr(PICINFO_Y_WIDTH) = GetStrGraph("frmStrageStr(33)")
+        frmStrageStr(33) = GetStrGraph("frmStrageStr(33)")
         frmStrageStr(34) = GetStrGraph("frmStrageStr(34)")
         frmStrageStr(35) = GetStrGraph("frmStrageStr(35)")
         frmStrageStr(36) = GetStrGraph("frmStrageStr(36)")
-        ' The slot comes from PICSCALE_Y_WIDTH while the key names entry 37; both must stay equal
-        ' for the caption to land in slot 37.
-        frmStrageStr(PICSCALE_Y_WIDTH) = GetStrGraph("frmStrageStr(37)")
+        frmStrageStr(37) = GetStrGraph("frmStrageStr(37)")
         frmStrageStr(38) = GetStrGraph("frmStrageStr(38)")
         frmStrageStr(39) = GetStrGraph("frmStrageStr(39)")
         frmStrageStr(40) = GetStrGraph("frmStrageStr(40)")
@@ -232,21 +224,17 @@ Partial Friend Class frmStrage
     End Sub
 
     Private Sub btnCursorInvisible_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCursorInvisible.Click
-        Dim i As Short
-
         ' Controls are disabled with 3 before the cursors are erased and re-enabled with 0
         ' afterwards, the same order used when showing cursors.
-        i = 3
         ' カーソル線を消去
-        SetCtrlEnable(i, False)
+        SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, False)
         CursorClr(tCursor, True, 0)
         CursorClr(tCursor, True, 1)
         ' Readouts are zeroed so they no longer show positions of erased cursors.
         lblCursorA.Text = CStr(0)
         lblCursorB.Text = CStr(0)
         lblCursorB_A.Text = CStr(0)
-        i = 0
-        SetCtrlEnable(i, True)
+        SetCtrlEnable(enumGraphCtrl.STATCommStart, True)
         picGraph_ctrl.Focus()
     End Sub
 
@@ -256,7 +244,7 @@ Partial Friend Class frmStrage
         Dim sUnit As String
 
         ' カーソルの座標軸が変更されることを考慮
-        SetCtrlEnable(3, False)
+        SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, False)
 
 
         ' Kind 1 means an X-axis cursor and kind 0 a Y-axis cursor; cursor 0 is cleared when its
@@ -275,7 +263,7 @@ Partial Friend Class frmStrage
 
                 ' All unit labels share one unit, so the last cursor placed in this loop decides
                 ' it.
-                sUnit = "%"
+                sUnit = CURSORUnitY
                 If tCursor(i).bXAxis Then sUnit = CURSORUnitX
                 For j = 0 To lblCursorUnit.UBound()
                     lblCursorUnit(j).Text = sUnit
@@ -286,11 +274,11 @@ Partial Friend Class frmStrage
                 If tCursor(i).bXAxis Then
                     ' Example: with sldAxisX at 0, cursor 0 goes to 300 and cursor 1 to 600;
                     ' CShort overflows above 32767.
-                    tCursor(i).iPos = CShort((300S * (i + 1)) + sldAxisX.Value)
+                    tCursor(i).iPos = CShort((CURSORInitPos * (i + 1)) + sldAxisX.Value)
                 Else
                     ' Example: with sldAxisY at YSLDRInitPoint, cursors go to 300 and 600; 200
                     ' above it they go to 100 and 400.
-                    tCursor(i).iPos = CShort((300S * (i + 1)) - (sldAxisY.Value - YSLDRInitPoint))
+                    tCursor(i).iPos = CShort((CURSORInitPos * (i + 1)) - (sldAxisY.Value - YSLDRInitPoint))
                 End If
 
                 DrawCursor(tCursor(i))
@@ -300,7 +288,7 @@ Partial Friend Class frmStrage
         ' Readouts are recalculated once, after both cursors are placed.
         CursorPosCalc()
 
-        SetCtrlEnable(0, True)
+        SetCtrlEnable(enumGraphCtrl.STATCommStart, True)
         picGraph_ctrl.Focus()
     End Sub
 
@@ -336,7 +324,7 @@ Partial Friend Class frmStrage
                     .Visible = True
                     iTmp = tpCursor.iPos
                     ' Only the lower bound is clamped: a position of -1200 is drawn at -998.
-                    If iTmp < -998 Then iTmp = -998
+                    If iTmp < CURSOROPosYLimitMin Then iTmp = CURSOROPosYLimitMin
                     .Y1 = VB6.ToPixelsUserY(iTmp, lpicGraph_lY2, -lpicGraph_Height, picGraph_ctrl.Height)
                     ' Y2 equals Y1, so the Y cursor is always a horizontal line.
                     .Y2 = .Y1

@@ -131,7 +131,7 @@ Partial Friend Class frmStrage
         Next
 
         '--Y軸がフォーカスを持っている場合は、カーソルの移動をYにする
-        If Not iCursorMove = -1 Then
+        If Not iCursorMove = CURSORMoveStop Then
             Dim iPos As Short
             If tCursor(iCursorMove).bXAxis Then
 
@@ -203,11 +203,11 @@ Partial Friend Class frmStrage
         Dim X As Single = eventArgs.X
         Dim Y As Single = eventArgs.Y
 
-        If iCursorMove <> -1 Then
+        If iCursorMove <> CURSORMoveStop Then
             ' lColor is not changed here, so the cursor keeps the move colour until the next
             ' MouseMove recolours it.
             Call DrawCursor(tCursor(iCursorMove))
-            iCursorMove = -1
+            iCursorMove = CURSORMoveStop
         End If
 
     End Sub
@@ -231,7 +231,7 @@ Partial Friend Class frmStrage
 
     Private Function CalcCursorPos(ByRef tpCursor As typCursor) As Single
         Dim sResult As Single
-        Dim b1 As Short
+        Dim iPosFromTop As Short
         If tpCursor.bXAxis = True Then
             ' CInt rounds the whole result half to even.
             sResult = CInt(tpCursor.iPos * (CDbl(VB6.GetItemString(cmbScaleAxsisX, cmbScaleAxsisX.SelectedIndex)) / AXISXUnit) / tZoomX.sSpan + sAxisXTop)
@@ -242,8 +242,8 @@ Partial Friend Class frmStrage
         Else
             ' Y positions count from 6000; 5000 becomes -1000, and with scale 5 and zoom span 1
             ' the shown value is sAxisYTop - 50.
-            b1 = tpCursor.iPos - 6000
-            sResult = (CSng(b1) / 10 * (VB6.GetItemString(cmbScaleAxsisY, cmbScaleAxsisY.SelectedIndex) / 10) / tZoomY.sZoomSpan + sAxisYTop)
+            iPosFromTop = tpCursor.iPos - 6000
+            sResult = (CSng(iPosFromTop) / 10 * (VB6.GetItemString(cmbScaleAxsisY, cmbScaleAxsisY.SelectedIndex) / 10) / tZoomY.sZoomSpan + sAxisYTop)
             Return VB6.Format(sResult, "###0.0")
 
         End If
@@ -263,11 +263,11 @@ Partial Friend Class frmStrage
             End If
 
             Select Case KeyCode
-                ' &H25 and &H27 are the Left and Right keys; they move only an X cursor.
-                Case &H25, &H27
+                ' The Left and Right keys move only an X cursor.
+                Case Keys.Left, Keys.Right
                     If .bXAxis = True Then
                         iDir = .iPos + 1
-                        If KeyCode = &H25 Then iDir = .iPos - 1
+                        If KeyCode = Keys.Left Then iDir = .iPos - 1
                         ' A scroll bar can only reach Maximum - LargeChange + 1, so the limit is
                         ' that value plus the 1000-point view; Maximum 5000 and LargeChange 100
                         ' give 5901.
@@ -285,12 +285,12 @@ Partial Friend Class frmStrage
 
                         Call CursorPosCalc()
                     End If
-                ' &H26 (Up) adds one and &H28 (Down) subtracts one; Y positions stay within
+                ' Up adds one and Down subtracts one; Y positions stay within
                 ' -1000..6000.
-                Case &H26, &H28
+                Case Keys.Up, Keys.Down
                     If .bXAxis = False Then
                         iDir = .iPos + 1
-                        If KeyCode = &H28 Then iDir = .iPos - 1
+                        If KeyCode = Keys.Down Then iDir = .iPos - 1
                         iPos = LimitLong(iDir, -1000, 6000)
                         If iPos > 6000 - sldAxisY.Value Then
                             sldAxisY.Value = 6000 - iPos
@@ -365,20 +365,20 @@ Partial Friend Class frmStrage
                 DrawCursor(tCursor(iLoop))
             End If
         Next
-        iCursorMove = -1
+        iCursorMove = CURSORMoveStop
 
     End Sub
 
     Private Sub btnResetZoom_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnResetZoom.Click
 
-        Call SetCtrlEnable(3, 0)
+        Call SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, 0)
         bCtrlEnableFixed = True
         ' Reset runs only when either axis is zoomed.
         If tZoomX.bEnable = True Or tZoomY.bEnable = True Then
             Call ResetZoomBtnProcessing(True, True)
         End If
         bCtrlEnableFixed = False
-        Call SetCtrlEnable(0, 1)
+        Call SetCtrlEnable(enumGraphCtrl.STATCommStart, 1)
 
     End Sub
 
@@ -482,19 +482,19 @@ Partial Friend Class frmStrage
     End Sub
 
     Private Sub btnZoomX_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnZoomX.Click
-        Call SetCtrlEnable(3, 0)
+        Call SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, 0)
         bCtrlEnableFixed = True
         Call ZoomXBtnProcessing(True, False)
         bCtrlEnableFixed = False
-        Call SetCtrlEnable(0, 1)
+        Call SetCtrlEnable(enumGraphCtrl.STATCommStart, 1)
     End Sub
 
     Private Sub btnReduceX_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnReduceX.Click
-        Call SetCtrlEnable(3, 0)
+        Call SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, 0)
         bCtrlEnableFixed = True
         Call ZoomXBtnProcessing(False, False)
         bCtrlEnableFixed = False
-        Call SetCtrlEnable(0, 1)
+        Call SetCtrlEnable(enumGraphCtrl.STATCommStart, 1)
     End Sub
 
     Private Sub ZoomXBtnProcessing(ByRef bZoomX As Boolean, ByRef bCmb As Boolean)
@@ -590,27 +590,27 @@ Partial Friend Class frmStrage
 
     Private Sub btnZoomY_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnZoomY.Click
 
-        Call SetCtrlEnable(3, 0)
+        Call SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, 0)
         bCtrlEnableFixed = True
         Call ZoomYBtnProcessing(True, False)
         bCtrlEnableFixed = False
-        Call SetCtrlEnable(0, 1)
+        Call SetCtrlEnable(enumGraphCtrl.STATCommStart, 1)
 
     End Sub
     Private Sub btnReduceY_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnReduceY.Click
 
-        Call SetCtrlEnable(3, 0)
+        Call SetCtrlEnable(enumGraphCtrl.STATDisEnableAll, 0)
         bCtrlEnableFixed = True
         Call ZoomYBtnProcessing(False, False)
         bCtrlEnableFixed = False
-        Call SetCtrlEnable(0, 1)
+        Call SetCtrlEnable(enumGraphCtrl.STATCommStart, 1)
     End Sub
 
     Private Function ZoomYBtnProcessing(ByRef bZoomIn As Boolean, ByRef bCmb As Boolean) As Boolean
         Dim fPerPerTwoMid As Single
         Dim iZoomOldIdx As Object
         Dim iTargetCmb As Short
-        Dim tSS As Single
+        Dim sOldMidPer As Single
         Dim sSliderValue As Integer
         Dim bHit As Boolean
         Dim tZoomRevFine As Short
@@ -668,10 +668,10 @@ Partial Friend Class frmStrage
             Me.cmbScaleAxsisY.SelectedIndex = iTargetCmb
 
             fPerPerTwoMid = fPerPerTwoMid
-            tSS = fPerPerTwoMid
+            sOldMidPer = fPerPerTwoMid
 
-            ' Half the display height spdif (scale * 70) above the midpoint; scale 20 puts the top
-            ' 700 above it.
+            ' Half the display height sGraphSpanPer (scale * 70) above the midpoint; scale 20 puts
+            ' the top 700 above it.
             Me.tZoomY.sPicTopPer = CDbl(VB6.GetItemString(cmbScaleAxsisY, cmbScaleAxsisY.SelectedIndex)) * 10 * 7 / 2 + fPerPerTwoMid
             ' The scale puts the midpoint at 2500, the middle of the graph's -1000..6000; slider 3000
             ' shows it in the middle of the view.
@@ -680,22 +680,22 @@ Partial Friend Class frmStrage
             Dim s1 As Object = CDbl(VB6.GetItemString(cmbScaleAxsisY, cmbScaleAxsisY.SelectedIndex)) * 10
 
             '調整
-            Dim spdif As Single = s1 * 7   '表示領域
-            Dim start As Object = tZoomY.sPicTopPer - spdif
-            If tZoomY.sPicTopPer > 1000 Or start < -900 Then
+            Dim sGraphSpanPer As Single = s1 * 7   '表示領域
+            Dim start As Object = tZoomY.sPicTopPer - sGraphSpanPer
+            If tZoomY.sPicTopPer > ZOOM_PercentMax Or start < ZOOM_PercentMin Then
                 '超える場合のみ補正
-                If tZoomY.sPicTopPer > 1000 Then tZoomY.sPicTopPer = 1000
-                ' The bottom limit is applied after the top one, so when spdif exceeds 1900 the
-                ' window starts at -900 and its top lies above 1000; scale 50 gives spdif 3500 and
-                ' sPicTopPer 2600.
-                If start < -900 Then tZoomY.sPicTopPer = -900 + spdif
+                If tZoomY.sPicTopPer > ZOOM_PercentMax Then tZoomY.sPicTopPer = ZOOM_PercentMax
+                ' The bottom limit is applied after the top one, so when sGraphSpanPer exceeds 1900
+                ' the window starts at -900 and its top lies above 1000; scale 50 gives
+                ' sGraphSpanPer 3500 and sPicTopPer 2600.
+                If start < ZOOM_PercentMin Then tZoomY.sPicTopPer = ZOOM_PercentMin + sGraphSpanPer
                 '最終位置と表示高さを再計算
-                start = tZoomY.sPicTopPer - spdif
+                start = tZoomY.sPicTopPer - sGraphSpanPer
                 fPerPerTwoMid = tZoomY.sPicTopPer - s1 * 7 / 2
                 Dim fPercentAll As Single
-                ' The divisor is always spdif - s1, six times s1, so the old midpoint tSS becomes
-                ' a fraction of the clamped window, then clamped to 0..1.
-                fPercentAll = (tSS - (start + s1 / 2)) / ((tZoomY.sPicTopPer - s1 / 2) - (start + s1 / 2))
+                ' The divisor is always sGraphSpanPer - s1, six times s1, so the old midpoint
+                ' sOldMidPer becomes a fraction of the clamped window, then clamped to 0..1.
+                fPercentAll = (sOldMidPer - (start + s1 / 2)) / ((tZoomY.sPicTopPer - s1 / 2) - (start + s1 / 2))
                 If fPercentAll < 0 Then
                     fPercentAll = 0
                 ElseIf 1 < fPercentAll Then
@@ -722,7 +722,7 @@ Partial Friend Class frmStrage
             Call DrawCursorTrig()
             If bHit = True Then
                 ' The warning comes after the redraw.
-                MsgWarning(MakeStr(frmStrageStr(19), CStr(-900), CStr(1000))) '表示データがグラフの上端、下端に達しました。表示範囲は-900から1000です。
+                MsgWarning(MakeStr(frmStrageStr(19), CStr(ZOOM_PercentMin), CStr(ZOOM_PercentMax))) '表示データがグラフの上端、下端に達しました。表示範囲は-900から1000です。
             End If
 
         End With

@@ -163,7 +163,7 @@ Partial Friend Class frmStrage
 					'データの拡大率を設定する
 					Call SetScalingData(tZoomY.sZoomSpan, tCursorRedraw.iDioOffset(iDioVisible))
 					'データのライン間隔を設定する
-					iSpanDio = CShort(tCursorRedraw.iDioSpan(iDioVisible)) * 10
+					iSpanDio = tCursorRedraw.iDioSpan(iDioVisible) * 10
 				Else
 					'データの拡大率を設定する
 					Call SetScalingData(tZoomY.sZoomSpan, txtDioOffset(iDioVisible))
@@ -218,7 +218,7 @@ Partial Friend Class frmStrage
 		bContinuePicClr = False
 		' When sampling reaches the right edge or the 10000-sample mark, mode 3 restarts drawing
 		' from the left with empty channel counts. Mode 4 only suppresses the trigger cursor.
-		If giSamplingState = 2 Then
+		If giSamplingState = enmCommuState.SAMPLING_Run Then
 			If bDoubleBuffer Or bLastDataLine Then
 				If cmbSampleMode.SelectedIndex = 3 Then
 					tIdx.lPicPoint = 0
@@ -459,9 +459,9 @@ Partial Friend Class frmStrage
 		With tGraph
 			.sXRange = CDbl(VB6.GetItemString(cmbScaleAxsisX, cmbScaleAxsisX.SelectedIndex)) / AXISXUnit 'X軸の範囲
 			If bSetClr Then
-				.iInterval = CInt(txtSampleInterval.Text) * 1000 '描画間隔
+				.iInterval = CInt(txtSampleInterval.Text) * UNIT_MS2SEC '描画間隔
 			Else
-				.iInterval = CInt(txtSampleInterval.Text) * 1000 '描画間隔
+				.iInterval = CInt(txtSampleInterval.Text) * UNIT_MS2SEC '描画間隔
 			End If
 			'グラフの表示性能（1時間データ数のＸ軸に対する割合）
 			.sPointInterval = .iInterval / .sXRange 'データプロット間隔
@@ -522,10 +522,10 @@ Partial Friend Class frmStrage
 	'Process Summary      : X軸スライダータッチ
 	'Parameter Infomation : -
 	Private Sub sldAxisX_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldAxisX.ValueChanged
-		Dim max As Short
-		max = sldAxisX.Value
-		Call GraphShiftX(1000, 1000, max)
-		sldAxisX.Value = max
+		Dim iSliderValue As Short
+		iSliderValue = sldAxisX.Value
+		Call GraphShiftX(1000, 1000, iSliderValue)
+		sldAxisX.Value = iSliderValue
 	End Sub
 
 

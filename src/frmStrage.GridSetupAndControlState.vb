@@ -79,7 +79,7 @@ Partial Friend Class frmStrage
         Spe.Columns(2).Width = VB6.TwipsToPixelsX(700)
         Spe.Columns(3).Width = VB6.TwipsToPixelsX(600)
         For i = 0 To Spe.RowCount - 1
-            Spe.Rows(i).Height = PICSCALE_X_HEIGHT
+            Spe.Rows(i).Height = 17
         Next
 
         Spe.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -219,7 +219,7 @@ err_ExtendDataNum:
     '	parameter		: ByRef iCommStat As Short, ByRef bReturnLastTime As Boolean
     '	return			: none
     '************************************************************************************************
-    Private aj As Short
+    Private miLastCommStat As Short
     Private Sub SetCtrlEnable(ByRef iCommStat As Short, ByRef bReturnLastTime As Boolean)
         Dim i As Short
         Dim iMax As Short
@@ -232,68 +232,68 @@ err_ExtendDataNum:
         ' Restores the state saved by an earlier call. The caller's iCommStat is overwritten
         ' because it is passed ByRef.
         If bReturnLastTime = True Then
-            iCommStat = aj
+            iCommStat = miLastCommStat
         End If
         ' State 3 is never saved, so a later restore returns to the state that was active before
         ' 3.
-        If iCommStat <> 3 Then
-            aj = iCommStat
+        If iCommStat <> enumGraphCtrl.STATDisEnableAll Then
+            miLastCommStat = iCommStat
         End If
 
         With stdGraphDef.tCtrlEnb(iCommStat)
-            btnZoomX.Enabled = .obj(6)
-            btnZoomY.Enabled = .obj(6)
-            btnReduceX.Enabled = .obj(6)
-            btnReduceY.Enabled = .obj(6)
-            btnResetZoom.Enabled = .obj(6)
-            btnCursorVisible.Enabled = .obj(7)
-            btnCursorInvisible.Enabled = .obj(7)
-            optCursorKind(0).Enabled = .obj(7)
-            optCursorKind(1).Enabled = .obj(7)
+            btnZoomX.Enabled = .obj(enmGraphCtrl.CTRL_grpGraphOpearte)
+            btnZoomY.Enabled = .obj(enmGraphCtrl.CTRL_grpGraphOpearte)
+            btnReduceX.Enabled = .obj(enmGraphCtrl.CTRL_grpGraphOpearte)
+            btnReduceY.Enabled = .obj(enmGraphCtrl.CTRL_grpGraphOpearte)
+            btnResetZoom.Enabled = .obj(enmGraphCtrl.CTRL_grpGraphOpearte)
+            btnCursorVisible.Enabled = .obj(enmGraphCtrl.CTRL_grpCursor)
+            btnCursorInvisible.Enabled = .obj(enmGraphCtrl.CTRL_grpCursor)
+            optCursorKind(0).Enabled = .obj(enmGraphCtrl.CTRL_grpCursor)
+            optCursorKind(1).Enabled = .obj(enmGraphCtrl.CTRL_grpCursor)
 
-            btnCommStart.Enabled = .obj(0)
-            btnCommStop.Enabled = .obj(1)
-            btnSampleStart.Enabled = .obj(2)
-            btnSampleStop.Enabled = .obj(3)
+            btnCommStart.Enabled = .obj(enmGraphCtrl.CTRL_btnCommStart)
+            btnCommStop.Enabled = .obj(enmGraphCtrl.CTRL_btnCommStop)
+            btnSampleStart.Enabled = .obj(enmGraphCtrl.CTRL_btnSamplingStart)
+            btnSampleStop.Enabled = .obj(enmGraphCtrl.CTRL_btnSamplingStop)
 
             iMax = cmbTrigCH.UBound
             For i = 0 To iMax
-                cmbTrigCH(i).Enabled = .obj(PICSCALE_X_HEIGHT)
-                txtTrigValue(i).Enabled = .obj(PICSCALE_X_HEIGHT)
-                cmbTrigEdge(i).Enabled = .obj(PICSCALE_X_HEIGHT)
+                cmbTrigCH(i).Enabled = .obj(enmGraphCtrl.CTRL_grpTrigJoken)
+                txtTrigValue(i).Enabled = .obj(enmGraphCtrl.CTRL_grpTrigJoken)
+                cmbTrigEdge(i).Enabled = .obj(enmGraphCtrl.CTRL_grpTrigJoken)
             Next
             For i = 0 To optTrigJouken.UBound
-                optTrigJouken(i).Enabled = .obj(PICSCALE_X_HEIGHT)
+                optTrigJouken(i).Enabled = .obj(enmGraphCtrl.CTRL_grpTrigJoken)
             Next
-            txtPreTrig.Enabled = .obj(PICSCALE_X_HEIGHT)
+            txtPreTrig.Enabled = .obj(enmGraphCtrl.CTRL_grpTrigJoken)
 
-            cmbSampleMode.Enabled = .obj(18)
-            txtSampleInterval.Enabled = .obj(18)
+            cmbSampleMode.Enabled = .obj(enmGraphCtrl.CTRL_grpSampleSet)
+            txtSampleInterval.Enabled = .obj(enmGraphCtrl.CTRL_grpSampleSet)
 
-            btnFileRead.Enabled = .obj(4)
-            btnFileSave.Enabled = .obj(4)
+            btnFileRead.Enabled = .obj(enmGraphCtrl.CTRL_grpbtnFile)
+            btnFileSave.Enabled = .obj(enmGraphCtrl.CTRL_grpbtnFile)
 
             ' Lnh@ROM WTable@WfOtHg\gpŃRgX[B
-            cmbScaleAxsisX.Enabled = .obj(10)
-            cmbScaleAxsisY.Enabled = .obj(11)
-            sldAxisX.Enabled = .obj(12)
-            sldAxisY.Enabled = .obj(13)
+            cmbScaleAxsisX.Enabled = .obj(enmGraphCtrl.CTRL_cmbScaleX)
+            cmbScaleAxsisY.Enabled = .obj(enmGraphCtrl.CTRL_cmbScaleY)
+            sldAxisX.Enabled = .obj(enmGraphCtrl.CTRL_sldAxisX)
+            sldAxisY.Enabled = .obj(enmGraphCtrl.CTRL_sldAxisY)
 
-            btnExit.Enabled = .obj(9)
-            btnGraphClr.Enabled = .obj(8)
-            btnRedraw.Enabled = .obj(8)
-            btnGraphClr.Enabled = .obj(8)
-            btnCopy.Enabled = .obj(8)
-            flxMoni.Enabled = .obj(19)
-            flxSpe.Enabled = .obj(20)
+            btnExit.Enabled = .obj(enmGraphCtrl.CTRL_btnEnd)
+            btnGraphClr.Enabled = .obj(enmGraphCtrl.CTRL_btnGraph)
+            btnRedraw.Enabled = .obj(enmGraphCtrl.CTRL_btnGraph)
+            btnGraphClr.Enabled = .obj(enmGraphCtrl.CTRL_btnGraph)
+            btnCopy.Enabled = .obj(enmGraphCtrl.CTRL_btnGraph)
+            flxMoni.Enabled = .obj(enmGraphCtrl.CTRL_flxMoni)
+            flxSpe.Enabled = .obj(enmGraphCtrl.CTRL_flxSpe)
 
-            cmbDrive.Enabled = .obj(21)
-            txtValue.Enabled = .obj(22)
-            btnSetDrive.Enabled = .obj(23)
-            txtSaveFileName.Enabled = .obj(24)
-            txtSaveFolder.Enabled = .obj(25)
-            txtSampleInterval.Enabled = .obj(27)
-            btnSetFolder.Enabled = .obj(26)
+            cmbDrive.Enabled = .obj(enmGraphCtrl.CTRL_cmbDrive)
+            txtValue.Enabled = .obj(enmGraphCtrl.CTRL_txtValue)
+            btnSetDrive.Enabled = .obj(enmGraphCtrl.CTRL_btnSetDrive)
+            txtSaveFileName.Enabled = .obj(enmGraphCtrl.CTRL_txtSaveFileName)
+            txtSaveFolder.Enabled = .obj(enmGraphCtrl.CTRL_txtSaveFolder)
+            txtSampleInterval.Enabled = .obj(enmGraphCtrl.CTRL_cmbSampleInterval)
+            btnSetFolder.Enabled = .obj(enmGraphCtrl.CTRL_btnSetFolder)
             ' Drive-setting visibility only changes once a ROM type is known and giCommType is 2.
             ' Otherwise it keeps its previous value.
             If gsCrRomType <> "" And giCommType = 2 Then
@@ -407,8 +407,7 @@ err_ExtendDataNum:
         ' Returns False, with a message, when no definition file matches the connected unit's ROM
         ' and revision.
         If SelectDefFile(gsCrRomType, gsCrRevType) = False Then
-            Dim Msg As String = MakeStr(frmStrageStr(24), "Type:" & gsCrRomType & "-" & gsCrRevType, "0")
-            MsgInfomation(Msg)
+            MsgInfomation(MakeStr(frmStrageStr(24), "Type:" & gsCrRomType & "-" & gsCrRevType, "0"))
             Exit Function
         End If
         cMDI.getMeaDataInfo(mi.iNum, mi.sName, mi.dMul, mi.iSpe, mi.iGraphSave, mi.iScale, mi.sUnit, mi.iItems)
@@ -436,12 +435,12 @@ err_ExtendDataNum:
                 GoTo err_setCtrlData
             End If
         Else    'vlc hybrid no akz
-            giAkzType = 0
+            giAkzType = TYPE_AKZ
             giDriveModeMask = 1 'vlc
         End If
         sDriveMode = VB6.CopyArray(sDriveModeAkz)
         ' Type 1 selects the alternate mode-name table. Any other value keeps the default table.
-        If giAkzType = 1 Then
+        If giAkzType = TYPE_AKZJ Then
             sDriveMode = VB6.CopyArray(sDriveModeAkzJ)
         End If
         'setting drive mode of drive combo box
@@ -490,7 +489,7 @@ err_setCtrlData:
         Dim iVar(1) As Short
         Dim iVal(1) As Integer
 
-        iVar(0) = 343
+        iVar(0) = ADR_TYPE_ZJ
         iVar(1) = ADR_DRIVE_MODE_MASK
         ' Both values are read in one request. On failure, giAkzType and giDriveModeMask keep
         ' their previous values.

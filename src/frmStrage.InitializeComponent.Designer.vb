@@ -292,7 +292,7 @@ Partial Class frmStrage
         Me.lblDriveSetRange.Location = New System.Drawing.Point(144, 48)
         Me.lblDriveSetRange.Name = "lblDriveSetRange"
         Me.lblDriveSetRange.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblDriveSetRange.Size = New System.Drawing.Size(PICSCALE_Y_WIDTH, 12)
+        Me.lblDriveSetRange.Size = New System.Drawing.Size(37, 12)
         Me.lblDriveSetRange.TabIndex = 118
         Me.lblDriveSetRange.Text = "Range"
         '
@@ -356,7 +356,7 @@ Partial Class frmStrage
         Me.lblValueNow.Location = New System.Drawing.Point(72, 48)
         Me.lblValueNow.Name = "lblValueNow"
         Me.lblValueNow.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblValueNow.Size = New System.Drawing.Size(49, PICSCALE_X_HEIGHT)
+        Me.lblValueNow.Size = New System.Drawing.Size(49, 17)
         Me.lblValueNow.TabIndex = 135
         '
         'lblAlarm
@@ -380,7 +380,7 @@ Partial Class frmStrage
         Me.lblDrive.Location = New System.Drawing.Point(72, 22)
         Me.lblDrive.Name = "lblDrive"
         Me.lblDrive.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblDrive.Size = New System.Drawing.Size(201, PICSCALE_X_HEIGHT)
+        Me.lblDrive.Size = New System.Drawing.Size(201, 17)
         Me.lblDrive.TabIndex = 133
         '
         'Label11
@@ -682,7 +682,7 @@ Partial Class frmStrage
         Me.Label15.Location = New System.Drawing.Point(85, 28)
         Me.Label15.Name = "Label15"
         Me.Label15.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label15.Size = New System.Drawing.Size(PICSCALE_Y_WIDTH, 12)
+        Me.Label15.Size = New System.Drawing.Size(37, 12)
         Me.Label15.TabIndex = 134
         Me.Label15.Text = "(1-60)"
         '
@@ -738,7 +738,7 @@ Partial Class frmStrage
         Me.sldAxisY.Location = New System.Drawing.Point(586, 256)
         Me.sldAxisY.Maximum = 1000
         Me.sldAxisY.Name = "sldAxisY"
-        Me.sldAxisY.Size = New System.Drawing.Size(PICSCALE_X_HEIGHT, 273)
+        Me.sldAxisY.Size = New System.Drawing.Size(17, 273)
         Me.sldAxisY.SmallChange = 5
         Me.sldAxisY.TabIndex = 12
         Me.sldAxisY.TabStop = True
@@ -970,7 +970,7 @@ Partial Class frmStrage
         Me._optCursorKind_1.Location = New System.Drawing.Point(8, 24)
         Me._optCursorKind_1.Name = "_optCursorKind_1"
         Me._optCursorKind_1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._optCursorKind_1.Size = New System.Drawing.Size(73, PICSCALE_X_HEIGHT)
+        Me._optCursorKind_1.Size = New System.Drawing.Size(73, 17)
         Me._optCursorKind_1.TabIndex = 73
         Me._optCursorKind_1.TabStop = True
         Me._optCursorKind_1.Text = "Vertical"
@@ -985,7 +985,7 @@ Partial Class frmStrage
         Me._optCursorKind_0.Location = New System.Drawing.Point(8, 47)
         Me._optCursorKind_0.Name = "_optCursorKind_0"
         Me._optCursorKind_0.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._optCursorKind_0.Size = New System.Drawing.Size(73, PICSCALE_X_HEIGHT)
+        Me._optCursorKind_0.Size = New System.Drawing.Size(73, 17)
         Me._optCursorKind_0.TabIndex = 72
         Me._optCursorKind_0.TabStop = True
         Me._optCursorKind_0.Text = "パーセント"
@@ -1093,7 +1093,7 @@ Partial Class frmStrage
         Me.lblCursorA.Location = New System.Drawing.Point(160, 18)
         Me.lblCursorA.Name = "lblCursorA"
         Me.lblCursorA.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblCursorA.Size = New System.Drawing.Size(44, PICSCALE_X_HEIGHT)
+        Me.lblCursorA.Size = New System.Drawing.Size(44, 17)
         Me.lblCursorA.TabIndex = 51
         Me.lblCursorA.Text = "100000"
         Me.lblCursorA.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -1107,7 +1107,7 @@ Partial Class frmStrage
         Me.lblCursorB.Location = New System.Drawing.Point(160, 36)
         Me.lblCursorB.Name = "lblCursorB"
         Me.lblCursorB.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblCursorB.Size = New System.Drawing.Size(44, PICSCALE_X_HEIGHT)
+        Me.lblCursorB.Size = New System.Drawing.Size(44, 17)
         Me.lblCursorB.TabIndex = 50
         Me.lblCursorB.Text = "0"
         Me.lblCursorB.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -1121,7 +1121,7 @@ Partial Class frmStrage
         Me.lblCursorB_A.Location = New System.Drawing.Point(160, 54)
         Me.lblCursorB_A.Name = "lblCursorB_A"
         Me.lblCursorB_A.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblCursorB_A.Size = New System.Drawing.Size(44, PICSCALE_X_HEIGHT)
+        Me.lblCursorB_A.Size = New System.Drawing.Size(44, 17)
         Me.lblCursorB_A.TabIndex = 49
         Me.lblCursorB_A.Text = "0"
         Me.lblCursorB_A.TextAlign = System.Drawing.ContentAlignment.TopRight
@@ -1193,7 +1193,7 @@ Partial Class frmStrage
         Me.picScaleX_ctrl.Name = "picScaleX_ctrl"
         Me.picScaleX_ctrl.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.picScaleX_ctrl.Size = New System.Drawing.Size(569, PICSCALE_X_HEIGHT)
-        Me.picScaleX_ctrl.TabIndex = PICSCALE_Y_WIDTH
+        Me.picScaleX_ctrl.TabIndex = 37
         Me.picScaleX_ctrl.TabStop = False
         '
         'framMeasure
@@ -1209,7 +1209,7 @@ Partial Class frmStrage
         Me.framMeasure.Padding = New System.Windows.Forms.Padding(0)
         Me.framMeasure.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.framMeasure.Size = New System.Drawing.Size(382, 57)
-        Me.framMeasure.TabIndex = NUM_SaveData
+        Me.framMeasure.TabIndex = 29
         Me.framMeasure.TabStop = False
         Me.framMeasure.Text = "測定"
         '
@@ -1287,7 +1287,7 @@ Partial Class frmStrage
         Me.sldAxisX.Maximum = 1000
         Me.sldAxisX.Name = "sldAxisX"
         Me.sldAxisX.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.sldAxisX.Size = New System.Drawing.Size(457, PICSCALE_X_HEIGHT)
+        Me.sldAxisX.Size = New System.Drawing.Size(457, 17)
         Me.sldAxisX.SmallChange = 5
         Me.sldAxisX.TabIndex = 11
         Me.sldAxisX.TabStop = True
@@ -1350,7 +1350,7 @@ Partial Class frmStrage
         Me._optTrigJouken_2.Location = New System.Drawing.Point(192, 16)
         Me._optTrigJouken_2.Name = "_optTrigJouken_2"
         Me._optTrigJouken_2.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._optTrigJouken_2.Size = New System.Drawing.Size(49, PICSCALE_X_HEIGHT)
+        Me._optTrigJouken_2.Size = New System.Drawing.Size(49, 17)
         Me._optTrigJouken_2.TabIndex = 20
         Me._optTrigJouken_2.TabStop = True
         Me._optTrigJouken_2.Text = "Or"
@@ -1365,7 +1365,7 @@ Partial Class frmStrage
         Me._optTrigJouken_1.Location = New System.Drawing.Point(144, 16)
         Me._optTrigJouken_1.Name = "_optTrigJouken_1"
         Me._optTrigJouken_1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._optTrigJouken_1.Size = New System.Drawing.Size(49, PICSCALE_X_HEIGHT)
+        Me._optTrigJouken_1.Size = New System.Drawing.Size(49, 17)
         Me._optTrigJouken_1.TabIndex = 19
         Me._optTrigJouken_1.TabStop = True
         Me._optTrigJouken_1.Text = "And"
@@ -1380,7 +1380,7 @@ Partial Class frmStrage
         Me._optTrigJouken_0.Location = New System.Drawing.Point(88, 16)
         Me._optTrigJouken_0.Name = "_optTrigJouken_0"
         Me._optTrigJouken_0.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._optTrigJouken_0.Size = New System.Drawing.Size(57, PICSCALE_X_HEIGHT)
+        Me._optTrigJouken_0.Size = New System.Drawing.Size(57, 17)
         Me._optTrigJouken_0.TabIndex = 18
         Me._optTrigJouken_0.TabStop = True
         Me._optTrigJouken_0.Text = "Single"
@@ -1397,7 +1397,7 @@ Partial Class frmStrage
         Me._cmbTrigEdge_1.Name = "_cmbTrigEdge_1"
         Me._cmbTrigEdge_1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._cmbTrigEdge_1.Size = New System.Drawing.Size(89, 20)
-        Me._cmbTrigEdge_1.TabIndex = PICSCALE_X_HEIGHT
+        Me._cmbTrigEdge_1.TabIndex = 17
         '
         '_txtTrigValue_1
         '
@@ -1482,7 +1482,7 @@ Partial Class frmStrage
         Me._lblTrig_1.Location = New System.Drawing.Point(16, 120)
         Me._lblTrig_1.Name = "_lblTrig_1"
         Me._lblTrig_1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._lblTrig_1.Size = New System.Drawing.Size(PICSCALE_Y_WIDTH, 12)
+        Me._lblTrig_1.Size = New System.Drawing.Size(37, 12)
         Me._lblTrig_1.TabIndex = 82
         Me._lblTrig_1.Text = "Trig B"
         '
@@ -1537,7 +1537,7 @@ Partial Class frmStrage
         Me._lblTrig_0.Location = New System.Drawing.Point(16, 96)
         Me._lblTrig_0.Name = "_lblTrig_0"
         Me._lblTrig_0.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._lblTrig_0.Size = New System.Drawing.Size(PICSCALE_Y_WIDTH, 12)
+        Me._lblTrig_0.Size = New System.Drawing.Size(37, 12)
         Me._lblTrig_0.TabIndex = 23
         Me._lblTrig_0.Text = "Trig A"
         '
@@ -1606,7 +1606,7 @@ Partial Class frmStrage
         Me.lblTrigCondition.Location = New System.Drawing.Point(224, 75)
         Me.lblTrigCondition.Name = "lblTrigCondition"
         Me.lblTrigCondition.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblTrigCondition.Size = New System.Drawing.Size(NUM_SaveData, 12)
+        Me.lblTrigCondition.Size = New System.Drawing.Size(29, 12)
         Me.lblTrigCondition.TabIndex = 6
         Me.lblTrigCondition.Text = "条件"
         Me.lblTrigCondition.TextAlign = System.Drawing.ContentAlignment.TopCenter
@@ -1720,7 +1720,7 @@ Partial Class frmStrage
         Me.frameSamplie.Name = "frameSamplie"
         Me.frameSamplie.Padding = New System.Windows.Forms.Padding(0)
         Me.frameSamplie.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.frameSamplie.Size = New System.Drawing.Size(209, PICSCALE_X_HEIGHT)
+        Me.frameSamplie.Size = New System.Drawing.Size(209, 17)
         Me.frameSamplie.TabIndex = 1
         Me.frameSamplie.TabStop = False
         Me.frameSamplie.Text = "サンプリング"
@@ -1738,7 +1738,7 @@ Partial Class frmStrage
         Me.btnExit.Location = New System.Drawing.Point(530, 184)
         Me.btnExit.Name = "btnExit"
         Me.btnExit.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.btnExit.Size = New System.Drawing.Size(73, PICINFO_Y_WIDTH)
+        Me.btnExit.Size = New System.Drawing.Size(73, 33)
         Me.btnExit.TabIndex = 0
         Me.btnExit.Text = "終了"
         Me.btnExit.UseVisualStyleBackColor = False
@@ -1964,7 +1964,7 @@ Partial Class frmStrage
         Me.Label6.Location = New System.Drawing.Point(752, 424)
         Me.Label6.Name = "Label6"
         Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Label6.Size = New System.Drawing.Size(93, PICSCALE_X_HEIGHT)
+        Me.Label6.Size = New System.Drawing.Size(93, 17)
         Me.Label6.TabIndex = 84
         Me.Label6.Text = "Controller Type"
         Me.Label6.Visible = False
@@ -2160,7 +2160,7 @@ Partial Class frmStrage
         '
         'Picture1
         '
-        Me.Picture1.Location = New System.Drawing.Point(0, PICSCALE_X_HEIGHT)
+        Me.Picture1.Location = New System.Drawing.Point(0, 17)
         Me.Picture1.Name = "Picture1"
         Me.Picture1.Size = New System.Drawing.Size(PICGRAPH_WIDTH, PICGRAPH_HEIGHT)
         Me.Picture1.TabIndex = 129

@@ -68,7 +68,7 @@ Partial Friend Class frmStrage
         StrInit()
         Initialize_Cmb()
         Initialize_Data()
-        SetCtrlEnable(4, False)
+        SetCtrlEnable(enumGraphCtrl.STATCommStop, False)
         ' Runs after Initialize_Data has applied the defaults, so values in the settings file
         ' override them.
         loadSettingFromFile(My.Application.Info.DirectoryPath & FILE_NAME_INIT)
@@ -184,13 +184,13 @@ Partial Friend Class frmStrage
             With tCursor(iPenNo)
                 .bVisible = False
                 .lColor = System.Drawing.ColorTranslator.ToOle(CURSOR_ColorOff)
-                .iSelWidth = 5
+                .iSelWidth = CURSORSelWidth
                 .iPos = 0
             End With
         Next
         tCursor(0).sStr = "A"
         tCursor(1).sStr = "B"
-        iCursorMove = -1
+        iCursorMove = CURSORMoveStop
         With tZoomY
             .sZoomSpan = 1!
             .sPreZoomSpan = 1!
@@ -199,7 +199,7 @@ Partial Friend Class frmStrage
         With tCursorTrigPos
             .bVisible = False
             .lColor = System.Drawing.ColorTranslator.ToOle(CURSOR_ColorOff)
-            .iSelWidth = 5
+            .iSelWidth = CURSORSelWidth
             .iPos = 0
             .sStr = "T"
         End With
@@ -250,13 +250,13 @@ Partial Friend Class frmStrage
                 ptDrive.iAdrRAM = ADR_DRIVE_VALUE_FIX
                 ptDrive.iAdrEE = ADR_EE_DRIVE_VALUE_FIX
                 ptDrive.sUnit = "[deg.]"
-                ptDrive.iMoniNum = 3
-                ptDrive.dFig = AXISXUnit
+                ptDrive.iMoniNum = MONI_E_DRIVE_VALUE_FIX
+                ptDrive.dFig = 0.1
                 ' Only mode 0 with a special ROM uses the wait addresses and monitor 7.
                 If i = 0 And JudgeSpeRom(gsCrRomType) Then 'スペシャルROM
                     ptDrive.iAdrRAM = ADR_DRIVE_VALUE_WAIT
                     ptDrive.iAdrEE = ADR_EE_DRIVE_VALUE_WAIT
-                    ptDrive.iMoniNum = 7 'VB_TO_CPP
+                    ptDrive.iMoniNum = MONI_E_DRIVE_VALUE_WAIT 'VB_TO_CPP
                 End If
             Case 3 To 8
                 ptDrive.sMin = "-9.9"
@@ -264,15 +264,15 @@ Partial Friend Class frmStrage
                 ptDrive.iAdrRAM = ADR_DRIVE_VALUE_OFFSET
                 ptDrive.iAdrEE = ADR_EE_DRIVE_VALUE_OFFSET
                 ptDrive.sUnit = "[deg.]"
-                ptDrive.iMoniNum = 4
-                ptDrive.dFig = AXISXUnit
+                ptDrive.iMoniNum = MONI_E_DRIVE_VALUE_OFFSET
+                ptDrive.dFig = 0.1
             Case 9
                 ptDrive.sMin = "0"
                 ptDrive.sMax = "100"
                 ptDrive.iAdrRAM = ADR_DRIVE_VALUE_PER
                 ptDrive.iAdrEE = ADR_EE_DRIVE_VALUE_PER
                 ptDrive.sUnit = "[%]"
-                ptDrive.iMoniNum = 5
+                ptDrive.iMoniNum = MONI_E_DRIVE_VALUE_PER
                 ptDrive.dFig = 1
             Case 10, 11, 12
                 ptDrive.sMin = "0"
@@ -280,7 +280,7 @@ Partial Friend Class frmStrage
                 ptDrive.iAdrRAM = ADR_DRIVE_VALUE_PER
                 ptDrive.iAdrEE = ADR_EE_DRIVE_VALUE_PER
                 ptDrive.sUnit = "[%]"
-                ptDrive.iMoniNum = 5
+                ptDrive.iMoniNum = MONI_E_DRIVE_VALUE_PER
                 ptDrive.dFig = 1
         End Select
     End Sub
@@ -306,7 +306,7 @@ Partial Friend Class frmStrage
         picScaleY_ctrl.Height = picScaleY_ctrl.Height + VB6.TwipsToPixelsY(200)
         lLineColor(0).lNew = 16711680
         lLineColor(1).lNew = 12632064
-        lLineColor(2).lNew = CURSOR_ColorMove
+        lLineColor(2).lNew = 255
         lLineColor(3).lNew = 33023
         lLineColor(4).lNew = 49344
         lLineColor(5).lNew = 49152
@@ -318,10 +318,10 @@ Partial Friend Class frmStrage
         lLineColor(11).lNew = 16776960
         lLineColor(12).lNew = 8421631
         lLineColor(13).lNew = 8438015
-        lLineColor(14).lNew = CURSOR_ColorMouseOn
+        lLineColor(14).lNew = 65280
         lLineColor(15).lNew = 16744576
         lLineColor(16).lNew = 8421504
-        lLineColor(PICSCALE_X_HEIGHT).lNew = 16761087
+        lLineColor(17).lNew = 16761087
         ' Old colours start equal to the new ones, so no line begins marked as changed.
         For i = 0 To UBound(lLineColor)
             lLineColor(i).lOld = lLineColor(i).lNew

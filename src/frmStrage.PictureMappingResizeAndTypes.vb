@@ -132,13 +132,13 @@ Partial Friend Class frmStrage
         For iMea = iStart To iEnd
             ' Time is sSaveDataMeasure(3) times the sample index. It does not depend on iMea, so
             ' rewriting it on each pass leaves the same value.
-            sData(0) = CStr(CDbl(stdGraphDef.sSaveDataMeasure(3)) * lDataIdx)
+            sData(0) = CStr(CDbl(stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_SamplingInterval)) * lDataIdx)
             iPos = (iMea - iStart) * NUM_SaveData
             For iCh = 0 To 19
                 iIdx = iPos + iCh + 1
                 ' Prefixing five spaces and keeping the right five characters pads short values to
                 ' width 5. Longer values lose their leading characters.
-                sData(iIdx) = Microsoft.VisualBasic.Right(SAVE_DataSpace & tpMea(iMea).ch(iCh).iData(lDataIdx), 5)
+                sData(iIdx) = Microsoft.VisualBasic.Right(SAVE_DataSpace & tpMea(iMea).ch(iCh).iData(lDataIdx), SAVE_DataLength)
             Next
             iPos = iPos + 20
             ' The bit columns always come from channel 6 of the same measurement. Converting its
@@ -148,7 +148,7 @@ Partial Friend Class frmStrage
             ' CmpBitReturnStr with "1" and "0".
             For iCh = 0 To 8
                 iIdx = iPos + iCh + 1
-                sData(iIdx) = Microsoft.VisualBasic.Right(SAVE_DataSpace & dorveLix.CmpBitReturnStr(iBit, iCh, "1", "0"), 5)
+                sData(iIdx) = Microsoft.VisualBasic.Right(SAVE_DataSpace & dorveLix.CmpBitReturnStr(iBit, iCh, "1", "0"), SAVE_DataLength)
             Next
         Next
         Return Join(sData, ",")
@@ -162,11 +162,11 @@ Partial Friend Class frmStrage
         If itMeaNum = 0 And tIdx.lDataNew = 0 Then Exit Sub
         If tCursorTrigPos.bVisible Then
             Dim lPos As Integer
-            Select Case stdGraphDef.sSaveDataMeasure(2)
+            Select Case stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_SamplingMode)
                 Case CStr(0), CStr(1), CStr(2)
                     ' Trigger position relative to the left end of the visible axis. A negative
                     ' result means the trigger is left of the view, so nothing is drawn.
-                    lPos = CDbl(stdGraphDef.sSaveDataMeasure(5)) - sAxisXTop
+                    lPos = CDbl(stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_TrigPre)) - sAxisXTop
                     If lPos >= 0 Then
                         ' Converts axis units to graph points by dividing by (scale / AXISXUnit).
                         ' For lPos=50 and scale "1" that is 50 / 10 = 5. The result must fit the
@@ -188,12 +188,12 @@ Partial Friend Class frmStrage
     End Sub
 
     ''' <summary>
-    ''' The giSamplingState parameter shadows the field of the same name. iTrigState is ByRef: after
-    ''' showing the finished text once, the caller's state goes back to Wait.
+    ''' iTrigState is ByRef: after showing the finished text once, the caller's state goes back to
+    ''' Wait.
     ''' </summary>
-    Private Sub ShowState(ByRef iTrigState As Short, ByRef giSamplingState As Short)
+    Private Sub ShowState(ByRef iTrigState As Short, ByRef iSamplingState As Short)
         ' Idle takes priority over any trigger state.
-        If giSamplingState = enmCommuState.SAMPLING_Idle Then
+        If iSamplingState = enmCommuState.SAMPLING_Idle Then
             lblSamplingStat.Text = slblSamplingStat(1)
         ElseIf iTrigState <> enmTrigState.TRIGState_Wait Then
             Select Case iTrigState
@@ -205,7 +205,7 @@ Partial Friend Class frmStrage
             End Select
         Else
             ' With the trigger waiting and state DataTran, the label keeps its previous text.
-            Select Case giSamplingState
+            Select Case iSamplingState
                 Case enmCommuState.SAMPLING_WaitTrig
                     lblSamplingStat.Text = slblSamplingStat(4)
                 Case enmCommuState.SAMPLING_Run
@@ -216,13 +216,13 @@ Partial Friend Class frmStrage
 
     Private Sub txtPreTrig_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPreTrig.LostFocus
         ' Accepted pre-trigger range is 0 to 10000.
-        dorveLix.CheckTextBox(txtPreTrig, 0, 10000, frameTrig.Text & " : " & lblPreTrig.Text)
+        dorveLix.CheckTextBox(txtPreTrig, PRETRIG_Min, PRETRIG_Max, frameTrig.Text & " : " & lblPreTrig.Text)
     End Sub
 
     Private Sub txtTrigValue_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTrigValue.LostFocus
         Dim Index As Short = txtTrigValue.GetIndex(sender)
         ' A result of -1 from CheckTextBox skips JudgeTrigValue. Accepted range is -100 to 200.
-        If dorveLix.CheckTextBox(txtTrigValue(Index), -100, 200, frameTrig.Text & " : " & lblTrigValue.Text) = -1 Then Exit Sub
+        If dorveLix.CheckTextBox(txtTrigValue(Index), TRIGValue_Min, TRIGValue_Max, frameTrig.Text & " : " & lblTrigValue.Text) = -1 Then Exit Sub
         JudgeTrigValue()
     End Sub
 
@@ -307,8 +307,8 @@ Partial Friend Class frmStrage
     ''' </summary>
     Public Function pGraphX_V2P(ByVal lXvalue As Long) As Single
         lXvalue = lXvalue - lpicGraph_lX1
-        Dim sPos As Single = lXvalue * 525 * 10 / lpicGraph_Width
-        If sPos > 5249 Then sPos = 5249
+        Dim sPos As Single = lXvalue * PICGRAPH_WIDTH * 10 / lpicGraph_Width
+        If sPos > PICGRAPH_WIDTH_TOTAL - 1 Then sPos = PICGRAPH_WIDTH_TOTAL - 1
         Return sPos
     End Function
 
@@ -318,7 +318,7 @@ Partial Friend Class frmStrage
     ''' </summary>
     Public Function pGraphY_V2P(ByVal lYvalue As Long) As Single
         Dim sPos As Single
-        Dim sHeight As Single = 1890
+        Dim sHeight As Single = PICGRAPH_HEIGHT_TOTAL
         lYvalue = lYvalue - lpicGraph_lY1
         sPos = lYvalue * sHeight / lpicGraph_Height
         If sPos > sHeight - 1 Then sPos = sHeight - 1
@@ -364,16 +364,16 @@ Partial Friend Class frmStrage
 
     Public Function picScaleY_X_V2P(ByVal lXvalue As Long) As Single
         lXvalue = lXvalue - lpicScaleY_lX1
-        Dim sPos As Single = lXvalue * 37 / lpicScaleY_Width
-        If sPos > 36 Then sPos = 36
+        Dim sPos As Single = lXvalue * PICSCALE_Y_WIDTH / lpicScaleY_Width
+        If sPos > PICSCALE_Y_WIDTH - 1 Then sPos = PICSCALE_Y_WIDTH - 1
         Return sPos
     End Function
 
     Public Function picScaleY_Y_V2P(ByVal lYvalue As Long) As Single
         lYvalue = lYvalue - lpicScaleY_lY1
-        Dim sPos As Single = lYvalue * 1890 / lpicScaleY_Height
-        If sPos > 1889 Then sPos = 1889
-        sPos = -sPos + 1890
+        Dim sPos As Single = lYvalue * PICSCALE_Y_HEIGHT / lpicScaleY_Height
+        If sPos > PICSCALE_Y_HEIGHT - 1 Then sPos = PICSCALE_Y_HEIGHT - 1
+        sPos = -sPos + PICSCALE_Y_HEIGHT
         Return sPos
     End Function
 
@@ -382,23 +382,23 @@ Partial Friend Class frmStrage
     ''' </summary>
     Public Function picScaleX_X_V2P(ByVal lXvalue As Single) As Single
         lXvalue = lXvalue - lpicScaleX_lX1
-        Dim sPos As Single = lXvalue * 5250 / lpicScaleX_Width
-        If sPos > 5249 Then sPos = 5249
+        Dim sPos As Single = lXvalue * PICSCALE_X_WIDTH / lpicScaleX_Width
+        If sPos > PICSCALE_X_WIDTH - 1 Then sPos = PICSCALE_X_WIDTH - 1
         Return sPos
     End Function
 
     Public Function picScaleX_Y_V2P(ByVal lYvalue As Long) As Single
         lYvalue = lYvalue - lpicScaleX_lY1
-        Dim sPos As Single = lYvalue * 17 / lpicScaleX_Height
-        If sPos > 16 Then sPos = 16
+        Dim sPos As Single = lYvalue * PICSCALE_X_HEIGHT / lpicScaleX_Height
+        If sPos > PICSCALE_X_HEIGHT - 1 Then sPos = PICSCALE_X_HEIGHT - 1
         sPos = -sPos + VB6.TwipsToPixelsY(17)
         Return sPos
     End Function
 
     Public Function picInfoY_X_V2P(ByVal lXvalue As Long) As Single
         lXvalue = lXvalue - lpicInfoY_lX1
-        Dim sPos As Single = lXvalue * 33 / lpicInfoY_Width
-        If sPos > 32 Then sPos = 32
+        Dim sPos As Single = lXvalue * PICINFO_Y_WIDTH / lpicInfoY_Width
+        If sPos > PICINFO_Y_WIDTH - 1 Then sPos = PICINFO_Y_WIDTH - 1
         Return sPos
     End Function
 
@@ -407,24 +407,24 @@ Partial Friend Class frmStrage
     ''' </summary>
     Public Function picInfoY_Y_V2P(ByVal lYvalue As Long) As Long
         lYvalue = lYvalue - lpicInfoY_lY1
-        Dim sPos As Single = lYvalue * 2700 / lpicInfoY_Height
-        If sPos > 2699 Then sPos = 2699
-        sPos = -sPos + 2700
+        Dim sPos As Single = lYvalue * PICINFO_Y_HEIGHT / lpicInfoY_Height
+        If sPos > PICINFO_Y_HEIGHT - 1 Then sPos = PICINFO_Y_HEIGHT - 1
+        sPos = -sPos + PICINFO_Y_HEIGHT
         Return sPos
     End Function
 
     Public Function picInfo_X_V2P(ByVal lXvalue As Long) As Single
         lXvalue = lXvalue - lpicInfo_lX1
-        Dim sPos As Single = lXvalue * 5250 / lpicInfo_Width
-        If sPos > 5249 Then sPos = 5249
+        Dim sPos As Single = lXvalue * PICINFO_WIDTH / lpicInfo_Width
+        If sPos > PICINFO_WIDTH - 1 Then sPos = PICINFO_WIDTH - 1
         Return sPos
     End Function
 
     Public Function picInfo_Y_V2P(ByVal lYvalue As Long) As Single
         lYvalue = lYvalue - lpicInfo_lY1
-        Dim sPos As Single = lYvalue * 16 / lpicInfo_Height
-        If sPos > 15 Then sPos = 15
-        sPos = -sPos + 16
+        Dim sPos As Single = lYvalue * PICINFO_HEIGHT / lpicInfo_Height
+        If sPos > PICINFO_HEIGHT - 1 Then sPos = PICINFO_HEIGHT - 1
+        sPos = -sPos + PICINFO_HEIGHT
         Return sPos
     End Function
 

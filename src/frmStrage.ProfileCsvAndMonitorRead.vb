@@ -22,26 +22,26 @@ Partial Class frmStrage
         Dim bRtn As Boolean = True
 
         '収録条件の保存
-        stdGraphDef.sSaveDataMeasure(2) = cmbSampleMode.SelectedIndex
-        stdGraphDef.sSaveDataMeasure(3) = txtSampleInterval.Text
+        stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_SamplingMode) = cmbSampleMode.SelectedIndex
+        stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_SamplingInterval) = txtSampleInterval.Text
 
         Dim i As Short
         For i = 0 To optTrigJouken.UBound
             If optTrigJouken(i).Checked = True Then
                 ' If no option is checked, slot 4 keeps its previous value.
-                stdGraphDef.sSaveDataMeasure(4) = CStr(i)
+                stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_TrigType) = CStr(i)
             End If
         Next i
-        stdGraphDef.sSaveDataMeasure(5) = txtPreTrig.Text
-        stdGraphDef.sSaveDataMeasure(6) = CStr(cmbTrigCH(0).SelectedIndex)
-        stdGraphDef.sSaveDataMeasure(7) = txtTrigValue(0).Text
-        stdGraphDef.sSaveDataMeasure(8) = CStr(cmbTrigEdge(0).SelectedIndex)
-        stdGraphDef.sSaveDataMeasure(9) = CStr(cmbTrigCH(1).SelectedIndex)
-        stdGraphDef.sSaveDataMeasure(10) = txtTrigValue(1).Text
-        stdGraphDef.sSaveDataMeasure(11) = CStr(cmbTrigEdge(1).SelectedIndex)
+        stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_TrigPre) = txtPreTrig.Text
+        stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_TrigA_Ch) = CStr(cmbTrigCH(0).SelectedIndex)
+        stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_TrigA_Value) = txtTrigValue(0).Text
+        stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_TrigA_Edge) = CStr(cmbTrigEdge(0).SelectedIndex)
+        stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_TrigB_Ch) = CStr(cmbTrigCH(1).SelectedIndex)
+        stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_TrigB_Value) = txtTrigValue(1).Text
+        stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_TrigB_Edge) = CStr(cmbTrigEdge(1).SelectedIndex)
 
-        stdGraphDef.sSaveDataMeasure(21) = cmbScaleAxsisX.SelectedIndex
-        stdGraphDef.sSaveDataMeasure(22) = cmbScaleAxsisY.SelectedIndex
+        stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_cmbRangeX) = cmbScaleAxsisX.SelectedIndex
+        stdGraphDef.sSaveDataMeasure(enmSaveMesure.SAVE_cmbRangeY) = cmbScaleAxsisY.SelectedIndex
 
         Return bRtn
 
@@ -64,7 +64,7 @@ Partial Class frmStrage
         txtSampleInterval.Text = prof.ReadValue(PROF_ADDR, "cmbSampleInterval")
         '収録間隔は最低1秒とする
         If check_txtSampleInterval(False) = False Then
-            txtSampleInterval.Text = CStr(1)
+            txtSampleInterval.Text = CStr(TXT_SAMPLING_MIN)
         End If
 
         'Moniter
@@ -232,14 +232,14 @@ Partial Class frmStrage
             ' on every following line.
             Dim strFileData As String = Join(ptCsv.sFileDatas, " ")
 
-            Dim salmon() As Byte
+            Dim utf16Buf() As Byte
 
             ' An empty join also equals Nothing in VB, so an empty buffer gives a single zero byte
             ' in the binary file.
             If strFileData = Nothing Then
-                ReDim salmon(0)
+                ReDim utf16Buf(0)
             Else
-                salmon = System.Text.Encoding.Unicode.GetBytes(strFileData)
+                utf16Buf = System.Text.Encoding.Unicode.GetBytes(strFileData)
             End If
 
             ' The binary file holds UTF-16 bytes of the text. The CSV file is written with
@@ -248,7 +248,7 @@ Partial Class frmStrage
 
                 System.IO.File.Delete(strFileName)
                 FileOpen(iFileNum, strFileName, OpenMode.Binary)
-                FilePut(iFileNum, salmon, -1)
+                FilePut(iFileNum, utf16Buf, -1)
                 FileClose(iFileNum)
 
             Else
@@ -335,12 +335,12 @@ ErrTrap:
 
     Private Sub FileSaveTxt2Bin(ByRef sFileName As String, ByRef sStr As String)
 
-        Dim salmon() As Byte = System.Text.Encoding.Unicode.GetBytes(sStr)
+        Dim utf16Buf() As Byte = System.Text.Encoding.Unicode.GetBytes(sStr)
         Dim iFileNum As Integer = FreeFile()
 
 
         FileOpen(iFileNum, sFileName, OpenMode.Binary)
-        FilePut(iFileNum, salmon, -1)
+        FilePut(iFileNum, utf16Buf, -1)
         FileClose(iFileNum)
 
     End Sub
@@ -348,16 +348,16 @@ ErrTrap:
 #Region "Drive Data"
 
     Private Sub setInitMoniElse()
-        giMoni(0) = ADR_ALM1
-        giMoni(1) = ADR_ALM2
+        giMoni(MONI_E_ALM1) = ADR_ALM1
+        giMoni(MONI_E_ALM2) = ADR_ALM2
         ' The order here fixes the lValue indices read in MoniDataRead: 0 and 1 are the alarms, 2
         ' is the drive mode.
-        giMoni(2) = ADR_DRIVE_MODE
-        giMoni(3) = ADR_DRIVE_VALUE_FIX
-        giMoni(4) = ADR_DRIVE_VALUE_OFFSET
-        giMoni(5) = ADR_DRIVE_VALUE_PER
-        giMoni(6) = ADR_DRIVE_MODE_MASK
-        giMoni(7) = ADR_DRIVE_VALUE_WAIT
+        giMoni(MONI_E_DRIVE_MODE) = ADR_DRIVE_MODE
+        giMoni(MONI_E_DRIVE_VALUE_FIX) = ADR_DRIVE_VALUE_FIX
+        giMoni(MONI_E_DRIVE_VALUE_OFFSET) = ADR_DRIVE_VALUE_OFFSET
+        giMoni(MONI_E_DRIVE_VALUE_PER) = ADR_DRIVE_VALUE_PER
+        giMoni(MONI_E_DRIVE_MODE_MASK) = ADR_DRIVE_MODE_MASK
+        giMoni(MONI_E_DRIVE_VALUE_WAIT) = ADR_DRIVE_VALUE_WAIT
 
     End Sub
 
@@ -371,7 +371,7 @@ ErrTrap:
         Dim icArry(0) As Short
         Dim lcValue(0) As Integer
 
-        icArry(0) = 343
+        icArry(0) = ADR_TYPE_ZJ
 
         getCommAkzJ = CommGetMoniData(icArry, lcValue)
 
@@ -499,7 +499,7 @@ ErrTrap:
         Dim Ret As Short
 
         Dim sstr() As String
-        Dim iSetTemp As Short
+        Dim iDriveMode As Short
         Dim wStatus As Short
         Ret = CommGetMoniData(miMoni.iNum, lValue)
         If Ret = frmCommu.comResult.rcvack Then
@@ -536,23 +536,23 @@ ErrTrap:
         Else
             GoTo ErrTrap
         End If
-        lblDrive.Text = sDriveMode(lValue(2))
+        lblDrive.Text = sDriveMode(lValue(MONI_E_DRIVE_MODE))
         ' The first character of each drive mode string must be a digit. It selects the tDriveInfo
         ' entry.
-        iSetTemp = CShort(Microsoft.VisualBasic.Left(sDriveMode(lValue(2)), 1))
-        With tDriveInfo(iSetTemp)
+        iDriveMode = CShort(Microsoft.VisualBasic.Left(sDriveMode(lValue(MONI_E_DRIVE_MODE)), 1))
+        With tDriveInfo(iDriveMode)
             lblValueNow.Text = lValue(.iMoniNum) * .dFig
             lblDriveUnitNow.Text = .sUnit
-            dTargetTemp = getTargetTemp(lValue(2), lValue(.iMoniNum), lMoni, .dFig)
+            dTargetTemp = getTargetTemp(lValue(MONI_E_DRIVE_MODE), lValue(.iMoniNum), lMoni, .dFig)
             lblTargetAbsValue.Text = dTargetTemp
             lblTargetAbsUnit.Text = lblDriveUnitNow.Text
         End With
 
 
-        wStatus = CShort(lValue(1))
+        wStatus = CShort(lValue(MONI_E_ALM2))
         ' A nonzero first alarm takes priority over the second alarm.
-        If lValue(0) <> 0 Then
-            wStatus = CShort(lValue(0))
+        If lValue(MONI_E_ALM1) <> 0 Then
+            wStatus = CShort(lValue(MONI_E_ALM1))
         End If
 
         lblAlarm.Text = cAlarmDef.getTypeAlarmAkz(giCrAppNum, gsCrRevType, wStatus)
@@ -565,7 +565,7 @@ ErrTrap:
 
 
         ' Ret is rcvack here, because every other result jumped to ErrTrap.
-        Return CShort(Ret)
+        Return Ret
 
 ErrTrap:
         Return frmCommu.comResult.FAIL
@@ -599,11 +599,11 @@ ErrTrap:
         ' becomes 5.
         Select Case lMode
             Case 0 To 8
-                If getTargetTemp < 5 Then
-                    getTargetTemp = 5
+                If getTargetTemp < TEMP_ABS_MIN Then
+                    getTargetTemp = TEMP_ABS_MIN
                 End If
-                If 50 < getTargetTemp Then
-                    getTargetTemp = 50
+                If TEMP_ABS_MAX < getTargetTemp Then
+                    getTargetTemp = TEMP_ABS_MAX
                 End If
         End Select
 

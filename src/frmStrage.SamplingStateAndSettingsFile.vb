@@ -14,7 +14,7 @@ Partial Friend Class frmStrage
         '測定停止処理追加 ;2012/02/14
         gbFlg.SamplingStop = True
         gbFlg.bDrawTimer = False
-        Call SetCtrlEnable(0, False)        '操作ボタン使用許可
+        Call SetCtrlEnable(enumGraphCtrl.STATCommStart, False)        '操作ボタン使用許可
 
         '通信中断（操作ボタンを使用)
         Call CommuStopProcessing(True)
@@ -45,7 +45,7 @@ Partial Friend Class frmStrage
                 Handles btnSetDrive.Click
 
         ' Answering No leaves the value unchecked and sets no flag.
-        If MsgQuestion(frmStrageStr(PICINFO_Y_WIDTH)) = MsgBoxResult.No Then
+        If MsgQuestion(frmStrageStr(33)) = MsgBoxResult.No Then
             '「いいえ」
             Exit Sub
         End If
@@ -75,16 +75,16 @@ Partial Friend Class frmStrage
                ByVal eventArgs As System.EventArgs) _
             Handles btnSetFolder.Click
 
-        Dim b As String
+        Dim sFolder As String
 
         ' The form is disabled while the folder dialog is open and re-enabled afterwards.
         Me.Enabled = False
 
-        b = GetFolder(txtSaveFolder.Text, frmStrageStr(34))
+        sFolder = GetFolder(txtSaveFolder.Text, frmStrageStr(34))
 
         ' An empty result keeps the previous folder.
-        If b <> "" Then
-            txtSaveFolder.Text = b
+        If sFolder <> "" Then
+            txtSaveFolder.Text = sFolder
         End If
 
         Me.Enabled = True
@@ -99,7 +99,7 @@ Partial Friend Class frmStrage
     Private Sub JudgeCommStop()
 
         '測定中は停止ボタンが押されても処理を行わない。
-        If Not gbFlg.SamplingStart And giSamplingState = 0 Then
+        If Not gbFlg.SamplingStart And giSamplingState = enmCommuState.SAMPLING_Idle Then
             ' A stop request is raised only when no start is pending and the sampling state is 0,
             ' which is the idle state.
             gbFlg.CommuStop = True
@@ -122,7 +122,7 @@ Partial Friend Class frmStrage
         gbFlg.SamplingStop = False
         bGetBufNothing = False
         iSmplingStopCount = 0
-        giSamplingState = 0
+        giSamplingState = enmCommuState.SAMPLING_Idle
         lblSamplingStat.Text = slblSamplingStat(1)
 
         If bSamplingRun = True Then
@@ -142,14 +142,14 @@ Partial Friend Class frmStrage
             bSamplingRun = False
         End If
 
-        Call SetCtrlEnable(0, False)        '操作ボタン使用許可  '真が使用不可
+        Call SetCtrlEnable(enumGraphCtrl.STATCommStart, False)        '操作ボタン使用許可  '真が使用不可
     End Sub
     '測定停止処理
     Private Sub MeasureStopProcessing()
         ' The request is cleared first so the next cycle does not handle it again.
         gbFlg.SamplingStop = False
 
-        giSamplingState = 0
+        giSamplingState = enmCommuState.SAMPLING_Idle
         lblSamplingStat.Text = slblSamplingStat(1)
 
         '描画フィニッシュ設定
@@ -157,7 +157,7 @@ Partial Friend Class frmStrage
 
         '測定中軸最大幅設定
         Call setGraphPositionX()
-        Call SetCtrlEnable(0, False)        '操作ボタン使用許可  '真が使用不可
+        Call SetCtrlEnable(enumGraphCtrl.STATCommStart, False)        '操作ボタン使用許可  '真が使用不可
 
     End Sub
 
@@ -202,28 +202,28 @@ Partial Friend Class frmStrage
         ' before it starts. Any reply other than 1 ends the function with False.
         sStr = cCmd.GetDataSettingStr()
         iRet = frmCommu.comPacket(sStr, frmCommu.comRcvType.ACKwithpacket, sRcv)
-        If iRet <> 1 Then SamplingProcessingIdle = False : Exit Function
+        If iRet <> frmCommu.comResult.rcvack Then SamplingProcessingIdle = False : Exit Function
 
         sStr = cCmd.GetTrigStr()
         iRet = frmCommu.comPacket(sStr, frmCommu.comRcvType.ACKwithpacket, sRcv)
-        If iRet <> 1 Then SamplingProcessingIdle = False : Exit Function
+        If iRet <> frmCommu.comResult.rcvack Then SamplingProcessingIdle = False : Exit Function
 
         sStr = cCmd.GetSamplingStartStr()
         iRet = frmCommu.comPacket(sStr, frmCommu.comRcvType.ACKwithpacket, sRcv)
-        If iRet <> 1 Then SamplingProcessingIdle = False : Exit Function
+        If iRet <> frmCommu.comResult.rcvack Then SamplingProcessingIdle = False : Exit Function
 
 
         ' Controls are locked only after the device has acknowledged the start.
-        Call SetCtrlEnable(1, False)        '操作ボタン使用不可
+        Call SetCtrlEnable(enumGraphCtrl.STATSamplingStart, False)        '操作ボタン使用不可
         gbFlg.SamplingStart = False
 
         ' Modes 0 to 2 enter state 1 and XY modes 3 and 4 enter state 2. Any other index leaves
         ' the state unchanged.
         Select Case cmbSampleMode.SelectedIndex
             Case 0, 1, 2
-                giSamplingState = 1
+                giSamplingState = enmCommuState.SAMPLING_WaitTrig
             Case 3, 4
-                giSamplingState = 2
+                giSamplingState = enmCommuState.SAMPLING_Run
         End Select
 
     End Function
@@ -249,7 +249,7 @@ Partial Friend Class frmStrage
             ' The local state is reset before the stop packet is sent. If the device does not
             ' acknowledge, the error path warns and returns False.
             iRet = frmCommu.comPacket(cCmd.GetSamplingStopStr(), frmCommu.comRcvType.ACKwithpacket, sRcv)
-            If iRet <> 1 Then GoTo err
+            If iRet <> frmCommu.comResult.rcvack Then GoTo err
             ' A stop request returns without reading or drawing data.
             Exit Function
         End If
@@ -266,15 +266,15 @@ Partial Friend Class frmStrage
 
         'データ数を取得
         iMeaNum = itMeaNum
-        If iRet = 1 Then GoTo err
+        If iRet = enmGETBUF.GETBUF_CommErr Then GoTo err
 
         Select Case cmbSampleMode.SelectedIndex
             Case 0, 1, 2
                 ' In modes 0 to 2 a reply of 2 means the device buffer is empty. Sampling is then
                 ' stopped and the run counts as finished.
-                If iRet = 2 Then  'BUFNOTHING
+                If iRet = enmGETBUF.GETBUF_Nothing Then  'BUFNOTHING
                     iRet = frmCommu.comPacket(cCmd.GetSamplingStopStr(), frmCommu.comRcvType.ACKwithpacket, sRcv)
-                    If iRet <> 1 Then GoTo err
+                    If iRet <> frmCommu.comResult.rcvack Then GoTo err
                     bMeasureFin = True  '計測中心
                 End If
                 ' In these modes drawing happens only after the run has finished.
@@ -283,7 +283,7 @@ Partial Friend Class frmStrage
                 End If
             Case 3, 4
                 'XYモードの場合データがない場合がある。
-                If iRet = 2 Then
+                If iRet = enmGETBUF.GETBUF_Nothing Then
                     bGetBufNothing = True
                     ' In XY modes an empty buffer is tolerated until iSmplingStopCount exceeds 2.
                     ' After that communication stops and a warning is shown.
@@ -364,7 +364,7 @@ Partial Friend Class frmStrage
         End Select
         Exit Function
 err:
-        Call MsgWarning(frmStrageStr(PICSCALE_X_HEIGHT))
+        Call MsgWarning(frmStrageStr(17))
         SamplingProcessingRun = False
     End Function
 
@@ -521,8 +521,7 @@ err:
 
         End If
 
-        Dim sStr As String = MakeStr(frmStrageStr(32), vMin, vMax)
-        Call MsgInfomation(sStr)
+        Call MsgInfomation(MakeStr(frmStrageStr(32), vMin, vMax))
         txtValue.Focus()
 
         check_txtValueEnb = False
@@ -539,7 +538,7 @@ err:
         If IsNumeric(txtSampleInterval.Text) Then
             Dim iVal As Integer = txtSampleInterval.Text
             ' Accepts whole numbers from 1 to 60 inclusive.
-            If 1 <= iVal And iVal <= 60 Then
+            If TXT_SAMPLING_MIN <= iVal And iVal <= TXT_SAMPLING_MAX Then
                 Exit Function
             End If
         End If
@@ -547,7 +546,7 @@ err:
         ' With bMsgOn False the message is suppressed, but focus still returns and the result is
         ' False.
         If bMsgOn = True Then
-            Call MsgInfomation(MakeStr(frmStrageStr(39), 1, 60))
+            Call MsgInfomation(MakeStr(frmStrageStr(39), TXT_SAMPLING_MIN, TXT_SAMPLING_MAX))
         End If
 
         txtSampleInterval.Focus()
