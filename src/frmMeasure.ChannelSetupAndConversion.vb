@@ -62,12 +62,12 @@ Partial Friend Class frmMeasure
 
             ' Option 1 is checked first so that it stays selected when the saved FileType is False
             ' or cannot be read.
-            optSaveFileType(1).Checked = True
-            optSaveFileType(0).Checked = .ReadValue("MeaSetting", "FileType")
+            optSaveFileType(FILE_CSV).Checked = True
+            optSaveFileType(FILE_EXCEL).Checked = .ReadValue("MeaSetting", "FileType")
 
             ' The sampling time key depends on the measurement mode, so the mode must already be
             ' set before this runs.
-            If optMeaMode(0).Checked = True Then
+            If optMeaMode(MEA_MODE_TRIG).Checked = True Then
                 txtSamplingTime.Text = .ReadValue("MeaSetting", "SamplingTimeTrig")
             Else
                 txtSamplingTime.Text = .ReadValue("MeaSetting", "SamplingTimeContinue")
@@ -82,8 +82,8 @@ Partial Friend Class frmMeasure
 
             ' Option 1 is the default for the same reason: only a saved True value moves the
             ' selection to option 0.
-            optTrigType(1).Checked = True
-            optTrigType(0).Checked = .ReadValue("MeaSetting", "AndOr")
+            optTrigType(TRIG_AND).Checked = True
+            optTrigType(TRIG_OR).Checked = .ReadValue("MeaSetting", "AndOr")
 
             txtSaveFolder.Text = .ReadValue("MeaSetting", "SaveFolder")
             txtSaveFileName.Text = .ReadValue("MeaSetting", "SaveFile")
@@ -110,32 +110,32 @@ Partial Friend Class frmMeasure
         dWork = mi.dMul(iIndex)
 
         Select Case mi.iSpe(iIndex)
-            Case 1
+            Case SPE_CURRENT
                 cnvData2Value = cnvData2Current(lData)
                 cnvData2Value = Math.Round(cnvData2Value, 1)
-            Case 7
+            Case SPE_CURRENT_ALARM
                 ' Counts are divided by 16 before conversion. For example, 160 counts convert as
                 ' 10.
                 cnvData2Value = cnvData2Current(lData / 16)
                 cnvData2Value = Math.Round(cnvData2Value, 1)
 
-            Case 2
+            Case SPE_RPM2LminDPump
                 iPumpCapa = giPumpCapaH
                 ' lPumpLPres = 1 selects giPumpCapaL. Any other value keeps giPumpCapaH.
                 If lPumpLPres = 1 Then iPumpCapa = giPumpCapaL
                 cnvData2Value = cnvRpm2Lmin(lData, iPumpCapa, True)
                 cnvData2Value = Math.Round(cnvData2Value, 1)
 
-            Case 5
+            Case SPE_RPM2LminSPump
                 iPumpCapa = giPumpCapaL
                 cnvData2Value = cnvRpm2Lmin(lData, iPumpCapa, True)
                 cnvData2Value = Math.Round(cnvData2Value, 1)
 
-            Case 4
+            Case SPE_VDC_digit
                 ' 0.9765625 is 1000/1024, so 1024 counts give 1000. No rounding is applied here.
                 cnvData2Value = lData * 0.9765625
 
-            Case 6
+            Case SPE_RPM2LminEco
                 iPumpCapa = giPumpCapaL
 
                 If lData > 999 Then
@@ -166,23 +166,21 @@ Partial Friend Class frmMeasure
 
         dWork = mi.dMul(iIndex)
         Select Case mi.iSpe(iIndex)
-            Case 1
+            Case SPE_CURRENT
                 cnvValue2Data = cnvCurrent2Data(dData)
-            Case 7
-                Dim lData As Double
-                lData = dData * 16
-                cnvValue2Data = cnvCurrent2Data(lData)
-            Case 2
+            Case SPE_CURRENT_ALARM
+                cnvValue2Data = cnvCurrent2Data(dData * 16)
+            Case SPE_RPM2LminDPump
                 iPumpCapa = giPumpCapaH
                 If lPumpLPres = 1 Then iPumpCapa = giPumpCapaL
                 cnvValue2Data = cnvLmin2Rpm(dData, iPumpCapa, True)
-            Case 5
+            Case SPE_RPM2LminSPump
                 iPumpCapa = giPumpCapaL
                 cnvValue2Data = cnvLmin2Rpm(dData, iPumpCapa, True)
-            Case 4
+            Case SPE_VDC_digit
                 ' This is the inverse of the count scale, so 1000 gives 1024 counts.
                 cnvValue2Data = dData / 0.9765625
-            Case 6
+            Case SPE_RPM2LminEco
                 iPumpCapa = giPumpCapaL
                 cnvValue2Data = cnvLmin2Rpm(dData, iPumpCapa, True)
                 ' This undoes the x10 applied in cnvData2Value. The quotient is rounded again to a
@@ -230,8 +228,8 @@ Partial Friend Class frmMeasure
 
         frmMeaType.Enabled = Ctrl.mfrmMeaType(iStat)
 
-        optTrigType(0).Enabled = Ctrl.mfrmTrig(iStat)
-        optTrigType(1).Enabled = Ctrl.mfrmTrig(iStat)
+        optTrigType(TRIG_OR).Enabled = Ctrl.mfrmTrig(iStat)
+        optTrigType(TRIG_AND).Enabled = Ctrl.mfrmTrig(iStat)
         txtPreTrigPer.Enabled = Ctrl.mfrmTrig(iStat)
 
         For i As Short = 0 To 3
@@ -242,8 +240,8 @@ Partial Friend Class frmMeasure
         Next
         txtSamplingTime.Enabled = Ctrl.mfrmTrig(iStat)
 
-        optSaveFileType(0).Enabled = Ctrl.mfrmSaveFileType(iStat)
-        optSaveFileType(1).Enabled = Ctrl.mfrmSaveFileType(iStat)
+        optSaveFileType(FILE_EXCEL).Enabled = Ctrl.mfrmSaveFileType(iStat)
+        optSaveFileType(FILE_CSV).Enabled = Ctrl.mfrmSaveFileType(iStat)
 
         ' This check runs after the table-driven enables, so when no Excel ProgID is registered,
         ' option 0 stays disabled and option 1 stays checked in every state.
@@ -266,9 +264,9 @@ Partial Friend Class frmMeasure
 
         cmdEnd.Enabled = Ctrl.mcmdEnd(iStat)
 
-        ' During initialization the flow and Dout button logic runs last and overrides the channel
-        ' 1, 2 and 3 enables set above.
-        If gbInitializing = True Then
+        ' While communication is set up, the flow and Dout button logic runs last and overrides the
+        ' channel 1, 2 and 3 enables set above.
+        If gbCommSetUp = True Then
             If Ctrl.mcmbMeaData(iStat) Then
                 Call cmdSelFlowSelect()
                 Call cmdSelDoutSelect()
@@ -279,7 +277,7 @@ Partial Friend Class frmMeasure
         End If
 
         ' Only state 0 lets the form be resized.
-        If iStat = 0 Then
+        If iStat = STAT_COMM_STOP Then
             Me.FormBorderStyle = FormBorderStyle.Sizable
             Me.SizeGripStyle = SizeGripStyle.Auto
         Else
@@ -328,13 +326,13 @@ Partial Friend Class frmMeasure
         gbSelFlowCansel = False
         ' iSpe 2 on channel 1 turns flow selection on. That disables channel 1 trigger editing and
         ' the channel 2 combo.
-        If mi.iSpe(cmbMeaData(1).SelectedIndex) = 2 Then gbSelFlowCansel = True
+        If mi.iSpe(cmbMeaData(CMB_FLOW_CH).SelectedIndex) = SPE_RPM2LminDPump Then gbSelFlowCansel = True
         Call SetcmdSelFlowDisp(gbSelFlowCansel)
     End Sub
     Private Sub cmdSelDoutSelect()
         gbSelDoutCansel = False
         ' iSpe 3 on channel 3 turns Dout selection on and disables the channel 3 trigger controls.
-        If mi.iSpe(cmbMeaData(3).SelectedIndex) = 3 Then gbSelDoutCansel = True
+        If mi.iSpe(cmbMeaData(CMB_TRIG_DOUT_CH).SelectedIndex) = SPE_TRIG_DOUT Then gbSelDoutCansel = True
         Call SetcmdSelDoutDisp(gbSelDoutCansel)
     End Sub
     Private Sub SetcmdSelFlowDisp(ByRef bSelFlowCansel As Boolean)
@@ -347,10 +345,10 @@ Partial Friend Class frmMeasure
             cmdSelFlow.Text = frmMeasureStr(27)
             bEnb = False
             ' The channel 1 trigger level is zeroed while it is disabled.
-            udcTrigLebel(1).Text = 0
+            udcTrigLebel(CMB_FLOW_CH).Text = 0
         End If
-        SetCtrlTrigEnb(1, bEnb)
-        cmbMeaData(2).Enabled = bEnb
+        SetCtrlTrigEnb(CMB_FLOW_CH, bEnb)
+        cmbMeaData(CMB_FLOW_CH_SUB).Enabled = bEnb
     End Sub
     Private Sub SetcmdSelDoutDisp(ByRef bSelDoutCansel As Boolean)
         Dim bEnb As Boolean
@@ -362,31 +360,29 @@ Partial Friend Class frmMeasure
             cmdSelTrigDout.Text = frmMeasureStr(29)
             bEnb = False
         End If
-        SetCtrlTrigEnb(3, bEnb)
+        SetCtrlTrigEnb(CMB_TRIG_DOUT_CH, bEnb)
     End Sub
 
     Private Sub SetTrigDout()
-        Dim dTemp As Short
-        Dim iIndex As Short
-        iIndex = MDISpe2Index(3)
+        Dim iTrigLevel As Short
         ' Defaults apply only when channel 3 holds the first item whose iSpe is 3, and only for
         ' giCommType 0.
-        If cmbMeaData(3).SelectedIndex <> iIndex Then
+        If cmbMeaData(CMB_TRIG_DOUT_CH).SelectedIndex <> MDISpe2Index(SPE_TRIG_DOUT) Then
             Exit Sub
         End If
-        If giCommType <> 0 Then
+        If giCommType <> COMM_TYPE_SUT Then
             Exit Sub
         End If
 
-        dTemp = cCommSut.TRIG_STD_DOUT_LEVEL
+        iTrigLevel = cCommSut.TRIG_STD_DOUT_LEVEL
         If giCrAppNum = cCommSut.APP_EX00 Then
-            dTemp = cCommSut.TRIG_EX00_DOUT_LEVEL
+            iTrigLevel = cCommSut.TRIG_EX00_DOUT_LEVEL
         End If
-        udcTrigLebel(3).Text = CStr(dTemp)
-        cmbtrigEdgetype(3).SelectedIndex = cCommSut.MEA_TRIG_EDGE_DOWN
-        chkTrigEnb(3).CheckState = CheckState.Checked
+        udcTrigLebel(CMB_TRIG_DOUT_CH).Text = CStr(iTrigLevel)
+        cmbtrigEdgetype(CMB_TRIG_DOUT_CH).SelectedIndex = cCommSut.MEA_TRIG_EDGE_DOWN
+        chkTrigEnb(CMB_TRIG_DOUT_CH).CheckState = CheckState.Checked
         ' The forced Dout trigger settings are locked so they cannot be edited.
-        SetCtrlTrigEnb(3, False)            'CH3コントロールを禁止
+        SetCtrlTrigEnb(CMB_TRIG_DOUT_CH, False)            'CH3コントロールを禁止
 
     End Sub
 
@@ -395,11 +391,9 @@ Partial Friend Class frmMeasure
     Private Function setCtrlData() As Boolean
         Dim i As Object
         Dim iCmbIdx As Short
-        Dim sMsg As String
         setCtrlData = False
         If Not SelectDefFile(cmbContType, gsCrRomType, gsCrRevType) Then
-            sMsg = MakeStr(frmMeasureStr(39), "Type:" & gsCrRomType & "-" & gsCrRevType, 0)
-            Call MsgInfomation(sMsg)
+            Call MsgInfomation(MakeStr(frmMeasureStr(39), "Type:" & gsCrRomType & "-" & gsCrRevType, 0))
             Exit Function
         End If
         Call cMDI.getMeaDataInfo(mi.iNum, mi.sName, mi.dMul, mi.iSpe, mi.iNumRelate, mi.iScale, mi.sUnit, mi.iItems)
@@ -408,7 +402,7 @@ Partial Friend Class frmMeasure
         gbExistDataTrigDout = False
 
         'Dataコンボボックスにデータを挿入
-        gbInitializing = True
+        gbCommSetUp = True
         For i = 0 To cmbMeaData.GetUpperBound(0)
             cmbMeaData(i).Items.Clear()
             For iCmbIdx = 0 To cMDI.mnItem - 1
@@ -421,9 +415,9 @@ Partial Friend Class frmMeasure
         Next
 
         For iCmbIdx = 0 To cMDI.mnItem - 1
-            If mi.iSpe(iCmbIdx) = 2 Then
+            If mi.iSpe(iCmbIdx) = SPE_RPM2LminDPump Then
                 gbExistDataFlow = True
-            ElseIf mi.iSpe(iCmbIdx) = 3 Then
+            ElseIf mi.iSpe(iCmbIdx) = SPE_TRIG_DOUT Then
                 gbExistDataTrigDout = True
             End If
         Next
@@ -465,21 +459,21 @@ Partial Friend Class frmMeasure
         Dim lRet As Boolean
         Dim sMsg As String
         Dim iCmbIdx As Short = -1
-        Dim sCtrlID As String
+        Dim sRevType As String
         Dim lCrRevNum As Integer
         Dim rRevNum As Integer
 
         Dim sRomType As String
-        Dim sRomRevision As String
-        Dim iFix As Short
+        Dim sSeries As String
+        Dim iAppNum As Short
 
         lCrRevNum = cnvRev2Num(sCrRevType)
         Dim sText As String
         For i = 0 To cmbContType.Items.Count - 1
             sText = VB6.GetItemString(cmbContType, i)
-            lRet = cnvUnitInfo(sText, sRomType, sRomRevision, sCtrlID, iFix)
+            lRet = cnvUnitInfo(sText, sRomType, sSeries, sRevType, iAppNum)
             If lRet = True Then
-                rRevNum = cnvRev2Num(sCtrlID)
+                rRevNum = cnvRev2Num(sRevType)
                 ' The loop does not stop, so the last listed entry of the same ROM type whose
                 ' revision does not exceed the current one is selected. This depends on list
                 ' order.
@@ -522,39 +516,34 @@ Partial Friend Class frmMeasure
         ChDrive(VB.Left(My.Application.Info.DirectoryPath, 1))
 
         Dim lRet As Integer
-        Dim sMsg As String
 
         lRet = cMDI.ReadFile(sFileName, giSuperUser)
         ' Only return codes 1 and 2 are reported, and both are fatal. Other codes pass silently.
         Select Case lRet
-            Case 1
-                sMsg = MakeStr(frmMeasureStr(30), msSelType, 0)
-                Call MsgFatalError(sMsg)
-            Case 2
-                sMsg = MakeStr(frmMeasureStr(31), msSelType, 0)
-                Call MsgFatalError(sMsg)
+            Case tERR.ERR_FILE_NOT_FOUND
+                Call MsgFatalError(MakeStr(frmMeasureStr(30), msSelType, 0))
+            Case tERR.ERR_DEF_FILE_FORMAT
+                Call MsgFatalError(MakeStr(frmMeasureStr(31), msSelType, 0))
         End Select
     End Function
 
     Function SetFormContinue()
         ' This is ignored until loading has finished.
         If load_end = 0 Then Exit Function
-        optMeaMode(1).Checked = True
+        optMeaMode(MEA_MODE_CONTINUE).Checked = True
         ' Form heights are given in twips and converted to pixels.
         Me.Height = VB6.TwipsToPixelsY(4750)
     End Function
 
     Function SetFormTrig()
-        optMeaMode(0).Checked = True
+        optMeaMode(MEA_MODE_TRIG).Checked = True
         Me.Height = VB6.TwipsToPixelsY(7650)
     End Function
 
     Function EcoRcvDataNum(ByRef iNum As Short, ByRef lMax As Integer)
-        Dim Temp As Double
         lblRcvNum.Visible = True
         ' iNum is zero-based, so 1 is added first. For example, iNum 49 with lMax 200 gives 25.0%.
-        Temp = ((iNum + 1) * 100) / lMax
-        lblRcvNum.Text = VB6.Format(Temp, "##.0") & "%"
+        lblRcvNum.Text = VB6.Format(((iNum + 1) * 100) / lMax, "##.0") & "%"
     End Function
 
     Function EcoRcvDataHide()

@@ -243,17 +243,17 @@ Partial Friend Class frmMeasure
 					Case WMSZ_LEFT, WMSZ_RIGHT
 						' Width is kept and height is derived from it. With formWidth 800,
 						' formHeight 600 and a drag to w = 1000, bottom becomes top + 750.
-						win_rc.bottom = CInt(win_rc.top + ((CDbl(formHeight) * w) / (CDbl(formWidth))))
+						win_rc.bottom = CInt(win_rc.top + ((formHeight * w) / formWidth))
 					Case WMSZ_TOP, WMSZ_BOTTOM
-						win_rc.right = CInt(win_rc.left + ((CDbl(formWidth) * h) / (CDbl(formHeight))))
+						win_rc.right = CInt(win_rc.left + ((formWidth * h) / formHeight))
 					Case WMSZ_TOPLEFT, WMSZ_BOTTOMLEFT
 						' Corners on the left derive width from height and move the left edge, so
 						' the right edge stays anchored.
-						win_rc.left = CInt(win_rc.right - ((CDbl(formWidth) * h) / (CDbl(formHeight))))
+						win_rc.left = CInt(win_rc.right - ((formWidth * h) / formHeight))
 					Case WMSZ_TOPRIGHT
-						win_rc.top = CInt(win_rc.bottom - ((CDbl(formHeight) * w) / (CDbl(formWidth))))
+						win_rc.top = CInt(win_rc.bottom - ((formHeight * w) / formWidth))
 					Case WMSZ_BOTTOMRIGHT
-						win_rc.bottom = CInt(win_rc.top + ((CDbl(formHeight) * w) / (CDbl(formWidth))))
+						win_rc.bottom = CInt(win_rc.top + ((formHeight * w) / formWidth))
 					Case Else
 				End Select
 				' Clamping runs after the ratio step, so the rectangle Windows receives never
@@ -282,11 +282,11 @@ Partial Friend Class frmMeasure
 		' screen, a 1000x750 rectangle becomes 933x700.
 		If (scrHeight < rc.bottom - rc.top) Then
 			rc.bottom = scrHeight + rc.top
-			rc.right = CInt(rc.left + ((CDbl(formWidth) * (rc.bottom - rc.top)) / (CDbl(formHeight))))
+			rc.right = CInt(rc.left + ((formWidth * (rc.bottom - rc.top)) / formHeight))
 		End If
 		If (scrWidth < rc.right - rc.left) Then
 			rc.right = scrWidth + rc.left
-			rc.bottom = CInt(rc.top + ((CDbl(formHeight) * (rc.right - rc.left)) / (CDbl(formWidth))))
+			rc.bottom = CInt(rc.top + ((formHeight * (rc.right - rc.left)) / formWidth))
 		End If
 	End Sub
 

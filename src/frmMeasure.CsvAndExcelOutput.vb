@@ -32,7 +32,7 @@ Partial Friend Class frmMeasure
     '備考　：
     '----------------------------------------------------------------------
     Private Sub WriteCsv(ByRef lAryTime(,) As Integer, ByRef lAryData(,) As Integer)
-        Dim sImpData As String
+        Dim sInitDir As String
         Dim sDataName(,) As String
         Dim sMeaSetting(,) As String
         Dim sAryFilePath() As String
@@ -40,18 +40,18 @@ Partial Friend Class frmMeasure
 
         ' Any error up to the file dialog ends the save silently.
         On Error GoTo L_END
-        sImpData = txtSaveFolder.Text
+        sInitDir = txtSaveFolder.Text
         ' If the save folder is missing, the dialog starts in the parent of the application
         ' folder. For example, C:\App\bin becomes C:\App.
         If ExistFolder(txtSaveFolder.Text) = False Then
             Dim sCD() As String
             sCD = Split(My.Application.Info.DirectoryPath, "\")
             ReDim Preserve sCD(UBound(sCD) - 1)
-            sImpData = Join(sCD, "\")
+            sInitDir = Join(sCD, "\")
         End If
 
         With dlgSaveFileSave
-            .InitialDirectory = sImpData
+            .InitialDirectory = sInitDir
             .FileName = txtSaveFileName.Text
             .DefaultExt = "csv"
             .CheckPathExists = True
@@ -158,9 +158,9 @@ L_FILE_WRITE_ERR:
         ' Each heading is the selected item text followed by its unit in brackets. Columns 1 to 4
         ' only exist, so at most four combo boxes fit.
         For i = 0 To cmbMeaData.GetUpperBound(0)
-            Dim sKey As Integer
-            sKey = tMeaSet.iData(i)
-            sDataName(0, i + 1) = VB6.GetItemString(cmbMeaData(i), sKey) & "[" & mi.sUnit(sKey) & "]"
+            Dim iItem As Integer
+            iItem = tMeaSet.iData(i)
+            sDataName(0, i + 1) = VB6.GetItemString(cmbMeaData(i), iItem) & "[" & mi.sUnit(iItem) & "]"
         Next i
 
         sMeaSetting = VB6.CopyArray(MeaSetting2Str())
@@ -253,12 +253,12 @@ L_FILE_WRITE_ERR:
             sInfo(0, 0) = MakeStr(frmMeasureStr(4), Today & " " & TimeOfDay, CStr(0))
             sInfo(1, 0) = MakeStr(frmMeasureStr(5), mlXlBlock & " to " & iBlkNow, CStr(0))
             cExl.writeRangeStr(mwExcelSheet, sInfo, "F" & lRow)
-            glDataCol = glDataCol + 64
+            glDataCol = glDataCol + BLOCK_DATA_NUM
             ' Each call adds a 64-row block, so the limit is reached after 500 blocks (500 × 64 =
             ' 32000). The row count is then pinned at 32000 for the chart range, and measurement
             ' is stopped.
             If glDataCol >= 31999 Then
-                glDataCol = 32000
+                glDataCol = CONTINUE_DATA_MAX
                 Call cmdMeasureStop_Click(cmdMeasureStop, New System.EventArgs())
             End If
             ' The next block's range text starts where this one ended.
@@ -304,19 +304,19 @@ L_FILE_WRITE_ERR:
         Dim gosChart As Object
         Dim i As Short
         Dim lngColor() As Integer
-        Dim idash() As Integer
+        Dim lWeight() As Integer
 
         '-データ書き込みチャート作成
         gosChart = cExl.writeGraph2(exl, "A13", lRows, lCols, "", "time[ms]")
 
         ReDim lngColor(lblDataNum.GetUpperBound(0))
-        ReDim idash(lblDataNum.GetUpperBound(0))
+        ReDim lWeight(lblDataNum.GetUpperBound(0))
         For i = 0 To (lblDataNum.GetUpperBound(0))
             '--**********色設定変更
             lngColor(i) = System.Drawing.ColorTranslator.ToOle(lblDataNum(i).ForeColor)
-            idash(i) = -4138
+            lWeight(i) = -4138
         Next i
-        cExl.writeGraphLineSet(gosChart, lngColor, idash)
+        cExl.writeGraphLineSet(gosChart, lngColor, lWeight)
 
     End Sub
 
@@ -344,18 +344,16 @@ L_FILE_WRITE_ERR:
     Public Sub WriteDataContinue(ByRef lDataTime(,) As Integer, ByRef lDataBuf(,) As Integer, ByRef iBlkNow As Short)
         Dim i As Short
         Dim iBlk As Short
-        Dim bSaveStatus As Boolean
 
         '-保存中チェック
-        If (optMeaMode(1).Checked) Then
+        If (optMeaMode(MEA_MODE_CONTINUE).Checked) Then
             ' Index 0 selects Excel and any other selection writes CSV.
-            If optSaveFileType(0).Checked Then 'EXCEL
+            If optSaveFileType(FILE_EXCEL).Checked Then 'EXCEL
                 WriteExcelMeaDataContinue(lDataTime, lDataBuf, iBlkNow, False)
             Else
                 'CSV(memo)
-                bSaveStatus = WriteCsvContinue(lDataTime, lDataBuf, iBlkNow)
                 ' False comes only from a write error in WriteCsvContinue.
-                If bSaveStatus = False Then     'ファイル保存容量オーバー
+                If WriteCsvContinue(lDataTime, lDataBuf, iBlkNow) = False Then     'ファイル保存容量オーバー
                     Call cmdMeasureStop_Click(cmdMeasureStop, New System.EventArgs())
                     Call MsgInfomation(frmMeasureStr(40))
                 End If

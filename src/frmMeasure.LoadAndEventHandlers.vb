@@ -43,7 +43,7 @@ Partial Friend Class frmMeasure
         Call InitCtrlData()
         Call InitCmbContType(cmbContType, prof)
         Call InitCtrlEnb()
-        Call SetCtrlEnb(0)
+        Call SetCtrlEnb(STAT_COMM_STOP)
         Call EcoRcvDataHide()
 
         ' Four channels, indices 0 to 3.
@@ -52,14 +52,14 @@ Partial Friend Class frmMeasure
 
         ' giMeaType 0 selects continuous mode (option index 1) and hides the trigger group. Any
         ' other value selects trigger mode.
-        If giMeaType = 0 Then
-            optMeaMode(1).Checked = True
+        If giMeaType = MEA_TYPE_CONTINUE Then
+            optMeaMode(MEA_MODE_CONTINUE).Checked = True
             Me.MinimumSize = New System.Drawing.Point(881, 320)
             Me.Width = 881
             Me.Height = 320
             Me.frmTrig.Visible = False
         Else
-            optMeaMode(0).Checked = True
+            optMeaMode(MEA_MODE_TRIG).Checked = True
             Me.MinimumSize = New System.Drawing.Point(881, 517)
             Me.Width = 881
             Me.Height = 517
@@ -81,7 +81,7 @@ Partial Friend Class frmMeasure
         ' controls to the restored size.
         _form_resize._get_initial_size()
 
-        If giMeaType = 0 Then
+        If giMeaType = MEA_TYPE_CONTINUE Then
             sWinWidth = prof.ReadValue("user", "ifrmMeasureWidthContinue")
             sWinHeight = prof.ReadValue("user", "ifrmMeasureHeightContinue")
         Else
@@ -142,15 +142,15 @@ Partial Friend Class frmMeasure
     Private Sub frmMeasure_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         frmCommu.comClose()
 
-        ' The profile is written by a different routine depending on whether gbInitializing is
+        ' The profile is written by a different routine depending on whether gbCommSetUp is
         ' still set.
-        If gbInitializing Then
+        If gbCommSetUp Then
             Call WriteProfile()
         Else
             Call WriteProfileForm()
         End If
 
-        gbInitializing = False
+        gbCommSetUp = False
 
         frmMain.Visible = True
     End Sub
@@ -202,15 +202,15 @@ Partial Friend Class frmMeasure
 
         Me.Enabled = True
 
-        Call SetCtrlEnb(1)
+        Call SetCtrlEnb(STAT_COMM_RUN)
         Call EcoRcvDataHide()
 
 
         ' Continuous mode is refused for comm type 1. Controls go back to state 0 and the port is
         ' never opened.
-        If giCommType = 1 And optMeaMode(1).Checked = True Then
+        If giCommType = COMM_TYPE_ECO And optMeaMode(MEA_MODE_CONTINUE).Checked = True Then
             Call MsgInfomation(frmMeasureStr(42))
-            Call SetCtrlEnb(0)
+            Call SetCtrlEnb(STAT_COMM_STOP)
             Exit Sub
         End If
 
@@ -239,12 +239,12 @@ Partial Friend Class frmMeasure
         ' cmdCommStop_Click clears bMoniDataStart.
         Do Until gtCmd.bMoniDataStart <> True
             If gtCmd.bMeaRun = True Then
-                Call SetCtrlEnb(2)
+                Call SetCtrlEnb(STAT_MEASURE_RUN)
 
                 RtnResult = setMeasureSetting()
                 If RtnResult <> frmCommu.comResult.rcvack Then GoTo COMM_ERR
 
-                If tMeaSet.iType = 0 Then
+                If tMeaSet.iType = MEA_MODE_TRIG Then
                     RtnResult = MeasureTrigger()
                     If RtnResult <> frmCommu.comResult.rcvack Then GoTo COMM_ERR
                 Else
@@ -253,7 +253,7 @@ Partial Friend Class frmMeasure
                 End If
 
                 Call EcoRcvDataHide()
-                Call SetCtrlEnb(1)
+                Call SetCtrlEnb(STAT_COMM_RUN)
                 gtCmd.bMeaRun = False
 
             Else
@@ -286,7 +286,7 @@ COMM_ERR:
         ' Reuses the stop handler so the loop flag, the timer and the profile are reset the same
         ' way on every error.
         cmdCommStop_Click(cmdCommStop, New System.EventArgs())
-        lblMeaState.Text = getMeaState(-1)
+        lblMeaState.Text = getMeaState(MEA_STATE_STOP)
         gtCmd.bMeaRun = False
         '通信ポートクローズ
         Call frmCommu.comClose()
@@ -295,8 +295,8 @@ COMM_ERR:
     End Sub
 
     Private Sub cmdCommStop_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCommStop.Click
-        gbInitializing = False
-        Call SetCtrlEnb(0)
+        gbCommSetUp = False
+        Call SetCtrlEnb(STAT_COMM_STOP)
         ' The port is not closed here. The cmdCommStart_Click loop sees this flag, leaves and
         ' closes it.
         gtCmd.bMoniDataStart = False
@@ -310,11 +310,11 @@ COMM_ERR:
 
         ' Same minimum of 10 as in optMeaMode_CheckedChanged, checked again in case the value was
         ' changed afterwards.
-        If optMeaMode(1).Checked = True And CShort(txtSamplingTime.Text) < 10 Then
+        If optMeaMode(MEA_MODE_CONTINUE).Checked = True And CShort(txtSamplingTime.Text) < SAMPLING_TIME_LIMIT_CONTINUE Then
             Call MsgInfomation(frmMeasureStr(10))
             Exit Sub
         End If
-        If optSaveFileType(1).Checked = True Then
+        If optSaveFileType(FILE_CSV).Checked = True Then
             Dim FileName As String
 
             If ExistFolder(txtSaveFolder.Text) = False Then
@@ -327,7 +327,7 @@ COMM_ERR:
                 Exit Sub
             End If
 
-            If optMeaMode(1).Checked = True Then
+            If optMeaMode(MEA_MODE_CONTINUE).Checked = True Then
                 FileName = txtSaveFolder.Text
                 If Microsoft.VisualBasic.Right(txtSaveFolder.Text, 1) <> "\" Then
                     FileName = FileName & "\"
@@ -360,13 +360,13 @@ COMM_ERR:
         Me.Enabled = False
         gtCmd.bMeaRun = False
 
-        lblMeaState.Text = getMeaState(-1)
-        If optMeaMode(1).Checked = True Then
+        lblMeaState.Text = getMeaState(MEA_STATE_STOP)
+        If optMeaMode(MEA_MODE_CONTINUE).Checked = True Then
             ' The stop command goes to the unit only in continuous mode. CommRcvStop is only for
             ' comm type 1.
             Call CommSetMeaStop()
         End If
-        If giCommType = 1 Then
+        If giCommType = COMM_TYPE_ECO Then
             Call CommRcvStop()
         End If
         Me.Enabled = True
@@ -377,25 +377,25 @@ COMM_ERR:
         ' Raised for both the button being cleared and the one being set. Only the newly checked
         ' one is handled.
         If eventSender.Checked Then
-            If optMeaMode(0).Checked = True Then
-                Index = 0
+            If optMeaMode(MEA_MODE_TRIG).Checked = True Then
+                Index = MEA_MODE_TRIG
             Else
-                Index = 1
+                Index = MEA_MODE_CONTINUE
             End If
 
             ' Continuous mode (index 1) needs a sampling time of at least 10. In that branch only
             ' the value is corrected, and the height is not changed here.
-            If Index = 1 And CShort(txtSamplingTime.Text) < 10 Then
-                txtSamplingTime.Text = 10
+            If Index = MEA_MODE_CONTINUE And CShort(txtSamplingTime.Text) < SAMPLING_TIME_LIMIT_CONTINUE Then
+                txtSamplingTime.Text = SAMPLING_TIME_LIMIT_CONTINUE
             Else
                 CalcMeaMaxTime()
 
                 Select Case Index
-                    Case 0
+                    Case MEA_MODE_TRIG
                         ' At 96 DPI, 15 twips make one pixel: 8000 twips is about 533 px, and 4800
                         ' twips is 320 px, the same height Load uses for continuous mode.
                         Me.Height = VB6.TwipsToPixelsY(8000)
-                    Case 1
+                    Case MEA_MODE_CONTINUE
                         Me.Height = VB6.TwipsToPixelsY(4800)
                 End Select
 
@@ -406,7 +406,7 @@ COMM_ERR:
     Private Sub cmbMeaData_click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
         ' Static per channel: it remembers the previous selection so the trigger level range is
         ' rebuilt only when the selection really changes.
-        Static bSetTrigLebel(3) As Short
+        Static iPrevMeaDataIdx(3) As Short
 
         Dim Index As Short
         Dim cb_idx As Short
@@ -421,32 +421,32 @@ COMM_ERR:
 
         cb_idx = cmbMeaData(Index).SelectedIndex
 
-        ' While gbInitializing is True, items with iSpe 2 or 3 are accepted only when set through
+        ' While gbCommSetUp is True, items with iSpe 2 or 3 are accepted only when set through
         ' cmdSelFlow/cmdSelTrigDout, which raise the Enb flags around the assignment. Otherwise
         ' the selection reverts to item 0.
-        If gbInitializing Then
-            If mi.iSpe(cb_idx) = 2 And Not gbSelCmbFlowEnb Then
+        If gbCommSetUp Then
+            If mi.iSpe(cb_idx) = SPE_RPM2LminDPump And Not gbSelCmbFlowEnb Then
                 Call MsgInfomation(frmMeasureStr(36))
                 cmbMeaData(Index).SelectedIndex = 0
-            ElseIf mi.iSpe(cb_idx) = 3 And Not gbSelCmbTrigDoutEnb Then
+            ElseIf mi.iSpe(cb_idx) = SPE_TRIG_DOUT And Not gbSelCmbTrigDoutEnb Then
                 Call MsgInfomation(frmMeasureStr(37))
                 cmbMeaData(Index).SelectedIndex = 0
             End If
         Else
             ' When the flag is False, picking such an item directly puts the matching button into
             ' its cancel state.
-            If mi.iSpe(cb_idx) = 2 Then
+            If mi.iSpe(cb_idx) = SPE_RPM2LminDPump Then
                 gbSelFlowCansel = True
                 Call SetcmdSelFlowDisp(gbSelFlowCansel)
-            ElseIf mi.iSpe(cb_idx) = 3 Then
+            ElseIf mi.iSpe(cb_idx) = SPE_TRIG_DOUT Then
                 gbSelDoutCansel = True
                 Call SetcmdSelDoutDisp(gbSelDoutCansel)
             End If
 
         End If
 
-        If gbInitializing Then
-            If bSetTrigLebel(Index) <> cmbMeaData(Index).SelectedIndex Then
+        If gbCommSetUp Then
+            If iPrevMeaDataIdx(Index) <> cmbMeaData(Index).SelectedIndex Then
                 udcTrigLebel(Index).Increment = mi.dMul(cmbMeaData(Index).SelectedIndex)
                 Select Case udcTrigLebel(Index).Increment
                     Case 0.1D
@@ -473,7 +473,7 @@ COMM_ERR:
             End If
         End If
 
-        bSetTrigLebel(Index) = cmbMeaData(Index).SelectedIndex
+        iPrevMeaDataIdx(Index) = cmbMeaData(Index).SelectedIndex
 
         Call CalcMeaMaxTime()
 
@@ -614,14 +614,14 @@ COMM_ERR:
 
             If MsgQuestion(frmMeasureStr(13)) = vbYes Then
 
-                index = MDISpe2Index(2)
+                index = MDISpe2Index(SPE_RPM2LminDPump)
 
                 If index >= 0 Then
                     ' Must stay True while setting the combos, or cmbMeaData_click rejects the
                     ' special item. Channel 2 gets the data related to channel 1's selection.
                     gbSelCmbFlowEnb = True
-                    cmbMeaData(1).SelectedIndex = index
-                    cmbMeaData(2).SelectedIndex = MDIDataNum2Index(mi.iNumRelate(index))
+                    cmbMeaData(CMB_FLOW_CH).SelectedIndex = index
+                    cmbMeaData(CMB_FLOW_CH_SUB).SelectedIndex = MDIDataNum2Index(mi.iNumRelate(index))
                     gbSelCmbFlowEnb = False
                 Else
                     Call MsgInfomation(frmMeasureStr(14))
@@ -631,8 +631,8 @@ COMM_ERR:
                 Exit Sub
             End If
         Else
-            cmbMeaData(1).SelectedIndex = 0
-            cmbMeaData(2).SelectedIndex = 0
+            cmbMeaData(CMB_FLOW_CH).SelectedIndex = 0
+            cmbMeaData(CMB_FLOW_CH_SUB).SelectedIndex = 0
 
         End If
 
@@ -649,12 +649,12 @@ COMM_ERR:
         If gbSelDoutCansel = False Then
 
             If MsgQuestion(frmMeasureStr(15)) = vbYes Then
-                index = MDISpe2Index(3)
+                index = MDISpe2Index(SPE_TRIG_DOUT)
 
                 If index >= 0 Then
                     ' Same guard as in cmdSelFlow_Click, for channel 3.
                     gbSelCmbTrigDoutEnb = True
-                    cmbMeaData(3).SelectedIndex = index
+                    cmbMeaData(CMB_TRIG_DOUT_CH).SelectedIndex = index
                     gbSelCmbTrigDoutEnb = False
                     Call SetTrigDout()
                 Else
@@ -665,8 +665,8 @@ COMM_ERR:
                 Exit Sub
             End If
         Else
-            cmbMeaData(3).SelectedIndex = 0
-            udcTrigLebel(3).Text = 0
+            cmbMeaData(CMB_TRIG_DOUT_CH).SelectedIndex = 0
+            udcTrigLebel(CMB_TRIG_DOUT_CH).Text = 0
         End If
 
         gbSelDoutCansel = Not gbSelDoutCansel
@@ -706,14 +706,14 @@ COMM_ERR:
     End Sub
 
     Private Sub cmbContType_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbContType.SelectedIndexChanged
-        Dim revText As String
+        Dim sDefFileName As String
 
         msSelType = VB6.GetItemString(cmbContType, cmbContType.SelectedIndex)
 
         ' The definition file is looked up under the key "sMeaDefFile" followed by the selected
         ' type text.
-        revText = prof.ReadValue("MeaDefFile", "sMeaDefFile" & msSelType)
-        Call ReadDefFile(revText, prof, cMDI, msSelType, frmMeasureStr)
+        sDefFileName = prof.ReadValue("MeaDefFile", "sMeaDefFile" & msSelType)
+        Call ReadDefFile(sDefFileName, prof, cMDI, msSelType, frmMeasureStr)
     End Sub
 
     Private Sub optSaveFileType_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)

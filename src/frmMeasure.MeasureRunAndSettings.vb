@@ -10,26 +10,26 @@ Partial Friend Class frmMeasure
 #Region "[Measure]"
     Private Function MeasureTriggerCsv() As frmCommu.comResult
 
-        Dim starus As short
-        Dim glTotal As Short
+        Dim iState As short
+        Dim iDataTopNo As Short
 
-        Dim idata(,) As Integer
-        Dim iDataScale(,) As Integer
+        Dim lAryTime(,) As Integer
+        Dim lAryData(,) As Integer
 
         Dim j As Short, k As Short
         Dim Max1 As Short
 
-        starus = 2
+        iState = 2
 
-        ' starus starts at 2 so the loop runs at least once. It ends only when CommSetMeaStart
-        ' sets starus to 0. Any failed exchange leaves through the error label.
-        Do While (starus <> 0)
-            If (CommHyb.CommSetMeaStart(starus, glTotal) = frmCommu.comResult.rcvack) Then
-                lblMeaState.Text = getMeaState(starus)
+        ' iState starts at 2 so the loop runs at least once. It ends only when CommSetMeaStart
+        ' sets iState to 0. Any failed exchange leaves through the error label.
+        Do While (iState <> MEA_STATE_FIN)
+            If (CommHyb.CommSetMeaStart(iState, iDataTopNo) = frmCommu.comResult.rcvack) Then
+                lblMeaState.Text = getMeaState(iState)
                 ' MeasureStop clears bMeaRun. Here the loop itself sends the stop command, and a
                 ' stop that is acknowledged counts as a normal finish.
                 If gtCmd.bMeaRun = False Then
-                    lblMeaState.Text = getMeaState(-1)
+                    lblMeaState.Text = getMeaState(MEA_STATE_STOP)
                     If CommHyb.CommSetMeaStop = frmCommu.comResult.rcvack Then
                         GoTo Measure_Is_Finished1
                     Else
@@ -50,30 +50,30 @@ Partial Friend Class frmMeasure
             End If
         Loop
 
-        lblMeaState.Text = getMeaState(-3)
-        ' glTotal comes from the last CommSetMeaStart reply and sets how much data is received.
-        If (CommHyb.CommRcvMeaData(glTotal, tMeaSet.iSamplingTime) = frmCommu.comResult.rcvack) Then
+        lblMeaState.Text = getMeaState(MEA_STATE_RCV_DATA)
+        ' iDataTopNo comes from the last CommSetMeaStart reply and sets how much data is received.
+        If (CommHyb.CommRcvMeaData(iDataTopNo, tMeaSet.iSamplingTime) = frmCommu.comResult.rcvack) Then
 
-            lblMeaState.Text = getMeaState(-2)
-            CommHyb.CommGetMeaData(idata, iDataScale)
+            lblMeaState.Text = getMeaState(MEA_STATE_FILE_OUTPUT)
+            CommHyb.CommGetMeaData(lAryTime, lAryData)
 
-            ' A channel whose data selection is 0 records nothing. Its scale column is zeroed so
+            ' A channel whose data selection is 0 records nothing. Its data column is zeroed so
             ' it is written as zeros.
             For j = 0 To 3
                 If tMeaSet.iData(j) = 0 Then
-                    Max1 = UBound(iDataScale, 1)
+                    Max1 = UBound(lAryData, 1)
                     For k = 0 To Max1
-                        iDataScale(k, j) = 0
+                        lAryData(k, j) = 0
                     Next k
                 End If
             Next j
 
-            Call WriteCsv(idata, iDataScale)
-            lblMeaState.Text = getMeaState(starus)
+            Call WriteCsv(lAryTime, lAryData)
+            lblMeaState.Text = getMeaState(iState)
 
             ' Alarm capture is restarted only after the data has been saved, and only for these
             ' series and application numbers.
-            If gsCrSeries = "EY" And (giCrAppNum = 1 Or giCrAppNum = 4 Or giCrAppNum = 10) Then
+            If gsCrSeries = "EY" And (giCrAppNum = APP_EY01 Or giCrAppNum = APP_EY04 Or giCrAppNum = APP_EY10) Then
                 CommHyb.CommSetAlarmMeaStart()
             End If
         Else
@@ -98,27 +98,26 @@ Measure_Is_Finished1:
     End Function
     Private Function MeasureTriggerExcel() As frmCommu.comResult
 
-        Dim starus As short
-        Dim glTotal As Short
+        Dim iState As short
+        Dim iDataTopNo As Short
 
-        Dim idata(,) As Integer
-        Dim iDataScale(,) As Integer
+        Dim lAryTime(,) As Integer
+        Dim lAryData(,) As Integer
 
         Dim j As Short, k As Short
         Dim Max1 As Short
 
         Dim wb As Microsoft.Office.Interop.Excel.Workbook
         Dim wst As Microsoft.Office.Interop.Excel.Worksheet
-        Dim iMax, iLine As Integer
 
-        starus = 2
+        iState = 2
 
-        Do While (starus <> 0)
-            If (CommHyb.CommSetMeaStart(starus, glTotal) = frmCommu.comResult.rcvack) Then
-                lblMeaState.Text = getMeaState(starus)
+        Do While (iState <> MEA_STATE_FIN)
+            If (CommHyb.CommSetMeaStart(iState, iDataTopNo) = frmCommu.comResult.rcvack) Then
+                lblMeaState.Text = getMeaState(iState)
 
                 If gtCmd.bMeaRun = False Then
-                    lblMeaState.Text = getMeaState(-1)
+                    lblMeaState.Text = getMeaState(MEA_STATE_STOP)
                     If CommHyb.CommSetMeaStop = frmCommu.comResult.rcvack Then
                         GoTo Measure_Is_Finished3
                     Else
@@ -139,17 +138,17 @@ Measure_Is_Finished1:
             End If
         Loop
 
-        lblMeaState.Text = getMeaState(-3)
-        If (CommHyb.CommRcvMeaData(glTotal, tMeaSet.iSamplingTime) = frmCommu.comResult.rcvack) Then
+        lblMeaState.Text = getMeaState(MEA_STATE_RCV_DATA)
+        If (CommHyb.CommRcvMeaData(iDataTopNo, tMeaSet.iSamplingTime) = frmCommu.comResult.rcvack) Then
 
-            lblMeaState.Text = getMeaState(-2)
-            CommHyb.CommGetMeaData(idata, iDataScale)
+            lblMeaState.Text = getMeaState(MEA_STATE_FILE_OUTPUT)
+            CommHyb.CommGetMeaData(lAryTime, lAryData)
 
             For j = 0 To 3
                 If tMeaSet.iData(j) = 0 Then
-                    Max1 = UBound(iDataScale, 1)
+                    Max1 = UBound(lAryData, 1)
                     For k = 0 To Max1
-                        iDataScale(k, j) = 0
+                        lAryData(k, j) = 0
                     Next k
                 End If
             Next j
@@ -168,15 +167,12 @@ Measure_Is_Finished1:
             gWaitDlg.SetProgress(1)
 
             'シートに測定データを書き込む
-            Call WriteExcelMeaData(wst, idata, iDataScale)
+            Call WriteExcelMeaData(wst, lAryTime, lAryData)
 
             gWaitDlg.SetProgress(2)
 
             'シートにグラフを書く書き込む
-            iMax = UBound(iDataScale, 2) + 1
-            iLine = UBound(iDataScale, 1) + 1
-
-            Call WriteExcelGraph(wst, iMax, iLine)
+            Call WriteExcelGraph(wst, UBound(lAryData, 2) + 1, UBound(lAryData, 1) + 1)
 
             gWaitDlg.SetProgress(3)
 
@@ -184,8 +180,8 @@ Measure_Is_Finished1:
 
             gWaitDlg.CloseEx()
 
-            lblMeaState.Text = getMeaState(starus)
-            If gsCrSeries = "EY" And (giCrAppNum = 1 Or giCrAppNum = 4) Then
+            lblMeaState.Text = getMeaState(iState)
+            If gsCrSeries = "EY" And (giCrAppNum = APP_EY01 Or giCrAppNum = APP_EY04) Then
                 CommHyb.CommSetAlarmMeaStart()
             End If
         Else
@@ -209,7 +205,7 @@ Measure_Is_Finished3:
     Private Function MeasureTrigger() As frmCommu.comResult
 
         ' optSaveFileType(0) selects Excel; any other choice saves CSV.
-        If optSaveFileType(0).Checked = True Then
+        If optSaveFileType(FILE_EXCEL).Checked = True Then
             MeasureTrigger = MeasureTriggerExcel()
         Else
             MeasureTrigger = MeasureTriggerCsv()
@@ -224,10 +220,10 @@ Measure_Is_Finished3:
         glFileNum = 0
         glBlockNum = 0
 
-        lblMeaState.Text = getMeaState(1)
+        lblMeaState.Text = getMeaState(MEA_STATE_RUN)
         MeasureContinueCsv = CommHyb.CommSetMeaContinueStart()
 
-        If gsCrSeries = "EY" And (giCrAppNum = 1 Or giCrAppNum = 4) Then
+        If gsCrSeries = "EY" And (giCrAppNum = APP_EY01 Or giCrAppNum = APP_EY04) Then
             CommHyb.CommSetAlarmMeaStart()
         End If
     End Function
@@ -240,21 +236,21 @@ Measure_Is_Finished3:
         ' Starts a new continuous run from column 0 of the worksheet.
         glDataCol = 0
 
-        lblMeaState.Text = getMeaState(1)
+        lblMeaState.Text = getMeaState(MEA_STATE_RUN)
 
         MeasureContinueExcel = CommHyb.CommSetMeaContinueStart()
 
-        If gsCrSeries = "EY" And (giCrAppNum = 1 Or giCrAppNum = 4) Then
+        If gsCrSeries = "EY" And (giCrAppNum = APP_EY01 Or giCrAppNum = APP_EY04) Then
             CommHyb.CommSetAlarmMeaStart()
         End If
 
-        lblMeaState.Text = getMeaState(-2)
+        lblMeaState.Text = getMeaState(MEA_STATE_FILE_OUTPUT)
         Call WriteExcelMeaDataContinue(lpData2, lpData2, lDataNum, True)
-        lblMeaState.Text = getMeaState(-1)
+        lblMeaState.Text = getMeaState(MEA_STATE_STOP)
     End Function
     Private Function MeasureContinue() As frmCommu.comResult
 
-        If optSaveFileType(0).Checked = True Then
+        If optSaveFileType(FILE_EXCEL).Checked = True Then
             MeasureContinue = MeasureContinueExcel()
         Else
             MeasureContinue = MeasureContinueCsv()
@@ -266,9 +262,9 @@ Measure_Is_Finished3:
     ''' </summary>
     Private Function MeasureStop() As frmCommu.comResult
 
-        lblMeaState.Text = getMeaState(-1)
+        lblMeaState.Text = getMeaState(MEA_STATE_STOP)
         gtCmd.bMeaRun = False
-        If (optMeaMode(1).Checked = True) Then
+        If (optMeaMode(MEA_MODE_CONTINUE).Checked = True) Then
             MeasureStop = CommHyb.CommSetMeaStop()
         Else
             MeasureStop = frmCommu.comResult.rcvack
@@ -303,9 +299,9 @@ Measure_Is_Finished3:
         Next
 
         ' A trigger cannot be enabled on a channel whose data selection is 0. The box is
-        ' unchecked, with a message, only while gbInitializing is True.
+        ' unchecked, with a message, only while gbCommSetUp is True.
         If cmbMeaData(Index).SelectedIndex = 0 And chkTrigEnb(Index).CheckState = System.Windows.Forms.CheckState.Checked Then
-            If gbInitializing = True Then
+            If gbCommSetUp = True Then
                 Call MsgInfomation(frmMeasureStr(35))
                 chkTrigEnb(Index).CheckState = System.Windows.Forms.CheckState.Unchecked
             End If
@@ -333,13 +329,13 @@ Measure_Is_Finished3:
 
     Private Function CalcMeaMaxTime() As Integer
         Dim iSample As Short
-        Dim lDataNum As Integer
+        Dim lMeaTime As Integer
         Dim ms_time, sec_time, min_time, hour_time As Integer
 
-        If optMeaMode(0).Checked = True Then
+        If optMeaMode(MEA_MODE_TRIG).Checked = True Then
             iSample = setMeaDataCount()
 
-            If giCommType = 1 Then
+            If giCommType = COMM_TYPE_ECO Then
                 '計測データの最大値はタイマ割込みによるコマンド実行タイミングに依存する
                 '(ex)I2Cの場合、1データ取得するのに192μs必要。Usbではタイマ割込み間隔5msなので26データ取得できる
                 '    →最大4ch計測時は最大5msecのデータが取得できる
@@ -349,25 +345,25 @@ Measure_Is_Finished3:
             iSample = 32000        '連続計測遷移時に切り替わるため、次のサンプリングタイミングの少し前のデータを返せば良い
         End If
 
-        If optMeaMode(1).Checked = True And optSaveFileType(1).Checked = True Then
-            Call CalcContinueFileAndTime(glFileCsvMax, lDataNum)
+        If optMeaMode(MEA_MODE_CONTINUE).Checked = True And optSaveFileType(FILE_CSV).Checked = True Then
+            Call CalcContinueFileAndTime(glFileCsvMax, lMeaTime)
         Else
             ' The sampling time is in ms, so this is milliseconds. For example, 10 ms × 800
             ' samples = 8000, shown as "0h0m8s0ms".
-            lDataNum = CInt(txtSamplingTime.Text) * iSample
+            lMeaTime = CInt(txtSamplingTime.Text) * iSample
         End If
 
         ' Splits milliseconds for display. For example, 3,725,250 ms gives 250 ms and 3725 s, that
         ' is 62 min (shown as 2 after Mod 60) and 1 h, so "1h2m5s250ms".
-        ms_time = lDataNum Mod 1000
-        sec_time = lDataNum \ 1000
+        ms_time = lMeaTime Mod 1000
+        sec_time = lMeaTime \ 1000
         min_time = (sec_time \ 60) Mod 60
         hour_time = sec_time \ 3600
         sec_time = sec_time Mod 60
 
         lblMaxTime.Text = hour_time & "h" & min_time & "m" & sec_time & "s" & ms_time & "ms"
 
-        Return lDataNum
+        Return lMeaTime
     End Function
 
     ''' <summary>
@@ -379,14 +375,14 @@ Measure_Is_Finished3:
         Dim limit As Integer
         Dim lDataNum As Integer
 
-        limit = CInt(txtSamplingTime.Text) * 6400
+        limit = CInt(txtSamplingTime.Text) * CONTINUE_FILE_DATA_MAX
 
         ' Example: sampling 1 ms gives 2147483647 \ 6400 = 335544, capped to 1000, so 6,400,000
         ' ms. Sampling 500 ms gives 671 files and 2,147,200,000 ms.
         lFileMax = Integer.MaxValue \ limit
-        If lFileMax >= 1000 Then lFileMax = 1000
+        If lFileMax >= FILE_CSV_MAX Then lFileMax = FILE_CSV_MAX
 
-        lMeaTime = lFileMax * 6400 * CInt(txtSamplingTime.Text)
+        lMeaTime = lFileMax * CONTINUE_FILE_DATA_MAX * CInt(txtSamplingTime.Text)
 
         Return lDataNum
     End Function
@@ -412,17 +408,17 @@ Measure_Is_Finished3:
     Private Function getMeaState(ByRef iState As Short) As String
 
         Select Case iState
-            Case 0
+            Case MEA_STATE_FIN
                 getMeaState = frmMeasureStr(20)
-            Case 1
+            Case MEA_STATE_RUN
                 getMeaState = frmMeasureStr(21)
             Case 2
                 getMeaState = frmMeasureStr(22)
-            Case -1
+            Case MEA_STATE_STOP
                 getMeaState = frmMeasureStr(23)
-            Case -3
+            Case MEA_STATE_RCV_DATA
                 getMeaState = frmMeasureStr(24)
-            Case -2
+            Case MEA_STATE_FILE_OUTPUT
                 getMeaState = frmMeasureStr(25)
         End Select
     End Function
@@ -432,10 +428,10 @@ Measure_Is_Finished3:
         Dim ch1 As Integer
         Dim bUnUse As Boolean
 
-        If optMeaMode(0).Checked = True Then
-            tMeaSet.iType = 0
+        If optMeaMode(MEA_MODE_TRIG).Checked = True Then
+            tMeaSet.iType = MEA_MODE_TRIG
         Else
-            tMeaSet.iType = 1
+            tMeaSet.iType = MEA_MODE_CONTINUE
         End If
         tMeaSet.iSamplingTime = CShort(txtSamplingTime.Text)
 
@@ -445,7 +441,7 @@ Measure_Is_Finished3:
 
             ' The trigger level is kept only for checked channels in trigger mode; otherwise the
             ' device gets level 0.
-            If (chkTrigEnb(sc).CheckState = CheckState.Checked) And (optMeaMode(0).Checked = True) Then
+            If (chkTrigEnb(sc).CheckState = CheckState.Checked) And (optMeaMode(MEA_MODE_TRIG).Checked = True) Then
                 tMeaSet.tTrig(sc).iLevel = cnvValue2Data(CDbl(udcTrigLebel(sc).Text), cmbMeaData(sc).SelectedIndex, ch1)
                 tMeaSet.tTrig(sc).dLevelInput = CDbl(udcTrigLebel(sc).Text)
             Else
@@ -454,9 +450,9 @@ Measure_Is_Finished3:
             End If
         Next
 
-        tMeaSet.iOrAnd = 0
-        If optTrigType(1).Checked = True Then
-            tMeaSet.iOrAnd = 1
+        tMeaSet.iOrAnd = TRIG_OR
+        If optTrigType(TRIG_AND).Checked = True Then
+            tMeaSet.iOrAnd = TRIG_AND
         End If
 
         bUnUse = True
@@ -476,16 +472,16 @@ Measure_Is_Finished3:
 
     Friend Shared Function MeaSetting2Str() As String(,)
         ' Six rows of one column. The labels record the meaning of each code for the saved file.
-        Dim ch0(5, 0) As String
+        Dim sMeaSetting(5, 0) As String
 
-        ch0(0, 0) = "Type(0-Trig,1-Continue):" & tMeaSet.iType
-        ch0(1, 0) = "SamplingTime[ms]:" & tMeaSet.iSamplingTime
-        ch0(2, 0) = "TriggerDataNo(0-Nothing):" & tMeaSet.iData(0) & "," & tMeaSet.iData(1) & "," & tMeaSet.iData(2) & "," & tMeaSet.iData(3)
-        ch0(3, 0) = "TriggerEdge(0-UpDown,1-Up,2-Down):" & tMeaSet.tTrig(0).iEdge & "," & tMeaSet.tTrig(1).iEdge & "," & tMeaSet.tTrig(2).iEdge & "," & tMeaSet.tTrig(3).iEdge
-        ch0(4, 0) = "TriggerLevel:" & tMeaSet.tTrig(0).dLevelInput & "," & tMeaSet.tTrig(1).dLevelInput & "," & tMeaSet.tTrig(2).dLevelInput & "," & tMeaSet.tTrig(3).dLevelInput
-        ch0(5, 0) = "TriggerPreTrig[%]:" & tMeaSet.iPreTime
+        sMeaSetting(0, 0) = "Type(0-Trig,1-Continue):" & tMeaSet.iType
+        sMeaSetting(1, 0) = "SamplingTime[ms]:" & tMeaSet.iSamplingTime
+        sMeaSetting(2, 0) = "TriggerDataNo(0-Nothing):" & tMeaSet.iData(0) & "," & tMeaSet.iData(1) & "," & tMeaSet.iData(2) & "," & tMeaSet.iData(3)
+        sMeaSetting(3, 0) = "TriggerEdge(0-UpDown,1-Up,2-Down):" & tMeaSet.tTrig(0).iEdge & "," & tMeaSet.tTrig(1).iEdge & "," & tMeaSet.tTrig(2).iEdge & "," & tMeaSet.tTrig(3).iEdge
+        sMeaSetting(4, 0) = "TriggerLevel:" & tMeaSet.tTrig(0).dLevelInput & "," & tMeaSet.tTrig(1).dLevelInput & "," & tMeaSet.tTrig(2).dLevelInput & "," & tMeaSet.tTrig(3).dLevelInput
+        sMeaSetting(5, 0) = "TriggerPreTrig[%]:" & tMeaSet.iPreTime
 
-        MeaSetting2Str = VB6.CopyArray(ch0)
+        MeaSetting2Str = VB6.CopyArray(sMeaSetting)
     End Function
 
     Private Function WriteProfile()
@@ -496,8 +492,8 @@ Measure_Is_Finished3:
             .WriteValue("MeaSetting", "Data2", CStr(cmbMeaData(2).SelectedIndex))
             .WriteValue("MeaSetting", "Data3", CStr(cmbMeaData(3).SelectedIndex))
             ' True means Excel, because optSaveFileType(0) selects the Excel path.
-            .WriteValue("MeaSetting", "FileType", CStr(optSaveFileType(0).Checked))
-            If optMeaMode(0).Checked Then
+            .WriteValue("MeaSetting", "FileType", CStr(optSaveFileType(FILE_EXCEL).Checked))
+            If optMeaMode(MEA_MODE_TRIG).Checked Then
                 ' Trigger and continuous modes keep separate sampling times, so switching modes
                 ' does not overwrite the other value.
                 .WriteValue("MeaSetting", "SamplingTimeTrig", txtSamplingTime.Text)
@@ -522,7 +518,7 @@ Measure_Is_Finished3:
             End With
             .WriteValue("MeaSetting", "TrigPreTime", txtPreTrigPer.Text)
             ' Stores optTrigType(0), the choice that leaves iOrAnd at 0 in MeaSetting.
-            .WriteValue("MeaSetting", "AndOr", CStr(optTrigType(0).Checked))
+            .WriteValue("MeaSetting", "AndOr", CStr(optTrigType(TRIG_OR).Checked))
             .WriteValue("MeaSetting", "chkTrigEnb0", CStr(chkTrigEnb(0).CheckState))
             .WriteValue("MeaSetting", "chkTrigEnb1", CStr(chkTrigEnb(1).CheckState))
             .WriteValue("MeaSetting", "chkTrigEnb2", CStr(chkTrigEnb(2).CheckState))

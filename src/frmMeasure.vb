@@ -138,7 +138,7 @@ Partial Friend Class frmMeasure
 
     Private gtCmd As TYPE_COMMAND 'for start measure
 
-    Private gbInitializing As Boolean
+    Private gbCommSetUp As Boolean
     Private gbSelFlowCansel As Boolean
     Private gbSelDoutCansel As Boolean
 

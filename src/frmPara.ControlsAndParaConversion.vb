@@ -56,7 +56,7 @@ Partial Public Class frmPara
         Dim functionReturnValue As Boolean
         functionReturnValue = False
         Select Case iSpecial
-            Case 1, 2, 3, 4, 7, 8
+            Case SPE_EX00_RPM2LminH, SPE_EX00_RPM2LminL, SPE_STD_RPM2LminH, SPE_STD_RPM2LminL, SPE_MC_INV30_RPM2LminH, SPE_MC_INV30_RPM2LminL
                 functionReturnValue = True
             Case Else
                 functionReturnValue = False
@@ -70,7 +70,6 @@ Partial Public Class frmPara
     ''' </summary>
     Function ParaCnvRpmPara2Lmin(ByVal iRpm As Short, ByRef iSpecial As Short) As Double
         'APARA RPM->L/min換算
-        Dim dLmin As Double
         Dim iPumpCapa As Short
         Dim bExtFlag As Boolean             '外挿フラグ
 
@@ -78,13 +77,12 @@ Partial Public Class frmPara
         ' range.
         iRpm = iRpm * CommonLib.tApp.RPM_UNIT              'add 2013/11/29 依頼No.33 パラメータ値の表示をRPM_UNIT倍する
         iPumpCapa = giPumpCapaL
-        If iSpecial = 1 Or iSpecial = 3 Or iSpecial = 7 Then iPumpCapa = giPumpCapaH
+        If iSpecial = SPE_EX00_RPM2LminH Or iSpecial = SPE_STD_RPM2LminH Or iSpecial = SPE_MC_INV30_RPM2LminH Then iPumpCapa = giPumpCapaH
         bExtFlag = False
         ' In this direction only kinds 3 and 4 extrapolate; ParaCnvLmin2RpmPara extrapolates for
         ' kinds 1 and 2 instead.
-        If iSpecial = 3 Or iSpecial = 4 Then bExtFlag = True
-        dLmin = cnvRpm2Lmin(iRpm, iPumpCapa, bExtFlag)
-        ParaCnvRpmPara2Lmin = dLmin
+        If iSpecial = SPE_STD_RPM2LminH Or iSpecial = SPE_STD_RPM2LminL Then bExtFlag = True
+        ParaCnvRpmPara2Lmin = cnvRpm2Lmin(iRpm, iPumpCapa, bExtFlag)
     End Function
 
     ''' <summary>
@@ -92,16 +90,14 @@ Partial Public Class frmPara
     ''' </summary>
     Function ParaCnvRpmPara2LminRoundDoun(ByVal iRpm As Short, ByRef iSpecial As Short) As Double
         'APARA RPM->L/min換算
-        Dim dLmin As Double
         Dim iPumpCapa As Short
         Dim bExtFlag As Boolean             '外挿フラグ
 
         iRpm = iRpm * CommonLib.tApp.RPM_UNIT              'add 2013/11/29 依頼No.33 パラメータ値の表示をRPM_UNIT倍する
         iPumpCapa = giPumpCapaL
-        If iSpecial = 1 Or iSpecial = 3 Or iSpecial = 7 Then iPumpCapa = giPumpCapaH
+        If iSpecial = SPE_EX00_RPM2LminH Or iSpecial = SPE_STD_RPM2LminH Or iSpecial = SPE_MC_INV30_RPM2LminH Then iPumpCapa = giPumpCapaH
         bExtFlag = False
-        dLmin = cnvRpm2Lmin(iRpm, iPumpCapa, bExtFlag)
-        ParaCnvRpmPara2LminRoundDoun = dLmin
+        ParaCnvRpmPara2LminRoundDoun = cnvRpm2Lmin(iRpm, iPumpCapa, bExtFlag)
     End Function
 
     ''' <summary>
@@ -120,15 +116,15 @@ Partial Public Class frmPara
         Dim sDummy As String, dDummy As Double, iDummy As Short
 
         iPumpCapa = giPumpCapaL
-        If iSpecial = 1 Or iSpecial = 3 Or iSpecial = 7 Then iPumpCapa = giPumpCapaH
+        If iSpecial = SPE_EX00_RPM2LminH Or iSpecial = SPE_STD_RPM2LminH Or iSpecial = SPE_MC_INV30_RPM2LminH Then iPumpCapa = giPumpCapaH
         bExtFlag = False
-        If iSpecial = 1 Or iSpecial = 2 Then bExtFlag = True
+        If iSpecial = SPE_EX00_RPM2LminH Or iSpecial = SPE_EX00_RPM2LminL Then bExtFlag = True
         iRpm = cnvLmin2Rpm(dLmin, iPumpCapa, bExtFlag)
         ' "/" gives a Double, and storing it in a Short rounds to nearest with halves to even, so
         ' 2.5 becomes 2 and 3.5 becomes 4.
         iRpm = iRpm / CommonLib.tApp.RPM_UNIT              'add 2013/11/29 依頼No.33 パラメータ値の表示をRPM_UNIT倍の逆算
         ' This comes before the clamp, so the added 1 can never push the result past iMax.
-        If iSpecial = 7 Or iSpecial = 8 Then iRpm = iRpm + 1                  'del 2015/06/26 No.46 Rpm→dlmin変換時の誤差を補正する為、5bit掛け下げた時の値(Rpm)は＋１した値にしておく
+        If iSpecial = SPE_MC_INV30_RPM2LminH Or iSpecial = SPE_MC_INV30_RPM2LminL Then iRpm = iRpm + 1                  'del 2015/06/26 No.46 Rpm→dlmin変換時の誤差を補正する為、5bit掛け下げた時の値(Rpm)は＋１した値にしておく
         nDefIndex = df.SearchIndex(iEepID)
         df.GetItem(nDefIndex, sDummy, iGrpID, sDummy, iMin, iMax, dDummy, iDummy, sDummy)
         ' The minimum is applied first, so if iMin were above iMax the result would be iMax.
@@ -154,7 +150,7 @@ Partial Public Class frmPara
         Dim lValue As Integer
 
         Select Case iBaseSpecial
-            Case 13
+            Case SPE_SW_L_TrigPara
                 ' 【一般】
                 '     『アンローダー 制御タイプ』 =ブーストダイレクトモード の場合、『パラメータ名』および『単位』をMPaに変更して表示する。
                 '       ※呼び出し側のSW_L項目を変更する
@@ -207,7 +203,7 @@ Partial Public Class frmPara
         Dim sNames() As String
 
         Select Case iSpecial
-            Case 11
+            Case SPE_HTI2LTI
                 If giPumpCapaH = 0 Then
                     ' 【一般】
                     ' 　『パラメータ名』カテゴリーを『トリガパラメータ』にする。
@@ -250,7 +246,7 @@ Partial Public Class frmPara
 
         cnvSpecialPara = lValue
         Select Case iSpecial
-            Case 12
+            Case SPE_SW_L
                 ' 【一般】
                 'アンローダー 制御タイプ＝ブーストリリーフ　→（『パラメータ名』を『吐出流量設定[％]』、『単位』を％に変更して表示）
                 Dim nSWxIndex As Short                      '切替項目用インデックス
@@ -267,7 +263,7 @@ Partial Public Class frmPara
                 End If
                 ' Stored for every kind 12 item, even when no switch to percent happened.
                 gdMulti_SW_L = dMulti
-            Case 15
+            Case SPE_500to0
                 ' 【個別】
                 ' 　　アフター流量値-500(0~1000)、　LT-500(0~1000),　RS-500(0~1000)で表示
 
@@ -285,7 +281,7 @@ Partial Public Class frmPara
 
 
                     'リモコンから戻された定数の場合、下限値に1をプラス（CutDown関連は除く）→流量定数でのカットダウンの場合、下限値が0の場合がある為
-                    If iSpecial = 3 Or iSpecial = 4 Then
+                    If iSpecial = SPE_STD_RPM2LminH Or iSpecial = SPE_STD_RPM2LminL Then
                         If lMin <> 0 Then lMin = lMin + 1           'del 2016/02/03 データ化けを回避する為の対策の一つとして、CutUP定数値の下限値には１を加算する 
                     End If
 

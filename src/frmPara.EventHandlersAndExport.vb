@@ -44,23 +44,23 @@ Partial Public Class frmPara
 
         '//# ｸﾞﾘｯﾄﾞｺﾝﾄﾛｰﾙのｾｯﾃｨﾝｸﾞ
         Dim nRecordLoop As Short     '/* ﾚｺｰﾄﾞｺｳﾝﾀ */
-        Dim sElement As String 'データ項目名称
-        Dim iDataLen As Short 'データ項目長
-        Dim sDispType As String   '入力タイプ
+        Dim sGrp As String
+        Dim iNum As Short
+        Dim sName As String
         Dim lMinVal As Integer  'データ項目の下限
         Dim lMaxVal As Integer  'データ項目の上限
-        Dim dSigDig As Double  '表示有効桁
-        Dim iDataType As Short 'タイプを記録
-        Dim sUnitJpn As String 'Japn単位
+        Dim dMulti As Double
+        Dim iSpecial As Short 'タイプを記録
+        Dim sUnit As String 'Japn単位
 
         '次項目開始位置まで繰り返し
         For nRecordLoop = 0 To df.mnItem - 1
 
             '定義ファイルのデータ取得
-            df.GetItem(nRecordLoop, sElement, iDataLen, sDispType, lMinVal, lMaxVal, dSigDig, iDataType, sUnitJpn)
+            df.GetItem(nRecordLoop, sGrp, iNum, sName, lMinVal, lMaxVal, dMulti, iSpecial, sUnit)
 
             ' Factory Ajustパラメータ検出ルーチン
-            If iDataType = 14 Then
+            If iSpecial = SPE_FACTORY_ADJUST Then
                 ret = True
                 Exit For
             End If
@@ -88,11 +88,11 @@ Partial Public Class frmPara
         If Strings.Left(gsCrRomType, 4) = "EY01" Or Strings.Left(gsCrRomType, 4) = "EY10" Then  'EY01、及び、EY10の時はSTD IF(1)に分岐
             If gbOffLine Then 'オフライン時
                 '/ファイルからギア比を取得する場合は、ProfileファイルのParaDefFileのcontroller番号・XX-P.txt　にする
-                Call GetDataIndex(51, nFileNo)
+                Call GetDataIndex(MC_SUT_CM_S, nFileNo)
             ElseIf gbVlcMode = False Then
                 frmCommu.comOpen(gComPort)
 
-                Call CommGetParaData(51, nFileNo)
+                Call CommGetParaData(MC_SUT_CM_S, nFileNo)
 
                 frmCommu.comClose()
             Else
@@ -115,14 +115,12 @@ Partial Public Class frmPara
     ''' The form stays disabled during the check and is re-enabled on both exits.
     ''' </summary>
     Private Sub CmdCmpDefault_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdCmpDefault.Click
-        Dim comResult As frmCommu.comResult
 
 
         Me.Enabled = False
 
         '/* 状態チェック */
-        comResult = UnitCheck() '//#OK
-        If comResult <> frmCommu.comResult.rcvack Then
+        If UnitCheck() <> frmCommu.comResult.rcvack Then '//#OK
             Me.Enabled = True
             Call Activate()
             Exit Sub
@@ -175,7 +173,7 @@ Partial Public Class frmPara
             If Not ret Then Call MsgWarning(frmParaStr(8)) : Exit Sub
 
             'リア側コントローラの違いをチェックする
-            If SameRomTypeController(sFileData(0)) = False Then
+            If SameRomTypeController(sFileData(FILE_UNIT_INFO_ROM)) = False Then
                 Call MsgConfirm(frmParaStr(58))
                 Exit Sub
             End If
@@ -203,7 +201,6 @@ L0:
         Dim DataValue As Integer
         Dim piddata2 As Double
         Dim comResult2 As frmCommu.comResult
-        Dim setTransfOnly_Blnenb As Boolean
         Dim adjFormRet As Boolean
         adjFormRet = False
 
@@ -220,7 +217,7 @@ L0:
             'SMDコマンドがあればIDX=1、それ以外なら0をとする
             If readSMDenb() = True Then
                 ' SMD data type is 205; mlCommSmde becomes 1 when the device reports SMD.
-                If CommGetParaData(205, mlCommSmde) <> frmCommu.comResult.rcvack Then GoTo L0   'EY01以外のSMDコマンドのDATATYPEは205
+                If CommGetParaData(MC_SUT_SMDE, mlCommSmde) <> frmCommu.comResult.rcvack Then GoTo L0   'EY01以外のSMDコマンドのDATATYPEは205
                 adjFormRet = adjustForm(gsCrRomType, mlCommSmde)
                 If adjFormRet = True Then
                     If ReadInformation() <> frmCommu.comResult.rcvack Then GoTo L0      'SMDコマンドを複数回受信する
@@ -262,8 +259,7 @@ L0:
 
                 '/* ハイブリッドの読込み */
                 If UploadPara() = frmCommu.comResult.rcvack Then
-                    setTransfOnly_Blnenb = False
-                    Call SetTransferOnly(setTransfOnly_Blnenb)
+                    Call SetTransferOnly(False)
                 End If
             End If
 
@@ -279,8 +275,7 @@ L0:
                 If MsgConfirm(frmParaStr(41)) <> 0 Then  '/* N */
                     'FCBバイパスで作動パラ取得
                     If UploadParaVlc() = frmCommu.comResult.rcvack Then
-                        setTransfOnly_Blnenb = False
-                        Call SetTransferOnlyVlc(setTransfOnly_Blnenb)
+                        Call SetTransferOnlyVlc(False)
                     End If
                 Else
                     Call cVlc.ClosePort()
@@ -315,27 +310,27 @@ L0:
         ' The handler is detached so the programmatic height change does not run
         ' frmPara_SizeChanged with stale base sizes; it is reattached before FormReSize.
         RemoveHandler Me.SizeChanged, AddressOf frmPara_SizeChanged
-        If lSmde = 1 Then
+        If lSmde = DEF_SMDE_SMD Then
             ' Height is scaled by the current width ratio to keep the proportions; a ratio of 1.5
             ' gives 981 for the SMD layout.
             Me.Height = CInt(SIZE_SMD_FORM_H * width_ratio)
             isSMD = True
 
             ' The base size must match SIZE_SMD_FORM_H so later resizes scale from the SMD layout.
-            _form_resize.updateOrgFormSize(906, SIZE_SMD_FORM_H)
+            _form_resize.updateOrgFormSize(SIZE_SMD_FORM_W, SIZE_SMD_FORM_H)
 
-            formWidth = 906
-            formHeight = 654
+            formWidth = SIZE_SMD_FORM_W
+            formHeight = SIZE_SMD_FORM_H
 
         Else
             Me.Height = CInt(SIZE_DEF_FORM_H * width_ratio)
             isSMD = False
             frmSMD.Visible = False
 
-            _form_resize.updateOrgFormSize(906, SIZE_DEF_FORM_H)
+            _form_resize.updateOrgFormSize(SIZE_DEF_FORM_W, SIZE_DEF_FORM_H)
 
-            formWidth = 906
-            formHeight = 592
+            formWidth = SIZE_DEF_FORM_W
+            formHeight = SIZE_DEF_FORM_H
 
         End If
         AddHandler Me.SizeChanged, AddressOf frmPara_SizeChanged
@@ -364,11 +359,11 @@ L0:
         Dim nFindPoint As Short
         Dim sFileData(14) As String
         Dim nRomCode As Short
-        Dim lSmde As Integer
+        Dim lUnitID As Integer
         Dim nCapaL_data As Short
         Dim nCapaH_data As Short
         Dim sSts As Boolean
-        Dim arrInfoLine As String()
+        Dim arrDirParts As String()
         Dim dicIndex As Dictionary(Of String, String) = New Dictionary(Of String, String)
         Dim nSmdeFile As Integer
         Dim adjFormRet As Boolean
@@ -379,10 +374,10 @@ L0:
 
             ' With no remembered folder, the dialog starts in the parent of the application
             ' folder: "C:\App\bin" gives "C:\App".
-            arrInfoLine = Split(My.Application.Info.DirectoryPath, "\")
-            ReDim Preserve arrInfoLine(UBound(arrInfoLine) - 1)
+            arrDirParts = Split(My.Application.Info.DirectoryPath, "\")
+            ReDim Preserve arrDirParts(UBound(arrDirParts) - 1)
 
-            msFileOpenCurDir = Join(arrInfoLine, "\")
+            msFileOpenCurDir = Join(arrDirParts, "\")
         End If
         With dlgOpenFileOpen
             .InitialDirectory = msFileOpenCurDir
@@ -405,12 +400,12 @@ L0:
             sSts = pf.SerchInfoDic(dlgOpenFileOpen.FileName, sFileData, dicFile)
 
             ' Characters 3-4 of the ROM type are read as hex, so "EY10" gives &H10 = 16.
-            nRomCode = CShort("&H" & Mid(sFileData(0), 3, 2))
-            lSmde = CInt(sFileData(4))
+            nRomCode = CShort("&H" & Mid(sFileData(FILE_UNIT_INFO_ROM), 3, 2))
+            lUnitID = CInt(sFileData(FILE_UNIT_INFO_UnitID))
 
             'フォームサイズ変更用情報
-            nCapaL_data = CShort(sFileData(8))
-            nCapaH_data = CShort(sFileData(9))
+            nCapaL_data = CShort(sFileData(FILE_UNIT_INFO_PUMP_L))
+            nCapaH_data = CShort(sFileData(FILE_UNIT_INFO_PUMP_H))
 
 
             ' This check comes after the field conversions on purpose, so a conversion failure
@@ -424,7 +419,7 @@ L0:
             '/*ファイルに記載されている情報のACコマンドを取得する*/
             If gbOffLine = False Then
                 'リア側コントローラの違いをチェックする
-                If SameRomTypeController(sFileData(0)) = False Then
+                If SameRomTypeController(sFileData(FILE_UNIT_INFO_ROM)) = False Then
                     Call MsgConfirm(frmParaStr(58))
                     Exit Sub
                 Else
@@ -438,7 +433,7 @@ L0:
             Else
 
                 'IMAの時にSTD IF(2)にする為にgiCommType 値を設定する
-                CommHyb.sCrRomTypeSetCommType(sFileData(0))
+                CommHyb.sCrRomTypeSetCommType(sFileData(FILE_UNIT_INFO_ROM))
             End If
 
             'オフライン時にてWritingコマンドはなし
@@ -458,8 +453,8 @@ L0:
             txtFileName.Text = dlgOpenFileOpen.FileName
 
             ' If field 10 is not a number, nSmdeFile stays 0 and the default layout is used.
-            Integer.TryParse(sFileData(10), nSmdeFile)
-            adjFormRet = adjustForm(sFileData(0), nSmdeFile)
+            Integer.TryParse(sFileData(FILE_UNIT_INFO_SMDE), nSmdeFile)
+            adjFormRet = adjustForm(sFileData(FILE_UNIT_INFO_ROM), nSmdeFile)
 
             frmSMD.Visible = adjFormRet
 
@@ -490,7 +485,6 @@ L1:
 
     Private Sub cmdFileSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFileSave.Click
         Dim nNumVal As Short
-        Dim sTemp As String
 
         Me.Enabled = False
 
@@ -503,8 +497,7 @@ L1:
 
             'データ未入力の項目が存在する場合、セーブ出来ない
             If GetValueSpaceCount() > 0 Then
-                sTemp = MakeStr(frmParaStr(2), CStr(nNumVal), CStr(0))
-                Call MsgWarning((sTemp))
+                Call MsgWarning((MakeStr(frmParaStr(2), CStr(nNumVal), CStr(0))))
             Else
                 ' Saves to the remembered folder and file, not to the text in txtFileName. Under Mono
                 ' the dialogs give "/" paths: the folder stays empty and the file holds the whole path.
@@ -531,7 +524,7 @@ L1:
         Dim uID As Integer
         Dim CapaL, CapaH As Short
         Dim lCommSMD As String 'コマンド制御用（SMD）
-        Dim setDwloadParaftType As Boolean
+        Dim bFactoryAjustParaEnb As Boolean
 
         Me.Enabled = False
 
@@ -557,25 +550,23 @@ L1:
 
         Else
 
-            Dim sTemp As String
             Dim nNumVal As Short
 
             nNumVal = GetValueSpaceCount()
             If GetValueSpaceCount() > 0 Then
-                sTemp = MakeStr(frmParaStr(39), CStr(nNumVal), CStr(0))
-                Call MsgWarning((sTemp))
+                Call MsgWarning((MakeStr(frmParaStr(39), CStr(nNumVal), CStr(0))))
             Else
                 If MsgConfirm(frmParaStr(40)) <> 0 Then   '/* N */
-                    setDwloadParaftType = True
+                    bFactoryAjustParaEnb = True
 
                     ' Type 14 items are factory-adjust parameters; unless the user answers Yes,
                     ' DownloadPara gets False.
                     If ExistFactoryAjustPara() Then
                         If MsgQuestion(frmParaStr(65)) <> MsgBoxResult.Yes Then
-                            setDwloadParaftType = False
+                            bFactoryAjustParaEnb = False
                         End If
                     End If
-                    Call DownloadPara(setDwloadParaftType)
+                    Call DownloadPara(bFactoryAjustParaEnb)
                 End If
             End If
 
@@ -715,7 +706,7 @@ L0:
         frmCmpData.Visible = bCtrlEnb
 
         ' Default comparison is hidden for comm types 1 and 2.
-        If giCommType = 1 Or giCommType = 2 Then
+        If giCommType = COMM_TYPE_ECO Or giCommType = COMM_TYPE_AKZ Then
             CmdCmpDefault.Visible = False
         Else
             CmdCmpDefault.Visible = True
@@ -768,14 +759,14 @@ L0:
 
     Private Sub grdParaData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdParaData.Click
         Dim nSelRow As Short
-        Dim sElement As String 'データ項目名称
-        Dim iDataLen As Short 'データ項目長
-        Dim sDispType As String   '入力タイプ
+        Dim sGrp As String
+        Dim iNum As Short
+        Dim sName As String
         Dim lMinVal As Integer  'データ項目の下限
         Dim lMaxVal As Integer  'データ項目の上限
-        Dim dSigDig As Double  '表示有効桁
-        Dim iDataType As Short
-        Dim sUnitJpn As String 'Japn単位
+        Dim dMulti As Double
+        Dim iSpecial As Short
+        Dim sUnit As String 'Japn単位
         Dim nSelMulti As Integer
         Dim sHelpStr As String
 
@@ -789,16 +780,16 @@ L0:
         System.Windows.Forms.Application.DoEvents()
 
         '定義ファイルのデータ取得
-        Call df.GetItem(nSelRow, sElement, iDataLen, sDispType, lMinVal, lMaxVal, dSigDig, iDataType, sUnitJpn)
+        Call df.GetItem(nSelRow, sGrp, iNum, sName, lMinVal, lMaxVal, dMulti, iSpecial, sUnit)
 
         '表示データタイプの変換
-        Call cnvSpecialPara(nSelRow, sElement, iDataLen, sDispType, lMinVal, lMaxVal, dSigDig, iDataType, sUnitJpn, nSelMulti)
+        Call cnvSpecialPara(nSelRow, sGrp, iNum, sName, lMinVal, lMaxVal, dMulti, iSpecial, sUnit, nSelMulti)
 
         'Help用データを配置するのに必要
         sHelpStr = df.GetHelp(nSelRow)
 
         '値取得を行う前に変換を行う
-        nSelMulti = pl.GetValueMulti(nSelRow, dSigDig)
+        nSelMulti = pl.GetValueMulti(nSelRow, dMulti)
         ' Integer.MinValue is the sentinel for no value in the list; the dialog then starts from
         ' 0.
         If nSelMulti = Integer.MinValue Then
@@ -806,7 +797,7 @@ L0:
         End If
 
         '/* 入力処理 */
-        inDlg.InitializeMulti(sElement, iDataLen, sDispType, lMinVal, lMaxVal, dSigDig, sUnitJpn, sHelpStr, nSelMulti)
+        inDlg.InitializeMulti(sGrp, iNum, sName, lMinVal, lMaxVal, dMulti, sUnit, sHelpStr, nSelMulti)
 
 
         Call pl.SelectItem(nSelRow, 0)
@@ -815,22 +806,22 @@ L0:
         If inDlg.miState = 1 Then
 
             '/* 流量系の場合→リスト上の値をrpmに変換 */
-            If ParaFlow(iDataType) Then        '流量系コマンドタイプの場合
-                ' A flow value is scaled by dSigDig to L/min and converted to rpm before storing;
+            If ParaFlow(iSpecial) Then        '流量系コマンドタイプの場合
+                ' A flow value is scaled by dMulti to L/min and converted to rpm before storing;
                 ' the list itself keeps rpm.
-                inDlg.mlValue = ParaCnvLmin2RpmPara((inDlg.mlValue * dSigDig), iDataType, iDataLen)
+                inDlg.mlValue = ParaCnvLmin2RpmPara((inDlg.mlValue * dMulti), iSpecial, iNum)
             End If
 
 
             'PresetTimeの特殊処理
 
-            If iDataType = 15 Then
+            If iSpecial = SPE_500to0 Then
                 ' PresetTime (type 15) is stored with a +500 offset; entering 1000 stores 1500.
                 inDlg.mlValue = inDlg.mlValue + 500
             End If
 
             '表示用データを配置する前に上記で変換したデータを元に戻す
-            Call cnvSpecialParaAfter(nSelMulti, iDataType)
+            Call cnvSpecialParaAfter(nSelMulti, iSpecial)
 
 
             '/* データ設定 */
@@ -870,15 +861,13 @@ L0:
 
     Public Sub WriteFlexGrid2Csv()
         Dim sWriteFileCsv As String
-        Dim bRet As Boolean
         Dim nFileNumB As Short
         Dim nChrPos As Integer
 
 
         On Error GoTo L0
 
-        bRet = getSaveFileCsv(sWriteFileCsv)
-        If bRet = False Then GoTo L1
+        If getSaveFileCsv(sWriteFileCsv) = False Then GoTo L1
 
 
         If sWriteFileCsv <> "" Then

@@ -36,9 +36,7 @@ Partial Public Class frmPara
             End If
             UploadParaInfo = frmCommu.comResult.rcvack
         Else
-            Dim s As String
-            s = MakeStr(frmParaStr(59), "Type:" & gsCrRomType & "-" & gsCrRevType, "0")
-            MsgInfomation(s)
+            MsgInfomation(MakeStr(frmParaStr(59), "Type:" & gsCrRomType & "-" & gsCrRevType, "0"))
             ' Clearing the type makes later steps see no selected unit type after a failed
             ' definition lookup.
             gsCrRomType = ""
@@ -97,18 +95,18 @@ Partial Public Class frmPara
             ' passed on is PARA_SIZE / 16, e.g. &H1000 gives 256 entries and &H148 * 16 gives
             ' &H148 = 328.
             Select Case giCommType
-                Case 0
-                    lFaddrPara = &H6000
-                    iBlockSize = 25 '2012/01/23
-                    PARA_SIZE = &H1000
-                Case 3, 6
-                    lFaddrPara = &HE000
+                Case COMM_TYPE_SUT
+                    lFaddrPara = PARA_TOP
+                    iBlockSize = READ_BLOCK_NUM '2012/01/23
+                    PARA_SIZE = PARA_SIZE_SUT
+                Case COMM_TYPE_IMS, COMM_TYPE_DPSL
+                    lFaddrPara = IMS_PARA_TOP
                     iBlockSize = 41
-                    PARA_SIZE = &H148 * 16
+                    PARA_SIZE = IMS_PARA_SIZE
                 Case COMM_TYPE_VLC, COMM_TYPE_BLE
                     lFaddrPara = &H8000
                     iBlockSize = 32
-                    PARA_SIZE = &H1000
+                    PARA_SIZE = SUT_RX_PARA_SIZE
             End Select
 
             With frmCommu
@@ -151,7 +149,7 @@ Exit_Here:
         objCommSut = New clsCommSut
         Select Case giCommType
             Case COMM_TYPE_VLC, COMM_TYPE_BLE
-                PARA_SIZE = &H1000
+                PARA_SIZE = SUT_RX_PARA_SIZE
         End Select
 
         If frmCommu.comOpen(gComPort) Then
@@ -256,8 +254,7 @@ Exit_Here:
             grdParaData.CurrentCell = grdParaData.Item(3, 1)
         End If
         If lNoRange > 0 Then
-            sComment = MakeStr(frmParaStr(STRCORE_NOTICE_DATA_OUTOFRNG), lNoRange, "0")
-            MsgWarning(sComment)
+            MsgWarning(MakeStr(frmParaStr(STRCORE_NOTICE_DATA_OUTOFRNG), lNoRange, "0"))
         Else
             MsgInfomation(frmParaStr(STRCORE_CONFER_NOPARAOVER))
         End If
@@ -440,7 +437,7 @@ Err_Lbl:
 
         'ReColor Show Property
         Dim byLenTitle As Integer
-        Dim idx1 As Integer = 0
+        Dim iLtiCount As Integer = 0
 
         pl.SetSize(df.mnItem)
         iLoopTo = df.mnItem - 1
@@ -450,8 +447,8 @@ Err_Lbl:
 
             '2014/10/07  Check L&TI 2.0 format def file
             If Mid(sParaIDX, 2, 4) = "L_TI" Then
-                idx1 += 1
-                If idx1 >= 2 Then
+                iLtiCount += 1
+                If iLtiCount >= 2 Then
                     pl.delRow(iLoop + 2)
                     df.delItem(iLoop)
                     iLoopTo = iLoopTo - 1
@@ -494,12 +491,12 @@ Err_Lbl:
         Dim lValue As Integer
         Dim lMin As Integer
         Dim lMax As Integer
-        Dim evbeVioData As Short
+        Dim cntVioData As Short
         Dim sParaID As String
         Dim sComment As String
         Dim dNum As Double
         Dim iBase As Short
-        Dim evbeVioRange As Short
+        Dim cntVioRange As Short
         Dim iResult As Short
         Dim iDiff As Short
         Dim sFileLabel As String
@@ -509,7 +506,6 @@ Err_Lbl:
         Dim sLabelFile(1000) As String
         Dim iMinFile(1000) As Short
         Dim iMaxFile(1000) As Short
-        Dim sMsg As String
 
         ' The form is disabled while the file is parsed so the user cannot trigger other actions
         ' in between.
@@ -549,40 +545,39 @@ Err_Lbl:
         ' application number is the hex of characters 3-4 of the ROM type, e.g. "SQ09VC00" gives
         ' &H09 = 9.
         If gbOffLine Then
-            gsCrRomType = sInfo(0)
-            gsCrRevType = sInfo(1)
-            gsCrRomSum = sInfo(2)
-            gsCrUnitType = sInfo(3)
-            glUnitID = CInt(sInfo(4))
-            giCrAppNum = Convert.ToInt32(Mid(sInfo(0), 3, 2), 16)
-            giPumpCapaL = CShort(sInfo(8))
-            giPumpCapaH = CShort(sInfo(9))
+            gsCrRomType = sInfo(FILE_UNIT_INFO_ROM)
+            gsCrRevType = sInfo(FILE_UNIT_INFO_REV)
+            gsCrRomSum = sInfo(FILE_UNIT_INFO_SUM)
+            gsCrUnitType = sInfo(FILE_UNIT_INFO_PARA)
+            glUnitID = CInt(sInfo(FILE_UNIT_INFO_UnitID))
+            giCrAppNum = Convert.ToInt32(Mid(sInfo(FILE_UNIT_INFO_ROM), 3, 2), 16)
+            giPumpCapaL = CShort(sInfo(FILE_UNIT_INFO_PUMP_L))
+            giPumpCapaH = CShort(sInfo(FILE_UNIT_INFO_PUMP_H))
             iMin = VB6.CopyArray(iMinFile)
             iMax = VB6.CopyArray(iMaxFile)
             sLabel = VB6.CopyArray(sLabelFile)
             SetAppTypeInfo()
-            If SelectDefFile(sInfo(0), sInfo(1), glUnitID) = False Then
-                sMsg = MakeStr(frmParaStr(60), "Type:" & sInfo(0) & "-" & sInfo(1), "0")
-                MsgInfomation(sMsg)
+            If SelectDefFile(sInfo(FILE_UNIT_INFO_ROM), sInfo(FILE_UNIT_INFO_REV), glUnitID) = False Then
+                MsgInfomation(MakeStr(frmParaStr(60), "Type:" & sInfo(FILE_UNIT_INFO_ROM) & "-" & sInfo(FILE_UNIT_INFO_REV), "0"))
                 ReadDataFile = 1
                 Exit Function
             End If
             df.SetMinMax(iMin, iMax)
         End If
 
-        txtUnitName.Text = sInfo(5)
-        txtMFG.Text = sInfo(6)
-        txtComment.Text = sInfo(7)
-        txtModel.Text = sInfo(11)
-        txtModifier.Text = sInfo(12)
-        txtOrder.Text = sInfo(13)
-        txtModifierDate.Text = sInfo(14)
+        txtUnitName.Text = sInfo(FILE_UNIT_INFO_UnitName)
+        txtMFG.Text = sInfo(FILE_UNIT_INFO_MFG)
+        txtComment.Text = sInfo(FILE_UNIT_INFO_Comment)
+        txtModel.Text = sInfo(FILE_UNIT_INFO_MODEL)
+        txtModifier.Text = sInfo(FILE_UNIT_INFO_MODIFIER)
+        txtOrder.Text = sInfo(FILE_UNIT_INFO_ORDER_NUM)
+        txtModifierDate.Text = sInfo(FILE_UNIT_INFO_MODIFIER_DATE)
         ' Pump capacity is stored in hundredths, e.g. 1250 shows as 12.5.
         txtPumpCapaL.Text = CStr(giPumpCapaL / 100)
         txtPumpCapaH.Text = CStr(giPumpCapaH / 100)
 
-        evbeVioData = 0
-        evbeVioRange = 0
+        cntVioData = 0
+        cntVioRange = 0
         iDiff = 0
         Call pl.SetRedraw(False)
         ' In mode 0 the file replaces the current values. Every row is first set to
@@ -610,25 +605,25 @@ Err_Lbl:
                     ' Mark 5 flags missing data and mark 4 flags a value that differs from the
                     ' comparison.
                     pl.SetMark(iLoop, 5)
-                    evbeVioData = evbeVioData + 1
+                    cntVioData = cntVioData + 1
                 Else
                     If UpdateListValue(iLoop, lValue) <> 0 Then iDiff = iDiff + 1
                     If lValue < lMin Or lValue > lMax Then
                         pl.SetMark(iLoop, MARK_NORAN)
-                        evbeVioRange = evbeVioRange + 1
+                        cntVioRange = cntVioRange + 1
                     End If
                 End If
             Else
                 If iIdx < 0 Then
                     pl.SetValueMulti(iLoop, Integer.MinValue, dNum)
                     pl.SetMark(iLoop, 5)
-                    evbeVioData = evbeVioData + 1
+                    cntVioData = cntVioData + 1
                 Else
                     lValue = CInt(cnvSpecialPara(iLoop, sEcode, iFaddr, sParaID, lMin, lMax, dNum, iBase, sComment, lValue))
                     If iIdx < 0 Then
                         pl.SetCmpValueMulti(iLoop, Integer.MinValue, dNum)
                         pl.SetMark(iLoop, 5)
-                        evbeVioData = evbeVioData + 1
+                        cntVioData = cntVioData + 1
                     Else
                         pl.SetCmpValueMulti(iLoop, lValue, dNum)
                         If pl.GetValueMulti(iLoop, dNum) <> lValue Then
@@ -643,21 +638,18 @@ Err_Lbl:
         Next iLoop
 
         reDrawWithReSize()
-        If evbeVioData > 0 Then
-            sMsg = MakeStr(frmParaStr(10), evbeVioData, "0")
-            MsgWarning(sMsg)
+        If cntVioData > 0 Then
+            MsgWarning(MakeStr(frmParaStr(10), cntVioData, "0"))
         End If
-        If evbeVioRange > 0 Then
-            sMsg = MakeStr(frmParaStr(11), evbeVioRange, "0")
-            MsgWarning(sMsg)
+        If cntVioRange > 0 Then
+            MsgWarning(MakeStr(frmParaStr(11), cntVioRange, "0"))
         End If
         If iDiff > 0 Then
-            sMsg = MakeStr(frmParaStr(12), iDiff, "0")
-            MsgInfomation(sMsg)
+            MsgInfomation(MakeStr(frmParaStr(12), iDiff, "0"))
         End If
         ' The "all matches" note is shown only in compare mode when nothing was missing, out of
         ' range or different.
-        If iMode = 1 And evbeVioData = 0 And evbeVioRange = 0 And iDiff = 0 Then
+        If iMode = 1 And cntVioData = 0 And cntVioRange = 0 And iDiff = 0 Then
             MsgInfomation(frmParaStr(68))
         End If
     End Function

@@ -10,22 +10,22 @@ Partial Public Class frmPara
     ' 引数　：なし
     ' 戻り値：frmCommu.ComResult = コマンド実行結果
     Private Function UploadParaVlc() As frmCommu.comResult
-        Dim iGrpNum(600) As Integer  'グループ名テーブル
-        Dim lBeforeValues(600) As Integer  'グループ名テーブル
-        Dim sRcvLabel As String
+        Dim iNums(600) As Integer
+        Dim lValues(600) As Integer
+        Dim sGrp As String
         Dim itemNo As Short
-        Dim iGrpId As Integer
-        Dim iCmpId As Integer
-        Dim sIdxNo As String
+        Dim lMin As Integer
+        Dim lMax As Integer
+        Dim sName As String
         Dim lValue As Integer
         Dim dMulti As Double
-        Dim iCmpNo As Short
+        Dim iNum As Short
         Dim buf() As moduleCommVlc.typVLCdata
 
         Dim iSetNum As Integer
         Dim lSetValue() As Integer
-        Dim iSetId As Short
-        Dim sCmd As String
+        Dim iSpecial As Short
+        Dim sUnit As String
 
         Dim sAkzSeries As String
 
@@ -33,7 +33,7 @@ Partial Public Class frmPara
         Dim lRcvValues() As Integer  'グループ名テーブル
 
         Dim i As Integer
-        Dim iLoop As Integer
+        Dim iFtype As Integer
         Dim iCmpIdx As Integer
         Dim i2 As Short
         Dim sTmp1 As String
@@ -43,7 +43,6 @@ Partial Public Class frmPara
         Dim iTmp2 As Integer
         Dim bytPh As Byte
         Dim bytPl As Byte
-        Dim sTmp As String
         Dim bMore As Boolean
 
         Dim n As Integer
@@ -52,16 +51,16 @@ Partial Public Class frmPara
         grdParaData.Visible = False
         grdParaData.CurrentCell = grdParaData.Item(4, 1)
         UploadParaVlc = frmCommu.comResult.FAIL
-        ' -1 in iGrpNum marks a slot not yet received. The completion checks below rely on that.
-        cVlc.VlcCommAryClr(iGrpNum)
+        ' -1 in iNums marks a slot not yet received. The completion checks below rely on that.
+        cVlc.VlcCommAryClr(iNums)
 
         '待ち合わせ●
         gWaitDlg.Initialize(frmParaStr(20), 1)
         ' readFirstFtype returns -1 until the pump answers. DoEvents lets the wait dialog's cancel
         ' take effect while polling.
-        iLoop = -1
-        Do While iLoop = -1
-            iLoop = cVlc.readFirstFtype()
+        iFtype = -1
+        Do While iFtype = -1
+            iFtype = cVlc.readFirstFtype()
 
             '打ち切りチェック
             If gWaitDlg.miState Then GoTo L_EXIT
@@ -69,9 +68,9 @@ Partial Public Class frmPara
         Loop
 
         'データを読み込み
-        Select Case iLoop
-            Case &H5 'AKZ200
-                While cVlc.readProduct(iLoop) = False
+        Select Case iFtype
+            Case clsCommVlc.F_TYPE.AKZ_PARAM 'AKZ200
+                While cVlc.readProduct(iFtype) = False
                     '打ち切りチェック
                     If gWaitDlg.miState Then GoTo L_EXIT
                 End While
@@ -80,19 +79,19 @@ Partial Public Class frmPara
                 Do While True
                     cVlc.readBuf(buf)
                     If IsNothing(buf) = False Then
-                        VlcAkzData2Paras(iGrpNum, lBeforeValues, buf)
+                        VlcAkzData2Paras(iNums, lValues, buf)
                     End If
                     ' Waits until slots 122 to 125 have all arrived, then builds a text from their
                     ' values, high byte first. A value of &H4142 gives Chr(&H41) then Chr(&H42).
                     ' Only the high byte of slot 125 is used, so seven characters are passed on.
-                    If (iGrpNum(122) <> -1) And (iGrpNum(123) <> -1) And (iGrpNum(124) <> -1) And (iGrpNum(125) <> -1) Then
-                        sRcvBuf = Chr((lBeforeValues(122) And &HFF00) / 256)
-                        sRcvBuf = sRcvBuf + Chr(lBeforeValues(122) And &HFF)
-                        sRcvBuf = sRcvBuf + Chr((lBeforeValues(123) And &HFF00) / 256)
-                        sRcvBuf = sRcvBuf + Chr(lBeforeValues(123) And &HFF)
-                        sRcvBuf = sRcvBuf + Chr((lBeforeValues(124) And &HFF00) / 256)
-                        sRcvBuf = sRcvBuf + Chr(lBeforeValues(124) And &HFF)
-                        sRcvBuf = sRcvBuf + Chr((lBeforeValues(125) And &HFF00) / 256)
+                    If (iNums(122) <> -1) And (iNums(123) <> -1) And (iNums(124) <> -1) And (iNums(125) <> -1) Then
+                        sRcvBuf = Chr((lValues(122) And &HFF00) / 256)
+                        sRcvBuf = sRcvBuf + Chr(lValues(122) And &HFF)
+                        sRcvBuf = sRcvBuf + Chr((lValues(123) And &HFF00) / 256)
+                        sRcvBuf = sRcvBuf + Chr(lValues(123) And &HFF)
+                        sRcvBuf = sRcvBuf + Chr((lValues(124) And &HFF00) / 256)
+                        sRcvBuf = sRcvBuf + Chr(lValues(124) And &HFF)
+                        sRcvBuf = sRcvBuf + Chr((lValues(125) And &HFF00) / 256)
                         setAkzSeries(sRcvBuf, gsCrRomType, gsCrRevType)
                         Exit Do
                     End If
@@ -100,21 +99,21 @@ Partial Public Class frmPara
                     If gWaitDlg.miState Then GoTo L_EXIT
                     System.Windows.Forms.Application.DoEvents()
                 Loop
-            Case &H35 'EX02ねじ
-                While cVlc.readProduct(iLoop) = False
+            Case clsCommVlc.F_TYPE.SUT_PARAM 'EX02ねじ
+                While cVlc.readProduct(iFtype) = False
                     '打ち切りチェック
                     If gWaitDlg.miState Then GoTo L_EXIT
                 End While
-                VlcReadCM_S(iGrpNum, lBeforeValues)
-                CommSetCommType(4)  'EX2ねじタイプ
+                VlcReadCM_S(iNums, lValues)
+                CommSetCommType(COMM_TYPE_MC)  'EX2ねじタイプ
                 SetAppTypeInfo()
-            Case &H45 'EX02ビーン
-                While cVlc.readProduct(iLoop) = False
+            Case clsCommVlc.F_TYPE.ECO_PARAM 'EX02ビーン
+                While cVlc.readProduct(iFtype) = False
                     '打ち切りチェック
                     If gWaitDlg.miState Then GoTo L_EXIT
                 End While
-                VlcReadCM_S(iGrpNum, lBeforeValues)
-                CommSetCommType(5)  'EX2ビーンタイプ
+                VlcReadCM_S(iNums, lValues)
+                CommSetCommType(COMM_TYPE_NECO)  'EX2ビーンタイプ
                 SetAppTypeInfo()
             Case Else
                 MsgInfomation(frmParaStr(69))
@@ -128,21 +127,21 @@ Partial Public Class frmPara
 
         gWaitDlg.Initialize(frmParaStr(20), df.mnItem)
 
-        ' The EX02 types always expect 240 slots. Any other iLoop has already left through Case
+        ' The EX02 types always expect 240 slots. Any other iFtype has already left through Case
         ' Else.
-        Select Case iLoop
-            Case &H5
+        Select Case iFtype
+            Case clsCommVlc.F_TYPE.AKZ_PARAM
                 n = df.mnItem
-            Case &H35, &H45
+            Case clsCommVlc.F_TYPE.SUT_PARAM, clsCommVlc.F_TYPE.ECO_PARAM
                 n = 240
         End Select
 
         ' ReDim discards the values from the product read. Slots 0 to n are reset to -1 so they
         ' count as not yet received.
-        ReDim iGrpNum(n)
-        ReDim lBeforeValues(n)
+        ReDim iNums(n)
+        ReDim lValues(n)
         For iCmpIdx = 0 To n
-            iGrpNum(iCmpIdx) = -1
+            iNums(iCmpIdx) = -1
         Next
 
         Do While True
@@ -151,11 +150,11 @@ Partial Public Class frmPara
 
             '正しく受信出来た場合に応答をチェック
             If IsNothing(buf) = False Then
-                Select Case iLoop
-                    Case &H5
-                        VlcAkzData2Paras(iGrpNum, lBeforeValues, buf)
-                    Case &H35, &H45
-                        VlcSutData2Paras(iGrpNum, lBeforeValues, buf)
+                Select Case iFtype
+                    Case clsCommVlc.F_TYPE.AKZ_PARAM
+                        VlcAkzData2Paras(iNums, lValues, buf)
+                    Case clsCommVlc.F_TYPE.SUT_PARAM, clsCommVlc.F_TYPE.ECO_PARAM
+                        VlcSutData2Paras(iNums, lValues, buf)
                 End Select
             End If
 
@@ -164,7 +163,7 @@ Partial Public Class frmPara
             ' Counts the filled slots. The loop ends only when all n are filled or the user
             ' cancels.
             For iCmpIdx = 0 To n - 1
-                If iGrpNum(iCmpIdx) <> -1 Then
+                If iNums(iCmpIdx) <> -1 Then
                     iRcvNum = iRcvNum + 1
                 End If
             Next
@@ -180,25 +179,25 @@ Partial Public Class frmPara
         n = 0
         pl.SetRedraw(False)
 
-        ' Each received slot is matched to the first definition item with the same iCmpNo. Slots
+        ' Each received slot is matched to the first definition item with the same iNum. Slots
         ' with no matching item are skipped.
-        For iCmpIdx = 0 To iGrpNum.GetUpperBound(0)
+        For iCmpIdx = 0 To iNums.GetUpperBound(0)
             'グループ内の項目を検索
             For itemNo = 0 To df.mnItem - 1
-                df.GetItem(itemNo, sRcvLabel, iCmpNo, sIdxNo, iGrpId, iCmpId, dMulti, iSetId, sCmd)
-                If iGrpNum(iCmpIdx) = iCmpNo Then GoTo L_ITEMIN
+                df.GetItem(itemNo, sGrp, iNum, sName, lMin, lMax, dMulti, iSpecial, sUnit)
+                If iNums(iCmpIdx) = iNum Then GoTo L_ITEMIN
             Next itemNo
             Continue For
 L_ITEMIN:
             '項目を設定
-            UpdateListValue(itemNo, lBeforeValues(iCmpIdx))
+            UpdateListValue(itemNo, lValues(iCmpIdx))
 
             'Rangeをチェック
             If mbParaRangeEnb Then
-                ' During upload, iGrpId and iCmpId act as the item's lower and upper limits. n is
+                ' During upload, lMin and lMax act as the item's lower and upper limits. n is
                 ' reused here to count values that are out of range.
-                If lBeforeValues(iCmpIdx) < iGrpId Or lBeforeValues(iCmpIdx) > iCmpId Then
-                    pl.SetMark(itemNo, 3)
+                If lValues(iCmpIdx) < lMin Or lValues(iCmpIdx) > lMax Then
+                    pl.SetMark(itemNo, MARK_NORAN)
                     n += 1
                 End If
             End If
@@ -213,11 +212,10 @@ L_ITEMIN:
         If grdParaData.RowCount >= 2 Then grdParaData.CurrentCell = grdParaData.Item(3, 1)
         If n > 0 Then
             '範囲外のデータがあった時の処理
-            sTmp = MakeStr(frmParaStr(21), n, 0)
-            MsgWarning(sTmp)
+            MsgWarning(MakeStr(frmParaStr(STRCORE_NOTICE_DATA_OUTOFRNG), n, 0))
         Else
             '成功メッセージ表示
-            MsgInfomation(frmParaStr(22))
+            MsgInfomation(frmParaStr(STRCORE_CONFER_NOPARAOVER))
         End If
 
         '表示をONに
@@ -256,14 +254,14 @@ L_EXIT:
     ' 戻り値：frmCommu.ComResult = コマンド実行結果
     Function DownloadPara(ByRef bFactoryAjustParaEnb As Boolean) As Short
         Dim lMultiValue As Integer     'リストに表示しているアンマルチ値
-        Dim sRcvLabel As String      'ポンプから送られてくるラベル項目
-        Dim iCmpNo As Short          'コンピュータ用のグループ
-        Dim sIdxNo As String         'リスト表示用インデックス
-        Dim iGrpId As Integer           'ポンプ用のグループID(=0)
-        Dim iCmpId As Integer           'ポンプ用のコンポーネントID(=1)
+        Dim sGrp As String
+        Dim iNum As Short
+        Dim sName As String
+        Dim lMin As Integer
+        Dim lMax As Integer
         Dim dMulti As Double    'パラメータのインターバル(スケール)
-        Dim iSetId As Short         '再計算対象のエンドレスメモリのID
-        Dim sCmd As String
+        Dim iSpecial As Short
+        Dim sUnit As String
         Dim i As Short
         Dim c As Short
         Dim j As Integer
@@ -284,7 +282,7 @@ L_EXIT:
             GoTo L_CLOSE
         End If
 
-        ' sPmcLabel is indexed by iCmpNo, so group numbers must stay within 0 to 1000.
+        ' sPmcLabel is indexed by iNum, so group numbers must stay within 0 to 1000.
         If UploadParaInfoLabel(sPmcLabel) <> frmCommu.comResult.rcvack Then GoTo L_CLOSE
 
         '2012/2/23 データ受信時のビットをONにする
@@ -298,51 +296,51 @@ L_EXIT:
 
         'コントロールを更新する
         For c = 0 To df.mnItem - 1
-            df.GetItem(c, sRcvLabel, iCmpNo, sIdxNo, iGrpId, iCmpId, dMulti, iSetId, sCmd)
+            df.GetItem(c, sGrp, iNum, sName, lMin, lMax, dMulti, iSpecial, sUnit)
             '初期調整項目は読み飛ばし
-            If bFactoryAjustParaEnb = False And iSetId = 14 Then
+            If bFactoryAjustParaEnb = False And iSpecial = SPE_FACTORY_ADJUST Then
                 Continue For
             End If
             '特殊項目の制御
-            cnvSpecialPara(c, sRcvLabel, iCmpNo, sIdxNo, iGrpId, iCmpId, dMulti, iSetId, sCmd, m)
+            cnvSpecialPara(c, sGrp, iNum, sName, lMin, lMax, dMulti, iSpecial, sUnit, m)
 
             pl.SetMark(c, 0)
             'ポンプのラベルと一致する項目のみ送信する
-            If sPmcLabel(iCmpNo) = sLabel(iCmpNo) Then
+            If sPmcLabel(iNum) = sLabel(iNum) Then
                 gWaitDlg.SetProgress(c + 1)
 
-                ' A negative lower limit (iGrpId) marks a signed parameter, so values above &H8000
+                ' A negative lower limit (lMin) marks a signed parameter, so values above &H8000
                 ' are taken as 16-bit two's complement, e.g. &HFFFF (65535) becomes -1. Exactly
                 ' &H8000 is left unchanged.
                 j = pl.GetValueMulti(c, dMulti)
                 If j > &H8000 Then
-                    If iGrpId < 0 Then
+                    If lMin < 0 Then
                         j = j - &H10000
                     End If
                 End If
 
                 commResult = frmCommu.comResult.rcvack
-                If ParaFlow(iSetId) Then
-                    lPmcValue = ParaCnvLmin2RpmPara(j * dMulti, iSetId, iCmpNo)
+                If ParaFlow(iSpecial) Then
+                    lPmcValue = ParaCnvLmin2RpmPara(j * dMulti, iSpecial, iNum)
                     ' When the converted value is 0 nothing is sent, and commResult stays ACK.
                     If lPmcValue <> 0 Then
-                        commResult = CommSetParaData(iCmpNo, lPmcValue)      'パラメータを送信
+                        commResult = CommSetParaData(iNum, lPmcValue)      'パラメータを送信
                     End If
-                ElseIf iSetId = 15 Then '圧力パラメータの場合
+                ElseIf iSpecial = SPE_500to0 Then '圧力パラメータの場合
                     '500を加算する
                     j = j + 500
-                    commResult = CommSetParaData(iCmpNo, j)      'パラメータを送信
+                    commResult = CommSetParaData(iNum, j)      'パラメータを送信
                 Else
                     ' Nothing is sent for B_CN, and commResult stays ACK.
-                    If sLabel(iCmpNo) = "B_CN" Then
+                    If sLabel(iNum) = "B_CN" Then
                         ' リレー先のグループは抜かせる
                     Else
                         ' Group 0 is sent only when giCommType is 2. Otherwise it is treated as
                         ' acknowledged.
-                        If iCmpNo = 0 And giCommType <> 2 Then
+                        If iNum = 0 And giCommType <> COMM_TYPE_AKZ Then
                             commResult = frmCommu.comResult.rcvack
                         Else
-                            commResult = CommSetParaData(iCmpNo, j)      'パラメータを送信
+                            commResult = CommSetParaData(iNum, j)      'パラメータを送信
                         End If
                     End If
                 End If
@@ -354,10 +352,10 @@ L_EXIT:
                     GoTo ERROR_EXIT
                 End If
                 If commResult = frmCommu.comResult.rcvNAK Then
-                    ' sIdxNo must be at least five characters here or Substring throws. A NAK on a
+                    ' sName must be at least five characters here or Substring throws. A NAK on a
                     ' PH00/QH00 index whose limits are both 0 is not counted as an unsent item.
-                    If (sIdxNo.Substring(1, 4) = "PH00" Or sIdxNo.Substring(1, 4) = "QH00") And iGrpId = 0 And iCmpId = 0 Then
-                        Debug.Print("**ポンプへのエラーではなく、高精度圧力変換テーブルエラーと仮定する iGrpId=" & iGrpId & " iCmpId=" & iCmpId)
+                    If (sName.Substring(1, 4) = "PH00" Or sName.Substring(1, 4) = "QH00") And lMin = 0 And lMax = 0 Then
+                        Debug.Print("**ポンプへのエラーではなく、高精度圧力変換テーブルエラーと仮定する iGrpId=" & lMin & " iCmpId=" & lMax)
                     Else
                         pl.SetMark(c, 5)
                         i += 1
@@ -394,8 +392,7 @@ L_EXIT:
 
         If i > 0 Then
             '一部のデータを送らない時の処理
-            sRcvLabel = MakeStr(frmParaStr(63), i, 0)
-            MsgWarning(sRcvLabel)
+            MsgWarning(MakeStr(frmParaStr(63), i, 0))
         Else
             '成功メッセージ表示
             MsgInfomation(frmParaStr(24))
@@ -419,19 +416,17 @@ L_CLOSE:
     End Function
 
     Private Sub SaveAs()
-        Dim iStrLen As Short
+        Dim nNumVal As Short
         Dim iPos As Short
-        Dim sTbyte() As String
+        Dim sPathParts() As String
 
         On Error GoTo NON_FILE_NAME
 
         ' Saving is refused while any value is empty, since GetValueSpaceCount counts cells
         ' holding Integer.MinValue.
-        iStrLen = GetValueSpaceCount()
+        nNumVal = GetValueSpaceCount()
         If GetValueSpaceCount() > 0 Then
-            Dim sTmp As String
-            sTmp = MakeStr(frmParaStr(27), iStrLen, 0)
-            MsgWarning(sTmp)
+            MsgWarning(MakeStr(frmParaStr(27), nNumVal, 0))
             Exit Sub
         End If
 
@@ -439,9 +434,9 @@ L_CLOSE:
         If ExistFolder(msFileOpenCurDir) = False Then
             ' Dropping the last path element gives the parent of the program folder, e.g.
             ' "C:\Tool\bin" becomes "C:\Tool".
-            sTbyte = Strings.Split(My.Application.Info.DirectoryPath, "\")
-            ReDim Preserve sTbyte(UBound(sTbyte) - 1)
-            msFileOpenCurDir = Join(sTbyte, "\")
+            sPathParts = Strings.Split(My.Application.Info.DirectoryPath, "\")
+            ReDim Preserve sPathParts(UBound(sPathParts) - 1)
+            msFileOpenCurDir = Join(sPathParts, "\")
         End If
         With dlgOpenFileSave
             '初期のフォルダ位置
@@ -494,15 +489,15 @@ NON_FILE_NAME:
     Public Function SaveDataFile(ByRef sFilePath As String) As Short
         Dim iFH As Short
         Dim iLoop As Short
-        Dim sRcvLabel As String
-        Dim iCmpNo As Short
+        Dim sGrp As String
+        Dim iNum As Short
         Dim iValue As Integer
-        Dim iGrpId As Integer
-        Dim iCmpId As Integer
-        Dim sIdxNo As String
+        Dim lMin As Integer
+        Dim lMax As Integer
+        Dim sName As String
         Dim dMulti As Double
-        Dim iSetId As Short
-        Dim sCmd As String
+        Dim iSpecial As Short
+        Dim sUnit As String
         Dim sTemps As String
         Dim sUnitName As String
         Dim sFactoryName As String
@@ -562,26 +557,26 @@ NON_FILE_NAME:
         gWaitDlg.cmdCancelVisible(False)
 
         For iLoop = 0 To df.mnItem - 1
-            df.GetItem(iLoop, sRcvLabel, iCmpNo, sIdxNo, iGrpId, iCmpId, dMulti, iSetId, sCmd)
+            df.GetItem(iLoop, sGrp, iNum, sName, lMin, lMax, dMulti, iSpecial, sUnit)
 
-            If ParaFlow(iSetId) Then
+            If ParaFlow(iSpecial) Then
                 iValue = pl.GetValueMulti(iLoop, dMulti)
                 ' Flow values are written after the same conversion DownloadPara applies before
                 ' sending.
-                iValue = ParaCnvLmin2RpmPara(iValue * dMulti, iSetId, iCmpNo)
+                iValue = ParaCnvLmin2RpmPara(iValue * dMulti, iSpecial, iNum)
             Else
-                If iSetId = 15 Then
+                If iSpecial = SPE_500to0 Then
                     '圧力パラメータの場合 500を加算した物を入れる
                     iValue = pl.GetValueMulti(iLoop, dMulti) + 500
                 Else
                     '特殊項目の制御
-                    cnvSpecialPara(iLoop, sRcvLabel, iCmpNo, sIdxNo, iGrpId, iCmpId, dMulti, iSetId, sCmd, iValue)
+                    cnvSpecialPara(iLoop, sGrp, iNum, sName, lMin, lMax, dMulti, iSpecial, sUnit, iValue)
                     iValue = pl.GetValueMulti(iLoop, dMulti)
 
                 End If
             End If
             '2011/06/30 Labelの後に空白orNoneが1個挿入されていた
-            PrintLine(iFH, Strings.Right("        " + sRcvLabel, sRcvLabel.Length + 1) + Strings.Right("    " + CStr(iCmpNo), 4) + Strings.Right("       " + CStr(iValue), 7) + Strings.Right("       " + CStr(iGrpId), 7) + Strings.Right("       " + CStr(iCmpId), 7) + " ' " + sIdxNo)
+            PrintLine(iFH, Strings.Right("        " + sGrp, sGrp.Length + 1) + Strings.Right("    " + CStr(iNum), 4) + Strings.Right("       " + CStr(iValue), 7) + Strings.Right("       " + CStr(lMin), 7) + Strings.Right("       " + CStr(lMax), 7) + " ' " + sName)
 
             gWaitDlg.SetProgress(iLoop + 1)
         Next
@@ -617,17 +612,17 @@ ERROR_IN_PRINTLINE:
 
     Public Function GetDataIndex(ByRef iCmpNum As Short, ByRef lValue As Integer) As Short
         Dim i As Short
-        Dim sRcvLabel As String
-        Dim iCmpNo As Short
+        Dim sGrp As String
+        Dim iNum As Short
         Dim sIdxNo As String
-        Dim iGrpId As Short
-        Dim iCmpId As Short
-        Dim sSymbol As String
+        Dim iFileMin As Short
+        Dim iFileMax As Short
+        Dim sFileLabel As String
         ' Returns the index of the first pf item with that group number, or -1 when none matches.
         ' lValue is overwritten by each item read, so on a match it holds that item's value.
         For i = 0 To pf.mnItem - 1
-            pf.GetItem(i, sRcvLabel, iCmpNo, lValue, iGrpId, iCmpId, sSymbol)
-            If iCmpNum = iCmpNo Then
+            pf.GetItem(i, sGrp, iNum, lValue, iFileMin, iFileMax, sFileLabel)
+            If iCmpNum = iNum Then
                 GetDataIndex = i
                 Exit Function
             End If
@@ -637,29 +632,29 @@ ERROR_IN_PRINTLINE:
     End Function
 
     Public Function GetValueSpaceCount() As Short
-        Dim iItemIndex As Short
+        Dim iSpaceCount As Short
         Dim itemNo As Short
         Dim value As Integer
-        Dim sRcvLabel As String
-        Dim iCmpNo As Short
+        Dim sGrp As String
+        Dim iNum As Short
         Dim lBeforeValue As Integer
-        Dim sIdxNo As String
-        Dim iGrpId As Integer
-        Dim iCmpId As Integer
+        Dim sName As String
+        Dim lMin As Integer
+        Dim lMax As Integer
         Dim dMulti As Double
-        Dim iSetId As Short
-        Dim sCmd As String
+        Dim iSpecial As Short
+        Dim sUnit As String
 
         GetValueSpaceCount = 0
         For itemNo = 0 To df.mnItem - 1
-            df.GetItem(itemNo, sRcvLabel, iCmpNo, sIdxNo, iGrpId, iCmpId, dMulti, iSetId, sCmd)
+            df.GetItem(itemNo, sGrp, iNum, sName, lMin, lMax, dMulti, iSpecial, sUnit)
             value = pl.GetValueMulti(itemNo, dMulti)
             ' Integer.MinValue is the marker for a cell with no value.
             If value = Integer.MinValue Then
-                iItemIndex += 1
+                iSpaceCount += 1
             End If
         Next
-        GetValueSpaceCount = iItemIndex
+        GetValueSpaceCount = iSpaceCount
     End Function
 
     Public Function PmcCommParamError(ByVal sGrp As String, ByVal iNum As Short, ByVal lValue As Integer)
@@ -739,12 +734,9 @@ ERROR_IN_PRINTLINE:
     End Function
 
     Public Function Judge3AxisSpeedCtrl(ByRef sCrRomType As String, ByRef lUnitID As Integer) As Boolean
-        Dim sTmp As String
-
-        sTmp = VB.Left(sCrRomType, 4)
         Judge3AxisSpeedCtrl = False
         ' Only the first four characters of the ROM type are compared.
-        If sTmp = "EX02" Then
+        If VB.Left(sCrRomType, 4) = "EX02" Then
             Select Case lUnitID
                 Case 3, 4, 5, 10
                     Judge3AxisSpeedCtrl = True
