@@ -111,17 +111,17 @@ Module CommHyb
         giCommType = iCommType
 
         Select Case giCommType
-            Case 1
-                frmCommu.SetBaud(CShort(9600))
-            Case 0, 3, 4, 5, 6
-                frmCommu.SetBaud(CShort(19200))
-            Case 2
-                frmCommu.SetBaud(CShort(19200))
+            Case COMM_TYPE_ECO
+                frmCommu.SetBaud(COMM_BAUD_ECO)
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
+                frmCommu.SetBaud(COMM_BAUD_SUT)
+            Case COMM_TYPE_AKZ
+                frmCommu.SetBaud(COMM_BAUD_AKZ)
             ' Type 7 is not kept. It sets 9600 baud and stores 2, so later calls dispatch as type
             ' 2 at the slower rate.
-            Case 7
-                frmCommu.SetBaud(CShort(9600))
-                giCommType = 2
+            Case COMM_TYPE_AKZ_9600bps
+                frmCommu.SetBaud(COMM_BAUD_AKZ_9600bps)
+                giCommType = COMM_TYPE_AKZ
         End Select
 
     End Sub
@@ -132,24 +132,24 @@ Module CommHyb
         ' unchanged.
         Select Case Microsoft.VisualBasic.Left(sRomType, 2)
             Case "EH"
-                giCommType = 1
+                giCommType = COMM_TYPE_ECO
             Case "EX"
-                giCommType = 0
+                giCommType = COMM_TYPE_SUT
             ' For EY, characters three and four give 5 for "06" or "10" and 4 otherwise. Substring
             ' throws when the text is shorter than four characters.
             Case "EY"
                 'VS044
                 If sRomType.Substring(2, 2) = "06" Or sRomType.Substring(2, 2) = "10" Then
-                    giCommType = 5
+                    giCommType = COMM_TYPE_NECO
                 Else
-                    giCommType = 4
+                    giCommType = COMM_TYPE_MC
                 End If
             Case "ES"
-                giCommType = 3
+                giCommType = COMM_TYPE_IMS
             Case "EP"
-                giCommType = 6
+                giCommType = COMM_TYPE_DPSL
             Case "SQ"
-                giCommType = 2
+                giCommType = COMM_TYPE_AKZ
         End Select
 
     End Sub
@@ -174,16 +174,16 @@ Module CommHyb
         Dim iRes As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 iRes = frmCommu.comPacketEco(cmd, retPacket)
                 ' For type 1 a reply that starts with "ER" counts as NAK, whatever the link layer
                 ' returned.
                 If Left(retPacket, 2) = "ER" Then
                     iRes = frmCommu.comResult.rcvNAK
                 End If
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 iRes = frmCommu.comPacket(cmd, frmCommu.comRcvType.ACKwithpacket, retPacket)
-            Case 2
+            Case COMM_TYPE_AKZ
                 iRes = frmCommu.comPacketAkz(cmd, retPacket)
         End Select
         ' The NAK-to-ACK rewrite below runs only while error messages are on. With gbErrMsgOff
@@ -191,7 +191,7 @@ Module CommHyb
         If iRes <> frmCommu.comResult.rcvack And gbErrMsgOff = False Then
             If iRes = frmCommu.comResult.rcvNAK Then
                 Select Case giCommType
-                    Case 0, 3, 4, 5, 6
+                    Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                         Dim str As String
                         str = cmd.Substring(2, 1)
                         Select Case str
@@ -296,17 +296,17 @@ getUnitInfo_Close:
     Function CommGetPump(ByRef iCrAppNum As Short, ByRef lUnitID As Integer, ByRef iPumpCapaL As Short, ByRef iPumpCapaH As Short) As frmCommu.comResult
         Dim r As frmCommu.comResult
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.getPump(iPumpCapaL)
                 iPumpCapaH = 0
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
                 cUnitID.getPump(iCrAppNum, lUnitID, iPumpCapaL, iPumpCapaH)
                 ' Types 0 and 3 to 6 take capacities from the unit ID table first and ask the
                 ' controller only when both are zero. Those controller reads run with messages off
                 ' and their results are not checked, so this branch always returns ACK.
                 If iPumpCapaL = 0 And iPumpCapaH = 0 Then
-                    If gsCrSeries = "EY" And (iCrAppNum = 1 Or iCrAppNum = 6 Or iCrAppNum = 10) Then
+                    If gsCrSeries = "EY" And (iCrAppNum = APP_EY01 Or iCrAppNum = APP_EY06 Or iCrAppNum = APP_EY10) Then
                         gbErrMsgOff = True
                         cCommSut.getPump(iPumpCapaL, iPumpCapaH)
                         ' The flag is set back to False, not to the value it held before the call.
@@ -319,7 +319,7 @@ getUnitInfo_Close:
                     End If
                 End If
 
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.getPump(iPumpCapaL)
                 iPumpCapaH = 0
         End Select
@@ -383,7 +383,7 @@ Err_cnvUnitInfo:
         ' including type 2, keep the values from the previously read unit. Type 1 starts PARA_NUM
         ' at 45 and raises it to 50 when the revision comparison below holds.
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 'デフォルト設定は、以下の機種
                 tApp.RPM_UNIT = 100
                 tApp.PARA_NUM = 45
@@ -391,9 +391,9 @@ Err_cnvUnitInfo:
                 If cnvRev2Num(cnvRev2Num(gsCrRevType)) >= cnvRev2Num(cnvRev2Num(4900)) Then
                     tApp.PARA_NUM = 50
                 End If
-            Case 0
+            Case COMM_TYPE_SUT
                 Select Case giCrAppNum
-                    Case 0
+                    Case APP_EX00
                         tApp.AMIX = 109
                         tApp.L_TI = 2
                         tApp.H_TI = 34
@@ -401,7 +401,7 @@ Err_cnvUnitInfo:
                         tApp.RPM_UNIT = 100
                         tApp.PARA_NUM = 120
 
-                    Case 2
+                    Case APP_EX02
                         tApp.AMIX = 27
                         tApp.L_TI = 2
                         tApp.H_TI = 48
@@ -409,7 +409,7 @@ Err_cnvUnitInfo:
                         tApp.RPM_UNIT = 1
                         tApp.PARA_NUM = 120
 
-                    Case 3
+                    Case APP_EX03
                         tApp.AMIX = 27
                         tApp.L_TI = 2
                         tApp.H_TI = 48
@@ -417,37 +417,37 @@ Err_cnvUnitInfo:
                         tApp.RPM_UNIT = 1
                         tApp.PARA_NUM = 220
 
-                    Case 4
+                    Case APP_EX04
                         tApp.RPM_UNIT = 1
                         tApp.PARA_NUM = 120
                 End Select
-            Case 4
+            Case COMM_TYPE_MC
                 Select Case giCrAppNum
-                    Case 1
+                    Case APP_EY01
                         tApp.AMIX = 27
                         tApp.L_TI = 2
                         tApp.H_TI = 48
                         tApp.SW_L = 11
                         tApp.RPM_UNIT = 1
                         tApp.PARA_NUM = 240
-                    Case 4
+                    Case APP_EY04
                         tApp.RPM_UNIT = 1
                         tApp.PARA_NUM = 240
                 End Select
-            Case 5
+            Case COMM_TYPE_NECO
                 tApp.AMIX = 27
                 tApp.L_TI = 2
                 tApp.H_TI = 48
                 tApp.SW_L = 9999
                 tApp.RPM_UNIT = 1
                 tApp.PARA_NUM = 240
-            Case 3
+            Case COMM_TYPE_IMS
                 tApp.RPM_UNIT = 1
                 tApp.PARA_NUM = 320
-            Case 6
+            Case COMM_TYPE_DPSL
                 tApp.RPM_UNIT = 1
                 tApp.PARA_NUM = 320
-            Case 2
+            Case COMM_TYPE_AKZ
         End Select
 
     End Function
@@ -473,8 +473,8 @@ Err_cnvUnitInfo:
         ' The first success stops the chain and leaves giCommType set for that family.
         iCommTypeBak = giCommType
         gbErrMsgOff = True
-        frmCommu.SetCommTimeOut(3)
-        CommSetCommType(0)
+        frmCommu.SetCommTimeOut(TIME_OUT_UNIT_CHECK)
+        CommSetCommType(COMM_TYPE_SUT)
         iRes = cCommSut.getSutProgID(sCrRomType, sCrSeries, sCrRevType, iCrAppNum, sCrUnitType)
         gbErrMsgOff = False
 
@@ -506,21 +506,21 @@ Err_cnvUnitInfo:
             sCrRomTypeSetCommType(sCrRomType)
         Else        'VS0122
             gbErrMsgOff = True
-            CommSetCommType(2)
+            CommSetCommType(COMM_TYPE_AKZ)
             iRes = cCommAkz.getAkzProgID(sCrRomType, sCrSeries, sCrRevType, iCrAppNum, sCrUnitType)
             gbErrMsgOff = False
             If iRes = frmCommu.comResult.rcvack Then
                 gsCrSeries = 2
             Else        'VS007
                 gbErrMsgOff = True
-                CommSetCommType(7)
+                CommSetCommType(COMM_TYPE_AKZ_9600bps)
                 iRes = cCommAkz.getAkzProgID(sCrRomType, sCrSeries, sCrRevType, iCrAppNum, sCrUnitType)     'VS0163
                 gbErrMsgOff = False
                 If iRes = frmCommu.comResult.rcvack Then
                     gsCrSeries = 2
                 Else
                     'VS009
-                    CommSetCommType(1)
+                    CommSetCommType(COMM_TYPE_ECO)
                     ' The ECO probe runs with messages on, so only a failure here can show an
                     ' error during detection.
                     iRes = cCommEco.getEcoProgID(sCrRomType, sCrSeries, sCrRevType, iCrAppNum, sCrUnitType)
@@ -577,11 +577,11 @@ Err_cnvUnitInfo:
 
         '   IN:     なし                    OUT:RomType,Series,RevType
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.getEcoProgID(sCrRomType, sCrSeries, sCrRevType, iCrAppNum, sCrUnitType)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.getSutProgID(sCrRomType, sCrSeries, sCrRevType, iCrAppNum, sCrUnitType)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.getAkzProgID(sCrRomType, sCrSeries, sCrRevType, iCrAppNum, sCrUnitType)
         End Select
         CommGetProgID = r
@@ -592,11 +592,11 @@ Err_cnvUnitInfo:
 
         '   IN:     なし        OUT:RomSum
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.getEcoProgSum(sCrRomSum)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.getSutProgSum(sCrRomSum)
-            Case 2
+            Case COMM_TYPE_AKZ
                 ' For type 2 with app number 0 the sum is not requested. It comes back empty with
                 ' ACK.
                 If giCrAppNum <> 0 Then
@@ -620,16 +620,16 @@ Err_cnvUnitInfo:
         ' Type 6 reports a fixed unit ID of 999 without asking the controller. Types 1 and 2 leave
         ' lData unchanged and report ACK.
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 4, 5
+            Case COMM_TYPE_SUT, COMM_TYPE_MC, COMM_TYPE_NECO
                 r = cCommSut.getSutUnitID(iCrAppNum, lData)
-            Case 3 '20160128
+            Case COMM_TYPE_IMS '20160128
                 r = cCommSut.getSutUnitID(iCrAppNum, lData) 'VS083
-            Case 6
+            Case COMM_TYPE_DPSL
                 lData = 999
                 r = frmCommu.comResult.rcvack
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = frmCommu.comResult.rcvack
         End Select
         CommGetUnitID = r
@@ -640,9 +640,9 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
                 ' glCTGain is cleared, then set from the table. When the table gives 0, the value
                 ' is read from the controller into lCTGain. getUnitInfo passes glCTGain itself
@@ -654,7 +654,7 @@ Err_cnvUnitInfo:
                     r = CommGetInvCtrlVariable2(1, 0, lCTGain)
                     If r <> frmCommu.comResult.rcvack Then Exit Select
                 End If
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = frmCommu.comResult.rcvack
         End Select
         setCTgain = r
@@ -672,14 +672,14 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
         ' The timeout is raised for the save and set back to the default after it, whatever the
         ' result.
-        frmCommu.SetCommTimeOut(15)
+        frmCommu.SetCommTimeOut(TIME_OUT_SAVE_PARA)
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.saveAllPara2EEPROM
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.saveAllPara2EEPROM
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.saveAllPara2EEPROM
         End Select
 
@@ -696,11 +696,11 @@ Err_cnvUnitInfo:
             r = frmCommu.comResult.rcvack
         Else
             Select Case giCommType
-                Case 1
+                Case COMM_TYPE_ECO
                     r = cCommEco.setEcoParaData(iParaNum, lData)
-                Case 0, 3, 4, 5, 6
+                Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                     r = cCommSut.setSutParaData(iParaNum, lData)
-                Case 2
+                Case COMM_TYPE_AKZ
                     r = cCommAkz.setAkzParaData(iParaNum, lData)
             End Select
         End If
@@ -714,13 +714,13 @@ Err_cnvUnitInfo:
             CommSetParaEEPforEthernet = frmCommu.comResult.rcvack
         Else
             Select Case giCommType
-                Case 1
+                Case COMM_TYPE_ECO
                     CommSetParaEEPforEthernet = frmCommu.comResult.rcvNAK
                 ' Only types 0, 4 and 5 support this write. Types 3 and 6 get NAK here, although
                 ' elsewhere they share the type 0 path.
-                Case 0, 4, 5
+                Case COMM_TYPE_SUT, COMM_TYPE_MC, COMM_TYPE_NECO
                     CommSetParaEEPforEthernet = cCommSut.setSutParaEEPforEthernet(iParaNum, lData)
-                Case 2
+                Case COMM_TYPE_AKZ
                     CommSetParaEEPforEthernet = frmCommu.comResult.rcvNAK
                 Case Else
                     CommSetParaEEPforEthernet = frmCommu.comResult.rcvNAK
@@ -735,16 +735,16 @@ Err_cnvUnitInfo:
 
         ' For every type but 2, parameter numbers 0 and below return 0 with ACK and send nothing.
         ' Type 2 can read parameter 0.
-        If iParaNum <= 0 And giCommType <> 2 Then
+        If iParaNum <= 0 And giCommType <> COMM_TYPE_AKZ Then
             r = frmCommu.comResult.rcvack
             lData = 0
         Else
             Select Case giCommType
-                Case 1
+                Case COMM_TYPE_ECO
                     r = cCommEco.getEcoParaData(iParaNum, lData)
-                Case 0, 3, 4, 5, 6
+                Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                     r = cCommSut.getSutParaData(iParaNum, lData)
-                Case 2
+                Case COMM_TYPE_AKZ
                     If iParaNum < 0 Then
                         r = frmCommu.comResult.rcvack
                         lData = 0
@@ -771,12 +771,12 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 ' Types 1 and 2 report ACK and leave sLabel and iData unchanged.
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.getSutParaLabelData(iParaNum, sLabel, iData)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = frmCommu.comResult.rcvack
         End Select
 
@@ -787,11 +787,11 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.getEcoParaLabel(iParaNum, sLabel)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.getSutParaLabel(iParaNum, sLabel)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.getAkzParaLabel(iParaNum, sLabel)
         End Select
 
@@ -803,11 +803,11 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.getPowerOnCount(lCount)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.getPowerOnCount(lCount)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.getPowerOnCount(lCount)
         End Select
 
@@ -821,11 +821,11 @@ Err_cnvUnitInfo:
 
         ' IN:       なし        OUT:SumRevPowerOn,SumTimePowerOn
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.getRevAndTimePowerOn(lSumRevPowerOn, lSumTimePowerOn)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.getRevAndTimePowerOn(lSumRevPowerOn, lSumTimePowerOn)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.getRevAndTimePowerOn(lSumRevPowerOn, lSumTimePowerOn)
         End Select
 
@@ -837,12 +837,12 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 ' Only type 2 can read this. Other types return FAIL.
                 r = frmCommu.comResult.FAIL
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = frmCommu.comResult.FAIL
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.getTimePowerOn(giCrAppNum, sSumTimePowerOn)
         End Select
 
@@ -854,11 +854,11 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.getAlarmHistory(iAlmNum, iDataType, lData)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.getAlarmHistory(iAlmNum, iDataType, lData)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.getAlarmHistory(iAlmNum, iDataType, lData)
         End Select
 
@@ -870,12 +870,12 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 ' Only type 2 reads warnings. Other types report ACK and leave lData unchanged.
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.getWarnHistory(iWarnNum, iDataType, lData)
         End Select
 
@@ -887,11 +887,11 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.getInvCtrlVariable2(iReqNo, iNum, lData)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = frmCommu.comResult.rcvack
         End Select
 
@@ -913,11 +913,11 @@ Err_cnvUnitInfo:
         lWarnIndex = 0
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.getAlarmIndex(giCrAppNum, lAlarmIndex, lWarnIndex)
         End Select
 
@@ -937,11 +937,11 @@ Err_cnvUnitInfo:
 
         '   IN:     モニタ(0-3)、選択No,スケールNo:          OUT:なし
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.setMoniData(iMoniNo, iSelectNo, iScaleNo)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.setMoniData(iMoniNo, iSelectNo, iScaleNo)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.setMoniData(iMoniNo, iSelectNo, iScaleNo)
         End Select
         CommSetMoniData = r
@@ -960,11 +960,11 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.getMoniData(iStat, lMoniData)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.getMoniData(iStat, lMoniData)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.getMoniData(iStat, lMoniData)
         End Select
 
@@ -986,11 +986,11 @@ Err_cnvUnitInfo:
 
         '   IN:     インデックス(1-4),レベル(0-9)              OUT:なし
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.setMeaTrigLevel(iIndex, iTrigLevel)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.setMeaTrigLevel(iIndex, iTrigLevel)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.setMeaTrigLevel(iIndex, iTrigLevel)
 
         End Select
@@ -1008,11 +1008,11 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.setMeaTrigEdge(iIndex, iEdgeType)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.setMeaTrigEdge(iIndex, iEdgeType)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.setMeaTrigEdge(iIndex, iEdgeType)
         End Select
         CommSetMeaTrigEdge = r
@@ -1028,11 +1028,11 @@ Err_cnvUnitInfo:
 
         '   IN:     測定サンプリング時間                  OUT:なし
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.setMeaSamplingTime(iTime)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.setMeaSamplingTime(iTime)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.setMeaSamplingTime(iTime)
         End Select
         CommSetMeaSamplingTime = r
@@ -1050,11 +1050,11 @@ Err_cnvUnitInfo:
 
         '   IN:     ＯＲ／ＡＮＤ,プレトリガ,データ数        OUT:なし
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.setMeaTrigPreTrig(iTrigOrAnd, iPreTrigPer, iMeaDataNum)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.setMeaTrigPreTrig(iTrigOrAnd, iPreTrigPer, iMeaDataNum)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.setMeaTrigPreTrig(iTrigOrAnd, iPreTrigPer, iMeaDataNum)
         End Select
         CommSetMeaTrigPreTrig = r
@@ -1073,11 +1073,11 @@ Err_cnvUnitInfo:
 
         '   IN:     データNo    選択データ,スケール        OUT:なし
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.setMeaData(iDataNum, iSelData, iScaleNo)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.setMeaData(iDataNum, iSelData, iScaleNo)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.setMeaData(iDataNum, iSelData, iScaleNo)
         End Select
         CommSetMeaData = r
@@ -1098,11 +1098,11 @@ Err_cnvUnitInfo:
 
         '   IN:     状態,データNo        OUT:なし
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.setMeaStart(iState, iDataTopNo)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.setMeaStart(iState, iDataTopNo)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.setMeaStart(iState, iDataTopNo)
         End Select
         CommSetMeaStart = r
@@ -1121,13 +1121,13 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
         '   IN:     状態,ブロック番号        OUT:なし
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 ' Continuous measurement exists only for types 0 and 3 to 6. The others report ACK
                 ' without sending.
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.setMeaContinue(iState, iDataBlk)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = frmCommu.comResult.rcvack
         End Select
         CommSetMeaContinue = r
@@ -1145,11 +1145,11 @@ Err_cnvUnitInfo:
 
         '   IN:     なし                    OUT:なし
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.setMeaStop
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.setMeaStop
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.setMeaStop()
         End Select
         CommSetMeaStop = r
@@ -1167,11 +1167,11 @@ Err_cnvUnitInfo:
 
         '   IN:     なし                    OUT:なし
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.getMeaStorageStop(sBufAddr, sBufSize)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.getMeaStorageStop(sBufAddr, sBufSize)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.getMeaStorageStop(sBufAddr, sBufSize)
         End Select
         CommGetMeaStorageStop = r
@@ -1188,11 +1188,11 @@ Err_cnvUnitInfo:
     Public Sub CommSetMeaDataSize(ByRef iSel() As Short, ByRef iDataMax As Short)
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 cCommEco.setMeaDataSize(iSel, iDataMax)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 cCommSut.setMeaDataSize(iSel, iDataMax)
-            Case 2
+            Case COMM_TYPE_AKZ
                 cCommAkz.setMeaDataSize(iSel, iDataMax)
 
         End Select
@@ -1219,11 +1219,11 @@ Err_cnvUnitInfo:
     '######################################################################
     Public Sub CommGetMeaData(ByRef lTimeBuf(,) As Integer, ByRef lMeaData(,) As Integer)
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 cCommEco.getMeaData(lTimeBuf, lMeaData)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 cCommSut.getMeaData(lTimeBuf, lMeaData)
-            Case 2
+            Case COMM_TYPE_AKZ
                 cCommAkz.getMeaData(lTimeBuf, lMeaData)
         End Select
     End Sub
@@ -1241,11 +1241,11 @@ Err_cnvUnitInfo:
         '   StorageStart
         '   IN:     DataTopNo，SamplingTime              OUT:なし
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = cCommEco.rcvMeaData(iDataTopNo, iSamplingTime)
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.rcvMeaData(iDataTopNo, iSamplingTime)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.rcvMeaData(iDataTopNo, iSamplingTime)
         End Select
         CommRcvMeaData = r
@@ -1255,11 +1255,11 @@ Err_cnvUnitInfo:
     Public Function CommSetMeaContinueStart() As frmCommu.comResult
         Dim r As frmCommu.comResult
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = cCommSut.setMeaContinueStart()
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = frmCommu.comResult.rcvack
         End Select
         CommSetMeaContinueStart = r
@@ -1270,10 +1270,10 @@ Err_cnvUnitInfo:
 
         ' Types 1 and 2 return 0.
         Select Case giCommType
-            Case 1
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_ECO
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 iContinueDataMax = cCommSut.getContinueDataMax()
-            Case 2
+            Case COMM_TYPE_AKZ
         End Select
         CommGetContinueDataMax = iContinueDataMax
     End Function
@@ -1283,14 +1283,14 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
             ' Only types 4 and 5 start alarm measurement. The rest report ACK without sending.
-            Case 0, 3, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
-            Case 4, 5
+            Case COMM_TYPE_MC, COMM_TYPE_NECO
                 r = cCommSut.AlarmMeaStart
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = frmCommu.comResult.rcvack
         End Select
         CommSetAlarmMeaStart = r
@@ -1308,11 +1308,11 @@ Err_cnvUnitInfo:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_ECO
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 ' Only types 0 and 3 to 6 read flash blocks.
                 r = cCommSut.ReadFlashBlock(topAddr, lReadSize, dstBuf, iDataType, blnReqComOpen, blnReqComClose)
-            Case 2
+            Case COMM_TYPE_AKZ
         End Select
 
         CommReadFlashBlock = r
@@ -1399,10 +1399,10 @@ Err_CommFlashBuf2Ary:
 
         ' Only type 1 has a receive stop. Other types return 0.
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 lReturn = cCommEco.CommRcvStop
-            Case 0, 3, 4, 5, 6
-            Case 2
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
+            Case COMM_TYPE_AKZ
         End Select
         CommRcvStop = lReturn
 
@@ -1418,11 +1418,11 @@ Err_CommFlashBuf2Ary:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
-            Case 2
+            Case COMM_TYPE_AKZ
                 ' Only type 2 sends anything. True switches the mode on and False switches it off.
                 If bSpeSet = True Then
                     r = cCommAkz.setSpeModeOn
@@ -1443,12 +1443,12 @@ Err_CommFlashBuf2Ary:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
             ' Only type 2 writes checksums. Other types report ACK.
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.SetEESumAll(iCrAppNum)
 
         End Select
@@ -1463,12 +1463,12 @@ Err_CommFlashBuf2Ary:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 4, 5, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_MC, COMM_TYPE_NECO, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
             ' Only type 2 writes the checksum for one parameter. Other types report ACK.
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = cCommAkz.setEESum(iPara, iCrAppNum)
 
         End Select
@@ -1484,15 +1484,15 @@ Err_CommFlashBuf2Ary:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
             ' Only types 4 and 5 read alarm, flash and EEPROM blocks, here and in the next two
             ' functions. Other types report ACK and leave sStr unchanged.
-            Case 4, 5
+            Case COMM_TYPE_MC, COMM_TYPE_NECO
                 r = cCommSut.getAlarmMeaData(iAlarmIndex, iPage, sStr)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = frmCommu.comResult.rcvack
         End Select
 
@@ -1507,13 +1507,13 @@ Err_CommFlashBuf2Ary:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
-            Case 4, 5
+            Case COMM_TYPE_MC, COMM_TYPE_NECO
                 r = cCommSut.getFlashData(iBlockIndex, iPage, sStr)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = frmCommu.comResult.rcvack
         End Select
 
@@ -1528,13 +1528,13 @@ Err_CommFlashBuf2Ary:
         Dim r As frmCommu.comResult
 
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
-            Case 4, 5
+            Case COMM_TYPE_MC, COMM_TYPE_NECO
                 r = cCommSut.getFlashEepData(sStr)
-            Case 2
+            Case COMM_TYPE_AKZ
                 r = frmCommu.comResult.rcvack
         End Select
 
@@ -1547,13 +1547,13 @@ Err_CommFlashBuf2Ary:
     Public Function CommGetMem(ByVal iCrAppNum As Integer, ByVal iAddr As Integer, ByRef iData As Integer) As frmCommu.comResult
         Dim r As frmCommu.comResult
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 r = frmCommu.comResult.rcvack
-            Case 0, 3, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_DPSL
                 r = frmCommu.comResult.rcvack
-            Case 4, 5
+            Case COMM_TYPE_MC, COMM_TYPE_NECO
                 r = frmCommu.comResult.rcvack
-            Case 2
+            Case COMM_TYPE_AKZ
                 ' Only type 2 reads memory. Other types report ACK and leave iData unchanged.
                 r = cCommAkz.getReadMem(iCrAppNum, iAddr, iData)
         End Select
@@ -1563,15 +1563,15 @@ Err_CommFlashBuf2Ary:
 
     Public Function CommGetParaExtB(ByVal iParaNum As Integer, ByRef lData As Integer) As frmCommu.comResult
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 Return frmCommu.comResult.rcvack
-            Case 0, 3, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_DPSL
                 Return frmCommu.comResult.rcvack
             ' Only types 4 and 5 send anything. Every other value, unknown ones included, reports
             ' ACK, and the next three functions follow the same rule.
-            Case 4, 5
+            Case COMM_TYPE_MC, COMM_TYPE_NECO
                 Return cCommSut.getSutParaExtB(iParaNum, lData)
-            Case 2
+            Case COMM_TYPE_AKZ
                 Return frmCommu.comResult.rcvack
             Case Else
                 Return frmCommu.comResult.rcvack
@@ -1582,13 +1582,13 @@ Err_CommFlashBuf2Ary:
     '############################################################################################################################
     Public Function CommSetParaEepExtB(ByRef iParaNum As Integer, ByRef lData As Integer) As frmCommu.comResult
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 Return frmCommu.comResult.rcvack
-            Case 0, 3, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_DPSL
                 Return frmCommu.comResult.rcvack
-            Case 4, 5
+            Case COMM_TYPE_MC, COMM_TYPE_NECO
                 Return cCommSut.setSutParaEepExtB(iParaNum, lData)
-            Case 2
+            Case COMM_TYPE_AKZ
                 Return frmCommu.comResult.rcvack
             Case Else
                 Return frmCommu.comResult.rcvack
@@ -1597,13 +1597,13 @@ Err_CommFlashBuf2Ary:
     End Function
     Public Function CommSetEthernetParaSaveAll() As frmCommu.comResult
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 Return frmCommu.comResult.rcvack
-            Case 0, 3, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_DPSL
                 Return frmCommu.comResult.rcvack
-            Case 4, 5
+            Case COMM_TYPE_MC, COMM_TYPE_NECO
                 Return cCommSut.setSutParaEepSaveAllExtB()
-            Case 2
+            Case COMM_TYPE_AKZ
                 Return frmCommu.comResult.rcvack
             Case Else
                 Return frmCommu.comResult.rcvack
@@ -1613,13 +1613,13 @@ Err_CommFlashBuf2Ary:
 
     Public Function CommGetEthernetInfo(ByVal iParaNum As Integer, ByRef sData As String) As frmCommu.comResult
         Select Case giCommType
-            Case 1
+            Case COMM_TYPE_ECO
                 Return frmCommu.comResult.rcvack
-            Case 0, 3, 6
+            Case COMM_TYPE_SUT, COMM_TYPE_IMS, COMM_TYPE_DPSL
                 Return frmCommu.comResult.rcvack
-            Case 4, 5
+            Case COMM_TYPE_MC, COMM_TYPE_NECO
                 Return cCommSut.getSutInfoExtB(iParaNum, sData)
-            Case 2
+            Case COMM_TYPE_AKZ
                 Return frmCommu.comResult.rcvack
             Case Else
                 Return frmCommu.comResult.rcvack

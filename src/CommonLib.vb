@@ -323,15 +323,15 @@ Module CommonLib
     '
     Public Function GetFileSize(ByRef sPath As String) As Integer
         Dim oFSO As Object
-        Dim fl_top As Object
+        Dim oFile As Object
 
         oFSO = CreateObject("Scripting.FileSystemObject")
         ' The handler is enabled only after CreateObject, so a failure to create the object
         ' reaches the caller. A missing path, or any later error such as a size that does not fit
         ' in Integer, returns -1.
         On Error GoTo L_Error
-        fl_top = oFSO.GetFile(sPath)
-        GetFileSize = fl_top.Size
+        oFile = oFSO.GetFile(sPath)
+        GetFileSize = oFile.Size
         Exit Function
 L_Error:
         GetFileSize = -1

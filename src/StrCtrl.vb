@@ -68,7 +68,6 @@ error_handler0:
         ' An unknown key shows a fatal error and returns Nothing.
         Return strTbl.Item(str_Renamed)
 error_handler:
-        Dim sTemp As String = str_Renamed & ":Multi Language String Not Found."
-        MsgFatalError(sTemp)
+        MsgFatalError(str_Renamed & ":Multi Language String Not Found.")
     End Function
 End Class

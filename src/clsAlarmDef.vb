@@ -51,11 +51,11 @@ Friend Class clsAlarmDef
         ' Else would. Case Else uses the unit type itself as the row, so it must be within 0..10.
         Select Case iTypeUnit
             Case 1
-                getTypeAlarmSUT = TypeAlarm(8, iNum)
+                getTypeAlarmSUT = TypeAlarm(ALARM_TYPE_EY01, iNum)
             Case 4
                 getTypeAlarmSUT = TypeAlarm(4, iNum)
             Case 3
-                getTypeAlarmSUT = TypeAlarm(3, iNum)
+                getTypeAlarmSUT = TypeAlarm(ALARM_TYPE_EX03, iNum)
             Case Else
                 getTypeAlarmSUT = TypeAlarm(iTypeUnit, iNum)
         End Select
@@ -77,11 +77,11 @@ Friend Class clsAlarmDef
         ' make num
         Select Case iTypeUnit
             Case 1
-                getTypeAlarmSUT_MC = TypeAlarm(8, iNum)
+                getTypeAlarmSUT_MC = TypeAlarm(ALARM_TYPE_EY01, iNum)
             Case 4
                 getTypeAlarmSUT_MC = TypeAlarm(4, iNum)
             Case 3
-                getTypeAlarmSUT_MC = TypeAlarm(3, iNum)
+                getTypeAlarmSUT_MC = TypeAlarm(ALARM_TYPE_EX03, iNum)
         End Select
         ' Reached with "" for every unit type other than 1, 3 and 4, because no Case Else assigns
         ' a value.
@@ -100,9 +100,9 @@ Friend Class clsAlarmDef
             ' "EY06" or "EY10" matches. "EY06" reads row 5 and "EY10" reads row 7.
             Select Case Mid(gsCrRomType, 1, 4)
                 Case "EY06"
-                    getTypeAlarmNEco = TypeAlarm(5, iNum)
+                    getTypeAlarmNEco = TypeAlarm(ALARM_TYPE_NECO_NUM, iNum)
                 Case "EY10"
-                    getTypeAlarmNEco = TypeAlarm(7, iNum)
+                    getTypeAlarmNEco = TypeAlarm(ALARM_TYPE_EHUR40, iNum)
                 Case Else
             End Select
         End If
@@ -180,7 +180,7 @@ Friend Class clsAlarmDef
                 ' rely on VB's implicit string-to-Integer conversion, which accepts that hex
                 ' prefix. iNum is Short, so Hex never gives more than four digits. wL is always
                 ' within 0..255, so the column stays within the 0..299 bound for any iNum.
-                wk = "0000" + Hex(iNum).ToString
+                wk = "0000" + Hex(iNum)
                 wk = Right(wk, 4)
                 wH = "&H" & Left(wk, 2)
                 wL = "&H" & Right(wk, 2)

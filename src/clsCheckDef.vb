@@ -37,7 +37,7 @@ Public Class clsCheckDef
         Dim ret As Integer
         Dim g As Integer
         Dim j As Integer
-        Dim i As Integer
+        Dim iSuperUserBak As Integer
 
         Dim sTypeOption() As String
         Dim sTypeOptionMea() As String
@@ -74,10 +74,10 @@ Public Class clsCheckDef
 
         '-------------読込み　機種依存エリア　--------------------------
 
-        i = giSuperUser
-        ' All checks run with giSuperUser at 2. The caller's value kept in i is restored only at
+        iSuperUserBak = giSuperUser
+        ' All checks run with giSuperUser at 2. The caller's value kept in iSuperUserBak is restored only at
         ' the end, so an exception or early exit in between leaves it at 2.
-        giSuperUser = 2
+        giSuperUser = MODE_SUPER_USER
 
         'パラメータ
         For g = 0 To Lang.Length - 1
@@ -215,6 +215,6 @@ Public Class clsCheckDef
             Next j
         Next g
         ' Restores the caller's giSuperUser saved before the checks.
-        giSuperUser = i
+        giSuperUser = iSuperUserBak
     End Function
 End Class

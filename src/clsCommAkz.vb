@@ -369,7 +369,7 @@ Class clsCommAkz
         Dim sAdr As String
         Dim iData As Integer
 
-        Dim sTmpDay As String    '/// ADD 2005/01/18 4.01 for 9系-15系共通 仕様
+        Dim sAdrDay As String    '/// ADD 2005/01/18 4.01 for 9系-15系共通 仕様
         Dim sTmpHour As String   '/// ADD 2005/01/18 4.01 for 9系-15系共通 仕様
 
         ' アプリケーション番号により動作が変る
@@ -386,8 +386,8 @@ Class clsCommAkz
 
         '/// MOD 2005/01/18 4.01 for 9系-15系共通 仕様
         ' アドレス(0x03ff = 1023)
-        sTmpDay = VB.Right("0000" & Hex(ADR9_DAY_SINCE_PRODUCT), 4)
-        sCmd = "RD" & sTmpDay & "0000"
+        sAdrDay = VB.Right("0000" & Hex(ADR9_DAY_SINCE_PRODUCT), 4)
+        sCmd = "RD" & sAdrDay & "0000"
         If Not CommHyb.CommRespPacket(sCmd, sData) = frmCommu.comResult.rcvack Then Exit Function
         iData = Val("&H" & VB.Right(sData, 4))
 

@@ -57,8 +57,7 @@ Friend Class clsCommEco
     ''' channel.
     ''' </summary>
     Private Sub Class_Initialize_Renamed()
-        Dim shtn As Short
-        shtn = StrInit() '文字列初期化
+        StrInit() '文字列初期化
         ReDim giMeaChSel(MEA_DATA_NUM - 1)
         MEA_TRIG_EDGE_UP_DOWN = 0 ' 両エッジ
         MEA_TRIG_EDGE_UP = 1 ' 上昇エッジ
@@ -76,36 +75,36 @@ Friend Class clsCommEco
     Public Function getEcoProgID(ByRef sCrRomType As String, ByRef sCrSeries As String,
                                  ByRef sCrRevType As String, ByRef iCrAppNum As Short,
                                  ByRef sCrUnitType As String) As frmCommu.comResult
-        Dim stg As String
+        Dim sComResp As String
         Dim sComPacket As String
         Dim shtUnit As Object
         getEcoProgID = frmCommu.comResult.FAIL
         'リクエストコマンド発行
         sComPacket = "RT      "
-        getEcoProgID = CommHyb.CommRespPacket(sComPacket, stg)
+        getEcoProgID = CommHyb.CommRespPacket(sComPacket, sComResp)
         If getEcoProgID <> frmCommu.comResult.rcvack Then Exit Function
         ' The reply text runs from the fifth character, and the RR text is appended below.
-        sCrRomType = Microsoft.VisualBasic.Mid(stg, 5)
+        sCrRomType = Microsoft.VisualBasic.Mid(sComResp, 5)
         'シリーズの抜き出し(先頭2文字)
         sCrSeries = Microsoft.VisualBasic.Mid(sCrRomType, 1, 2)
         'リクエストコマンド発行
         sComPacket = "RR      "
-        getEcoProgID = CommHyb.CommRespPacket(sComPacket, stg)
+        getEcoProgID = CommHyb.CommRespPacket(sComPacket, sComResp)
         If getEcoProgID <> frmCommu.comResult.rcvack Then Exit Function
-        sCrRomType = sCrRomType & Microsoft.VisualBasic.Mid(stg, 5)
+        sCrRomType = sCrRomType & Microsoft.VisualBasic.Mid(sComResp, 5)
         'リビジョンタイプの抜き出し
-        sCrRevType = Microsoft.VisualBasic.Mid(stg, 3, 2)
+        sCrRevType = Microsoft.VisualBasic.Mid(sComResp, 3, 2)
         'リクエストコマンド発行
         sComPacket = "RS      "
-        getEcoProgID = CommHyb.CommRespPacket(sComPacket, stg)
+        getEcoProgID = CommHyb.CommRespPacket(sComPacket, sComResp)
         If getEcoProgID <> frmCommu.comResult.rcvack Then Exit Function
-        sCrRevType = sCrRevType & Microsoft.VisualBasic.Mid(stg, 3, 2)
+        sCrRevType = sCrRevType & Microsoft.VisualBasic.Mid(sComResp, 3, 2)
         'リクエストコマンド発行
         sComPacket = "RC      "
-        getEcoProgID = CommHyb.CommRespPacket(sComPacket, stg)
+        getEcoProgID = CommHyb.CommRespPacket(sComPacket, sComResp)
         If getEcoProgID <> frmCommu.comResult.rcvack Then Exit Function
         '単位の抜き出し
-        sCrUnitType = Microsoft.VisualBasic.Mid(stg, 5)
+        sCrUnitType = Microsoft.VisualBasic.Mid(sComResp, 5)
         ' Val and Format pad the value to three digits, so "7" becomes "007". A negative value
         ' such as "-5" becomes "-005" and is then made positive, which leaves "5" without padding.
         shtUnit = Val(sCrUnitType)
@@ -151,9 +150,9 @@ Friend Class clsCommEco
     ''' A single WE request. The result is passed through and the reply text is ignored.
     ''' </summary>
     Public Function saveAllPara2EEPROM() As frmCommu.comResult
-        Dim stg As String
+        Dim sComResp As String
         Dim sComPacket As String = "WE      "
-        saveAllPara2EEPROM = CommHyb.CommRespPacket(sComPacket, stg)
+        saveAllPara2EEPROM = CommHyb.CommRespPacket(sComPacket, sComResp)
 	End Function
 
     Public Function getEcoParaData(ByRef iParaNum As Short,
@@ -591,11 +590,11 @@ Friend Class clsCommEco
         Dim lTimeData() As Integer
         Dim lMeaData() As Integer
         Dim lTime As Integer
-        Dim iRcvSta As Short
-        Dim iChNo As Short
+        Dim iChIdx As Short
+        Dim iRowNo As Short
 
-        iChNo = 0 '計測データNo(0-1023)4byteに1回なので
-        iRcvSta = 0
+        iRowNo = 0 '計測データNo(0-1023)4byteに1回なので
+        iChIdx = 0
         ' One row holds four values: 1600 replies of two values each give 3200 values, which fill
         ' 800 rows.
         ReDim glDataTime(glMeaDataMax / 2 - 1, 0)
@@ -617,21 +616,21 @@ Friend Class clsCommEco
             lData(1) = Val(Mid(sComResp, 5)) - 4000
 
             For z = 0 To 1
-                If iRcvSta = 0 Then
+                If iChIdx = 0 Then
                     ' A new row starts when the channel counter is back at 0. Its time is row
                     ' times sampling time, so row 3 at 10 gives 30.
-                    glDataTime(iChNo, 0) = CInt(iChNo) * iSamplingTime
-                    iChNo = iChNo + 1
+                    glDataTime(iRowNo, 0) = CInt(iRowNo) * iSamplingTime
+                    iRowNo = iRowNo + 1
                 End If
-                If bNoMeaData(iRcvSta) Then '選択項目なし
+                If bNoMeaData(iChIdx) Then '選択項目なし
                     ' The row is the value position divided by four. In block 5 the second value
                     ' is position 11, which is row 2, channel 3.
-                    glDataBuf(((iIndex * 2) + z) \ giMeaChEnbNum, iRcvSta) = 0 'データは0にする
+                    glDataBuf(((iIndex * 2) + z) \ giMeaChEnbNum, iChIdx) = 0 'データは0にする
                 Else
-                    glDataBuf(((iIndex * 2) + z) \ giMeaChEnbNum, iRcvSta) = lData(z) + 0 'データはモニタデータNoの順(取得順ではない)
+                    glDataBuf(((iIndex * 2) + z) \ giMeaChEnbNum, iChIdx) = lData(z) + 0 'データはモニタデータNoの順(取得順ではない)
                 End If
-                iRcvSta = iRcvSta + 1
-                If iRcvSta > (giMeaChEnbNum - 1) Then iRcvSta = 0 'データ16ch単位ごとに新しい時間にする
+                iChIdx = iChIdx + 1
+                If iChIdx > (giMeaChEnbNum - 1) Then iChIdx = 0 'データ16ch単位ごとに新しい時間にする
 
             Next
             ' Reports progress after each block as an index and a total.

@@ -18,7 +18,7 @@ Class clsCommPort
     ''' </summary>
     Function GetEnbComPort(ByRef iCommPortTotal As Short, ByRef bSetEnb As Boolean) As String()
         On Error GoTo ErrHandler
-        Dim iPortEnb(iCommPortTotal) As String
+        Dim sPortEnb(iCommPortTotal) As String
         Dim strComputer As String
         Dim objWMIService As Object
         Dim objItems As Object
@@ -49,10 +49,10 @@ Class clsCommPort
             End If
             iDeviceNo = strDeviceNo
             If iDeviceNo <= iCommPortTotal Then
-                iPortEnb(iDeviceNo) = strComTemp
+                sPortEnb(iDeviceNo) = strComTemp
             End If
         Next
-        GetEnbComPort = VB6.CopyArray(iPortEnb)
+        GetEnbComPort = VB6.CopyArray(sPortEnb)
         bSetEnb = True
         Exit Function
 ErrHandler:

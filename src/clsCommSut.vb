@@ -182,21 +182,21 @@ Friend Class clsCommSut
     '**********************************************************************
     Public Function getSutUnitID(ByRef iCrAppNum As Short, ByRef lData As Integer) As frmCommu.comResult
         Dim iRtn As frmCommu.comResult
-        Dim sCrParaNum As Short
+        Dim iCrParaNum As Short
         iRtn = frmCommu.comResult.FAIL
-        ' Any application number other than 0, 2, 3 or 4 leaves sCrParaNum at 0, so parameter 0 is
+        ' Any application number other than 0, 2, 3 or 4 leaves iCrParaNum at 0, so parameter 0 is
         ' read.
         Select Case iCrAppNum
-            Case 0
-                sCrParaNum = UNIT_ID_PARA_NUM_EX00
-            Case 2
-                sCrParaNum = UNIT_ID_PARA_NUM_EX02
-            Case 3
-                sCrParaNum = UNIT_ID_PARA_NUM_EX03
-            Case 4
-                sCrParaNum = UNIT_ID_PARA_NUM_EX04
+            Case CommonLib.APP_EX00
+                iCrParaNum = UNIT_ID_PARA_NUM_EX00
+            Case CommonLib.APP_EX02
+                iCrParaNum = UNIT_ID_PARA_NUM_EX02
+            Case CommonLib.APP_EX03
+                iCrParaNum = UNIT_ID_PARA_NUM_EX03
+            Case CommonLib.APP_EX04
+                iCrParaNum = UNIT_ID_PARA_NUM_EX04
         End Select
-        If getSutParaData(sCrParaNum, lData) = frmCommu.comResult.rcvack Then
+        If getSutParaData(iCrParaNum, lData) = frmCommu.comResult.rcvack Then
             iRtn = frmCommu.comResult.rcvack
         End If
         getSutUnitID = iRtn
@@ -611,7 +611,7 @@ Friend Class clsCommSut
         Dim iRtn As frmCommu.comResult
         Dim i As Short
         Dim iStatBuf As Short
-        Dim stk_mystr As New QPUtility
+        Dim qp As New QPUtility
 
         ReDim iStat(6)
         ReDim lMoniData(MEA_DATA_NUM - 1)
@@ -631,7 +631,7 @@ Friend Class clsCommSut
                 iStat(2) = Val(Mid$(sRcvStr, 4, 1))
             Else
                 ' iStat(2) = INV status
-                iStatBuf = stk_mystr.signed(mystr.BaseToNum(Mid$(sRcvStr, 1, 4), 16))
+                iStatBuf = qp.signed(mystr.BaseToNum(Mid$(sRcvStr, 1, 4), 16))
                 ' For example, 1203 gives iStat(0) = 1, iStat(1) = 2 and iStat(2) = 3. iStat(2)
                 ' takes the last two digits.
                 iStat(0) = iStatBuf / 1000
@@ -639,15 +639,15 @@ Friend Class clsCommSut
                 iStat(2) = iStatBuf Mod 100
             End If
 
-            iStat(3) = stk_mystr.signed(mystr.BaseToNum(Mid$(sRcvStr, 5, 4), 16))
-            iStat(4) = stk_mystr.signed(mystr.BaseToNum(Mid$(sRcvStr, 9, 4), 16))
-            iStat(5) = stk_mystr.signed(mystr.BaseToNum(Mid$(sRcvStr, 13, 4), 16))
-            iStat(6) = stk_mystr.signed(mystr.BaseToNum(Mid$(sRcvStr, 17, 4), 16))
+            iStat(3) = qp.signed(mystr.BaseToNum(Mid$(sRcvStr, 5, 4), 16))
+            iStat(4) = qp.signed(mystr.BaseToNum(Mid$(sRcvStr, 9, 4), 16))
+            iStat(5) = qp.signed(mystr.BaseToNum(Mid$(sRcvStr, 13, 4), 16))
+            iStat(6) = qp.signed(mystr.BaseToNum(Mid$(sRcvStr, 17, 4), 16))
 
-            lMoniData(0) = stk_mystr.signed(mystr.BaseToNum(Mid$(sRcvStr, 21, 4), 16))
-            lMoniData(1) = stk_mystr.signed(mystr.BaseToNum(Mid$(sRcvStr, 25, 4), 16))
-            lMoniData(2) = stk_mystr.signed(mystr.BaseToNum(Mid$(sRcvStr, 29, 4), 16))
-            lMoniData(3) = stk_mystr.signed(mystr.BaseToNum(Mid$(sRcvStr, 33, 4), 16))
+            lMoniData(0) = qp.signed(mystr.BaseToNum(Mid$(sRcvStr, 21, 4), 16))
+            lMoniData(1) = qp.signed(mystr.BaseToNum(Mid$(sRcvStr, 25, 4), 16))
+            lMoniData(2) = qp.signed(mystr.BaseToNum(Mid$(sRcvStr, 29, 4), 16))
+            lMoniData(3) = qp.signed(mystr.BaseToNum(Mid$(sRcvStr, 33, 4), 16))
 
             ' bNoData is shared by setMoniData and setMeaData, so whichever ran last for a channel
             ' decides whether it reads as 0.
@@ -657,7 +657,7 @@ Friend Class clsCommSut
                 End If
             Next i
 
-            stk_mystr = Nothing
+            qp = Nothing
         End If
 
         getMoniData = iRtn
@@ -1065,7 +1065,7 @@ Friend Class clsCommSut
         Dim Address As Short
         Dim retData As Integer
         Dim retDataLong As Long
-        Dim stk_mystr As New QPUtility
+        Dim qp As New QPUtility
 
         Dim ChannelNoCounter As Integer
 
@@ -1124,7 +1124,7 @@ Friend Class clsCommSut
                         glDataBuf(Address, ChannelNoCounter) = 0
                     Else
                         retData = mystr.BaseToNum(Mid$(Rcv_Data_Word, j * 4 + 1, 4), 16)
-                        retData = stk_mystr.signed(retData)
+                        retData = qp.signed(retData)
                         glDataBuf(Address, ChannelNoCounter) = retData
                     End If
 
@@ -1142,7 +1142,7 @@ Friend Class clsCommSut
                         glDataBuf(Address, ChannelNoCounter) = 0
                     Else
                         retData = mystr.BaseToNum(Mid$(Rcv_Data_Word, j * 4 + 1, 4), 16)
-                        retData = stk_mystr.signed(retData)
+                        retData = qp.signed(retData)
                         glDataBuf(Address, ChannelNoCounter) = retData
                     End If
                 Next j
@@ -1157,7 +1157,7 @@ Friend Class clsCommSut
                         glDataBuf(Address, ChannelNoCounter) = 0
                     Else
                         retData = mystr.BaseToNum(Mid$(Rcv_Data_Word, j * 4 + 1, 4), 16)
-                        retData = stk_mystr.signed(retData)
+                        retData = qp.signed(retData)
                         glDataBuf(Address, ChannelNoCounter) = retData
                     End If
                 Next j
@@ -1172,14 +1172,14 @@ Friend Class clsCommSut
                         glDataBuf(Address, ChannelNoCounter) = 0
                     Else
                         retData = mystr.BaseToNum(Mid$(Rcv_Data_Word, j * 4 + 1, 4), 16)
-                        retData = stk_mystr.signed(retData)
+                        retData = qp.signed(retData)
                         glDataBuf(Address, ChannelNoCounter) = retData
                     End If
                 Next j
             End If
             On Error GoTo 0
         Next i
-        stk_mystr = Nothing
+        qp = Nothing
 
         ' Rebuilds the time axis as index times sampling time for every row (10 ms sampling gives
         ' 0, 10, 20, ...). Any time value written in the channel loops above is replaced here.
@@ -1220,7 +1220,7 @@ Friend Class clsCommSut
         Dim sSendData As String
         Dim sRcvData As String
         Dim sDataWord As String
-        Dim lStartAddr As Integer
+        Dim lBufSize As Integer
         Dim lDataWord As Integer
         Dim lDataBlockNo As Long
         Dim Ret As frmCommu.comResult
@@ -1231,7 +1231,7 @@ Friend Class clsCommSut
         Dim iDataBufNo As Integer
         Dim iRetData As Integer
         Dim ContinueStartTime As Short
-        Dim stk_mystr As New QPUtility
+        Dim qp As New QPUtility
 
         ' In continuous mode the buffers hold only one 64-word block per channel (rows 0 to
         ' CONTINUE_DATA_BUF_MAX).
@@ -1255,7 +1255,7 @@ Friend Class clsCommSut
             Exit Function
         End If
 
-        If getMeaStorageStop(sStartAddr, lStartAddr) = frmCommu.comResult.rcvack Then
+        If getMeaStorageStop(sStartAddr, lBufSize) = frmCommu.comResult.rcvack Then
 
             lDataWord = mystr.BaseToNum(Mid$(sStartAddr, 5), 16)
             lDataBlockNo = mystr.BaseToNum(Mid$(sStartAddr, 1, 4), 16)
@@ -1300,7 +1300,7 @@ Friend Class clsCommSut
                                     ' channel 1, the offset is (2 + 4) * 128 = 768.
                                     sSendData = "RM" & mystr.NumToBase(lDataBlockNo, 16, 4) _
                                     & mystr.NumToBase(lDataWord + (iLastDataNum + iDataBlkNum * i) * DATA_BLOCK_SIZE, 16, 4) _
-                                    & mystr.NumToBase(128, 16, 2)
+                                    & mystr.NumToBase(DATA_BLOCK_SIZE, 16, 2)
                                     Ret = CommHyb.CommRespPacket(sSendData, sRcvData)
                                     If Ret <> frmCommu.comResult.rcvack Then
                                         setMeaContinueStart = Ret
@@ -1319,7 +1319,7 @@ Friend Class clsCommSut
                                     Else
                                         For j = 0 To 63
                                             iRetData = mystr.BaseToNum(Mid$(sDataWord, j * 4 + 1, 4), 16)
-                                            glDataBuf(j, i) = stk_mystr.signed(iRetData)
+                                            glDataBuf(j, i) = qp.signed(iRetData)
                                             glDataTime(j, 0) = (iDataBufNo * 64 + j) * giMeaSamplingTime
                                         Next j
                                     End If
@@ -1359,7 +1359,7 @@ Friend Class clsCommSut
         Dim Rcv_Data As String
         Dim sComm As String
         Dim i As Short
-        Dim stk_mystr As New QPString
+        Dim qpStr As New QPString
         Dim iRtnData As Short
         Dim sRtnData As String
         Dim cRtn(127) As Byte
@@ -1375,7 +1375,7 @@ Friend Class clsCommSut
             ' A port that fails to open skips the read, and r keeps its default value.
             If iResult = 0 Then
                 '----- Make command strings ------
-                sComm = "RM" & stk_mystr.NumToBase(topAddr, 16, 8) & stk_mystr.NumToBase(DATA_BLOCK_SIZE, 16, 2)
+                sComm = "RM" & qpStr.NumToBase(topAddr, 16, 8) & qpStr.NumToBase(DATA_BLOCK_SIZE, 16, 2)
                 r = CommHyb.CommRespPacket(sComm, Rcv_Data)
                 If r <> frmCommu.comResult.rcvack Then
                     ReadFlashBlock = r
@@ -1385,16 +1385,16 @@ Friend Class clsCommSut
 
                 ' A data type other than 0 or 1 leaves dstBuf unchanged.
                 Select Case iDataType
-                    Case 0 'DataType.ASCII
+                    Case FlashDataTypeString 'DataType.ASCII
                         For i = 0 To lReadSize - 1
                             ' Each byte is two hex characters of the expanded reply.
-                            iRtnData = stk_mystr.BaseToNum(Mid$(Rcv_Data, i * 2 + 1, 2), 16)
+                            iRtnData = qpStr.BaseToNum(Mid$(Rcv_Data, i * 2 + 1, 2), 16)
                             sRtnData = sRtnData & Chr(iRtnData) '
                         Next i
                         dstBuf = sRtnData
-                    Case 1 'DataType.Bynary
+                    Case FlashDataTypeByte 'DataType.Bynary
                         For i = 0 To lReadSize - 1
-                            iRtnData = stk_mystr.BaseToNum(Mid$(Rcv_Data, i * 2 + 1, 2), 16)
+                            iRtnData = qpStr.BaseToNum(Mid$(Rcv_Data, i * 2 + 1, 2), 16)
                             cRtn(i) = iRtnData
                         Next i
                         dstBuf = VB6.CopyArray(cRtn)
@@ -1402,7 +1402,7 @@ Friend Class clsCommSut
             End If
         End With
 
-        stk_mystr = Nothing
+        qpStr = Nothing
         ReadFlashBlock = r
 
     End Function

@@ -89,7 +89,7 @@ Class clsCommVlc
     Private Const VLC_ADR_END As Integer = 98
     Public Const VLC_ADR_NEXT As Integer = 100
 
-    Private h As Integer
+    Private miReadBufCount As Integer
 
     Public Function OpenPort(ByVal iPort As Integer) As Boolean
         On Error GoTo L0
@@ -117,7 +117,7 @@ Class clsCommVlc
             sTemp = Space(16)
             ' &H40000000 lists by index. A string without a null makes Left fail, which jumps to
             ' L2.
-            FT_Status = FT_GetDeviceString(CInt(a), sTemp, &H40000000 Or FT_OPEN_BY_SERIAL_NUMBER)
+            FT_Status = FT_GetDeviceString(a, sTemp, &H40000000 Or FT_OPEN_BY_SERIAL_NUMBER)
             If FT_Status <> FT_OK Then GoTo L2
             FT_Serial_Number = Left(sTemp, InStr(1, sTemp, ControlChars.NullChar) - 1)
             'デバイスの記述を表示します。
@@ -267,7 +267,7 @@ L2:
                 miTempByteNum += iLen
             End If
         End If
-        h += 1
+        miReadBufCount += 1
 
         readBuf = False
         '1パケット(24バイト)に満たなければ棄てる
@@ -333,7 +333,7 @@ L2:
                     Dim jAddr As Integer
                     jAddr = jAddrSt + PKT_DATA + j * 2
                     ' Words are little-endian: bytes &H34, &H12 give &H1234 = 4660.
-                    .iWd(j) = CInt(mbTempByte(jAddr + 1) * &H100 + mbTempByte(jAddr))
+                    .iWd(j) = mbTempByte(jAddr + 1) * &H100 + mbTempByte(jAddr)
                     ' Words above 32767 go through Val of their hex text; readers mask with
                     ' &HFFFF& to get the raw 16-bit word back.
                     If .iWd(j) > 32767 Then .iWd(j) = CInt(Val("&H" & Hex(.iWd(j))))
@@ -394,14 +394,14 @@ L2:
                 gsCrRomType = "SQ09VC00"
                 gsCrRevType = "1000"
                 glUnitID = 0
-                giCommType = 2
+                giCommType = COMM_TYPE_AKZ
                 giCrAppNum = 9
             ' These types come before the range below, and Select Case takes the first match, so
             ' 49, 50, 65 and 66 return True with iFtype = -1.
-            Case 50, 49, 66, 65
+            Case F_TYPE.SUT_MEA_HIGH, F_TYPE.SUT_MEA_STD, F_TYPE.ECO_MEA_HIGH, F_TYPE.ECO_MEA_STD
                 iFtype = -1
                 Exit Function
-            Case 49 To 57, 65 To 73
+            Case F_TYPE.SUT_TOP To F_TYPE.SUT_LAST, F_TYPE.ECO_TOP To F_TYPE.ECO_LAST
                 Dim iNums(100) As Integer
                 Dim lValues(100) As Integer
                 VlcCommAryClr(iNums)
@@ -456,12 +456,12 @@ L2:
                 End While
 
                 ' Type 4 is AKZ_WARN_HIS and sets the model without the flag check.
-                If iFtype = 4 Then
+                If iFtype = F_TYPE.AKZ_WARN_HIS Then
                     gsCrRomType = "SQ0AVC00"
                     gsCrRevType = "1000"
                     giCrAppNum = 10
                     glUnitID = 0
-                    giCommType = 2
+                    giCommType = COMM_TYPE_AKZ
                     Exit Select
                 End If
 
@@ -494,20 +494,20 @@ L2:
                         gsCrRevType = "1000"
                         giCrAppNum = 9
                         glUnitID = 0
-                        giCommType = 2
+                        giCommType = COMM_TYPE_AKZ
                     Case 1
                         gsCrRomType = "SQ0AVC00"
                         gsCrRevType = "1000"
                         giCrAppNum = 10
                         glUnitID = 0 '&H1000譛牙ｰ攻畑譎ゅ・ 驟榊､画焚蠕悟濠蛻も・逋ｺ逕滉ｸ崎ｭ伜挨蜃ｦ逅・ｒ蜉ｹ縺九○縺・
-                        giCommType = 2
+                        giCommType = COMM_TYPE_AKZ
                     Case Else
                 End Select
 
-            Case 50, 49, 66, 65
+            Case F_TYPE.SUT_MEA_HIGH, F_TYPE.SUT_MEA_STD, F_TYPE.ECO_MEA_HIGH, F_TYPE.ECO_MEA_STD
                 iFtype = -1
                 Exit Function
-            Case 49 To 57, 65 To 73
+            Case F_TYPE.SUT_TOP To F_TYPE.SUT_LAST, F_TYPE.ECO_TOP To F_TYPE.ECO_LAST
                 Dim iNums(100) As Integer
                 Dim lValues(100) As Integer
                 VlcCommAryClr(iNums)
@@ -561,7 +561,7 @@ L2:
                 ' readFirstFtype purges and reads again, so one fresh frame type is tested
                 ' against both bounds. 6-15 is AKZ_ALARM_MEA1 to AKZ_ALARM_MEA10.
                 Dim iFirstFtype As Integer = readFirstFtype()
-                If 6 <= iFirstFtype And iFirstFtype <= 15 Then
+                If F_TYPE.AKZ_ALARM_MEA1 <= iFirstFtype And iFirstFtype <= F_TYPE.AKZ_ALARM_MEA10 Then
                     ' Same scan as for the alarm history, but word 5 sets the flag.
                     For i = 1 To (tData.GetUpperBound(0))
                         '----- Code 縺碁｡ｺ逡ｪ縺ｫ騾∽ｿ｡縺輔ｌ縺ｦ縺上ｋ縺薙→繧貞茜逕ｨ -----
@@ -580,20 +580,20 @@ L2:
                         gsCrRevType = "1000"
                         giCrAppNum = 9
                         glUnitID = 0
-                        giCommType = 2
+                        giCommType = COMM_TYPE_AKZ
                     Case 1
                         gsCrRomType = "SQ0AVC00"
                         gsCrRevType = "1000"
                         giCrAppNum = 10
                         glUnitID = 0 '&H1000譛牙ｰ攻畑譎ゅ・ 驟榊､画焚蠕悟濠蛻も・逋ｺ逕滉ｸ崎ｭ伜挨蜃ｦ逅・ｒ蜉ｹ縺九○縺・
-                        giCommType = 2
+                        giCommType = COMM_TYPE_AKZ
                     Case Else
                 End Select
 
-            Case 50, 49, 66, 65
+            Case F_TYPE.SUT_MEA_HIGH, F_TYPE.SUT_MEA_STD, F_TYPE.ECO_MEA_HIGH, F_TYPE.ECO_MEA_STD
                 iFtype = -1
                 Exit Function
-            Case 49 To 57, 65 To 73
+            Case F_TYPE.SUT_TOP To F_TYPE.SUT_LAST, F_TYPE.ECO_TOP To F_TYPE.ECO_LAST
                 Dim iNums(100) As Integer
                 Dim lValues(100) As Integer
                 VlcCommAryClr(iNums)
@@ -723,7 +723,7 @@ L2:
         For k = 0 To tData.GetUpperBound(0)
             If tData(k).bFtype <> 0 And tData(k).sEcode = ECODE_OK Then
                 iAddr = tData(k).iWd(0)
-                If 0 <= iAddr And iAddr < 98 Then
+                If 0 <= iAddr And iAddr < VLC_ADR_END Then
                     For j = 0 To 6
                         i = iAddr + j
                         If i <= iNums.GetUpperBound(0) Then
@@ -784,11 +784,11 @@ L2:
     Public Function VlcSetCommType(ByVal iFtype As Integer) As Object
         Select Case iFtype
             Case F_TYPE.AKZ_TOP To F_TYPE.AKZ_LAST
-                giCommType = 2
+                giCommType = COMM_TYPE_AKZ
             Case F_TYPE.SUT_TOP To F_TYPE.SUT_LAST
-                giCommType = 4
+                giCommType = COMM_TYPE_MC
             Case F_TYPE.ECO_TOP To F_TYPE.ECO_LAST
-                giCommType = 5
+                giCommType = COMM_TYPE_NECO
         End Select
     End Function
 

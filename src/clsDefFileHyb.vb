@@ -60,7 +60,7 @@ Friend Class clsDefFileHyb
         On Error GoTo err_ReadFile
 
         'repwork-12-0299
-        Dim Line As String
+        Dim sFieldCnt As String
 
         Dim nIndex As Short = 0
 
@@ -84,11 +84,11 @@ Friend Class clsDefFileHyb
         Dim TempStr As String
 
         For i = 0 To nLineCount
-            Line = CStr(lf.Analize(sBuf(i)))
+            sFieldCnt = CStr(lf.Analize(sBuf(i)))
 
             ' The analyser's result is a field count: a full definition line has 10 fields, any
             ' other non-zero count ends the read with 2, and 0 is skipped.
-            If Line = 10 Then
+            If sFieldCnt = 10 Then
                 With ParaList(nIndex)
                     .sGrp = lf.GetField(1)
                     .iNum = CShort(lf.GetField(2))
@@ -110,7 +110,7 @@ Friend Class clsDefFileHyb
 
                     nIndex = nIndex + 1
                 End With
-            ElseIf Line > 0 Then
+            ElseIf sFieldCnt > 0 Then
                 ReadFile = 2
                 Exit Function
             End If
@@ -128,7 +128,7 @@ err_ReadFile:
                         ByRef sKeyAry() As String, ByRef sExcept As String, ByVal iLevels() As Short) As Short
         On Error GoTo err_ReadFileSelItem
 
-        Dim Line As String
+        Dim sFieldCnt As String
         Dim nIndex As Short = 0
         Dim bNon As Boolean
 
@@ -176,9 +176,9 @@ err_ReadFile:
         Dim TempStr As String
 
         For i = 0 To nLineCount
-            Line = CStr(lf.Analize(sBuf(i)))
+            sFieldCnt = CStr(lf.Analize(sBuf(i)))
 
-            If Line = 10 Then
+            If sFieldCnt = 10 Then
                 ' An item is kept only if its label passes (any label when bNon, otherwise the
                 ' label keyed by its number must be non-empty and differ from sExcept), its field
                 ' 8 is at most miSuperUser, and it is not a level-0 item while level-0 hiding is
@@ -203,7 +203,7 @@ err_ReadFile:
                         .sUnit = lf.GetField(9)
                         .sHelp = Replace(lf.GetField(10), "\n", vbCrLf)
                         ''repwork-#84-e
-                        If .iSuperUser = 1 And miSuperUser = 1 Then
+                        If .iSuperUser = MODE_USER And miSuperUser = MODE_USER Then
                             'repwork-11-0321
                             If bNon = True Then
                                 .sName = defFileHybStr(1)
@@ -216,7 +216,7 @@ err_ReadFile:
                         nIndex = nIndex + 1
                     End With
                 End If
-            ElseIf Line > 0 Then
+            ElseIf sFieldCnt > 0 Then
                 ReadFileSelItem = 2
                 Exit Function
             End If

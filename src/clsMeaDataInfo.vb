@@ -73,7 +73,7 @@ Friend Class clsMeaDataInfo
 	
 	Private Sub Class_Initialize_Renamed()
 		
-		bDecimalComma = CBool(getDecimalComma())
+		bDecimalComma = getDecimalComma()
 		
 		Call lf.Initialize(180, 10, " " & vbTab, """", "//,#,!,'")
 		
@@ -149,8 +149,8 @@ Friend Class clsMeaDataInfo
         Dim nItem2 As Short
         Dim iLoop As Short
         'firts : 1st Item (=Counter)
-        Dim first As Short = 0
-        Dim utf8Buf() As Byte
+        Dim nItemCnt As Short = 0
+        Dim unicodeBuf() As Byte
 
         On Error GoTo LABEL_FILEERROR
 
@@ -183,19 +183,19 @@ Friend Class clsMeaDataInfo
             Case Else
                 ChDir(My.Application.Info.DirectoryPath & "\Measure\English")
         End Select
-        ReDim utf8Buf(FileLen(sFileName) - 1)
+        ReDim unicodeBuf(FileLen(sFileName) - 1)
         FileOpen(nfn, sFileName, OpenMode.Binary, OpenAccess.Read)
-        FileGet(nfn, utf8Buf)
+        FileGet(nfn, unicodeBuf)
         FileClose(nfn)
 
-        Dim utf8Str As String
+        Dim unicodeStr As String
         ' Decodes the file as UTF-16 little-endian. A byte order mark, if present, stays as U+FEFF
         ' at the start of the first line.
-        utf8Str = Encoding.Unicode.GetString(utf8Buf)
+        unicodeStr = Encoding.Unicode.GetString(unicodeBuf)
 
         Dim sBuf() As String
         ' Only CRLF splits lines, so a file with bare LF line ends reads as a single line.
-        sBuf = Split(utf8Str, vbNewLine)
+        sBuf = Split(unicodeStr, vbNewLine)
 
         nItem2 = UBound(sBuf)
         For iLoop = 0 To nItem2
@@ -213,28 +213,28 @@ Friend Class clsMeaDataInfo
                 If CShort(lf.GetField(8)) <= iMode Then
 
                     'iNum
-                    mi.iNum(first) = lf.GetField(1)
+                    mi.iNum(nItemCnt) = lf.GetField(1)
 
                     'sName
-                    mi.sName(first) = lf.GetField(2)
+                    mi.sName(nItemCnt) = lf.GetField(2)
 
                     'dMul
-                    mi.dMul(first) = lf.GetField(3)
+                    mi.dMul(nItemCnt) = lf.GetField(3)
 
                     'iSpe
-                    mi.iSpe(first) = lf.GetField(4)
+                    mi.iSpe(nItemCnt) = lf.GetField(4)
 
                     'iNumRelate
-                    mi.iNumRelate(first) = lf.GetField(5)
+                    mi.iNumRelate(nItemCnt) = lf.GetField(5)
 
                     'iScale
-                    mi.iScale(first) = cnvScaleMul2Comm(lf.GetField(6))
+                    mi.iScale(nItemCnt) = cnvScaleMul2Comm(lf.GetField(6))
                     'sUnit
-                    mi.sUnit(first) = lf.GetField(7)
+                    mi.sUnit(nItemCnt) = lf.GetField(7)
 
                     ' There is no bound check, so a 102nd kept record raises an index error that
                     ' ends in LABEL_FILEERROR and returns 1.
-                    first = first + 1
+                    nItemCnt = nItemCnt + 1
                 End If 'if(lf.GetField(計測モード/iMode以下)の時)
             Else
                 If CDbl(sFld) > 0 Then
@@ -246,7 +246,7 @@ Friend Class clsMeaDataInfo
 
         FileClose(nFileNo2)
 
-        mnItem = first
+        mnItem = nItemCnt
 
         ReadFile = False
         Exit Function
@@ -270,29 +270,29 @@ LABEL_FILEERROR:
         Dim nItem2 As Short
         Dim iLoop As Short
         'firts : 1st Item (=Counter)
-        Dim first As Short = 0
+        Dim nItemCnt As Short = 0
         Dim ivalue As Integer
-        Dim utf8Buf() As Byte
+        Dim unicodeBuf() As Byte
 
         On Error GoTo LABEL_FILEERROR
 
         nFileNo2 = FreeFile()
         mnItem = 0
 
-        ReDim utf8Buf(FileLen(sFileName) - 1)
+        ReDim unicodeBuf(FileLen(sFileName) - 1)
 
         Dim nfn As Integer
         nfn = FreeFile()
 
         FileOpen(nfn, sFileName, OpenMode.Binary, OpenAccess.Read)
-        FileGet(nfn, utf8Buf)
+        FileGet(nfn, unicodeBuf)
         FileClose(nfn)
 
-        Dim utf8Str As String
-        utf8Str = Encoding.Unicode.GetString(utf8Buf)
+        Dim unicodeStr As String
+        unicodeStr = Encoding.Unicode.GetString(unicodeBuf)
 
         Dim sBuf() As String
-        sBuf = Split(utf8Str, vbNewLine)
+        sBuf = Split(unicodeStr, vbNewLine)
 
         nItem2 = UBound(sBuf)
 
@@ -312,29 +312,29 @@ LABEL_FILEERROR:
                     ' 16-bit hex. For example, 65535 becomes &HFFFF, which Val turns into -1, and
                     ' 32768 gives -32768.
                     If ivalue >= 32768 Then
-                        mi.iNum(first) = Val("&H" & Hex(ivalue))
+                        mi.iNum(nItemCnt) = Val("&H" & Hex(ivalue))
                     Else
-                        mi.iNum(first) = ivalue
+                        mi.iNum(nItemCnt) = ivalue
                     End If
 
                     'sName
-                    mi.sName(first) = lf.GetField(2)
+                    mi.sName(nItemCnt) = lf.GetField(2)
 
                     'dMul
-                    mi.dMul(first) = lf.GetField(3)
+                    mi.dMul(nItemCnt) = lf.GetField(3)
 
                     'iSpe
-                    mi.iSpe(first) = lf.GetField(4)
+                    mi.iSpe(nItemCnt) = lf.GetField(4)
 
                     'iNumRelate
-                    mi.iNumRelate(first) = lf.GetField(5)
+                    mi.iNumRelate(nItemCnt) = lf.GetField(5)
 
                     'iScale
-                    mi.iScale(first) = lf.GetField(6)
+                    mi.iScale(nItemCnt) = lf.GetField(6)
                     'sUnit
-                    mi.sUnit(first) = lf.GetField(7)
+                    mi.sUnit(nItemCnt) = lf.GetField(7)
 
-                    first = first + 1
+                    nItemCnt = nItemCnt + 1
                 End If 'if(lf.GetField(計測モード/iMode以下)の時)
             Else
                 If CDbl(sFld) > 0 Then
@@ -346,7 +346,7 @@ LABEL_FILEERROR:
 
         FileClose(nFileNo2)
 
-        mnItem = first
+        mnItem = nItemCnt
 
         ReadFileScaleDirect = False
         Exit Function
@@ -371,8 +371,8 @@ LABEL_FILEERROR:
         Dim nItem2 As Short
         Dim iLoop As Short
         'firts : 1st Item (=Counter)
-        Dim first As Short = 0
-        Dim utf8Buf() As Byte
+        Dim nItemCnt As Short = 0
+        Dim unicodeBuf() As Byte
 		
 		On Error GoTo LABEL_FILEERROR
 		
@@ -381,20 +381,20 @@ LABEL_FILEERROR:
 		
 		'True Length : FileLen() - 1
 		'UPGRADE_WARNING: Couldn't resolve default property of object FileLen(sFileName). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-		ReDim utf8Buf(FileLen(sFileName) - 1)
+		ReDim unicodeBuf(FileLen(sFileName) - 1)
 
         Dim ioFileNumber As Integer
         ioFileNumber = FreeFile()
 
         FileOpen(ioFileNumber, sFileName, OpenMode.Binary, OpenAccess.Read)
-        FileGet(ioFileNumber, utf8Buf)
+        FileGet(ioFileNumber, unicodeBuf)
         FileClose(ioFileNumber)
 
-		Dim utf8Str As String
-		utf8Str = Encoding.Unicode.GetString(utf8Buf)
+		Dim unicodeStr As String
+		unicodeStr = Encoding.Unicode.GetString(unicodeBuf)
 		
 		Dim sBuf() As String
-		sBuf = Split(utf8Str, vbNewLine)
+		sBuf = Split(unicodeStr, vbNewLine)
 		
 		'UPGRADE_WARNING: Couldn't resolve default property of object sBuf. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 		nItem2 = UBound(sBuf)
@@ -407,35 +407,35 @@ LABEL_FILEERROR:
 			'UPGRADE_WARNING: Couldn't resolve default property of object sBuf(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			sFld = lf.Analize(sBuf(iLoop))
 			If CDbl(sFld) = 8 Then 'Nの時
-				' When iSpe is 2 the row is still written but first does not advance, so the next
+				' When iSpe is 2 the row is still written but nItemCnt does not advance, so the next
 				' kept record overwrites that slot.
 				If CShort(lf.GetField(8)) <= iMode Then 
 					
 					'iNum
-					mi.iNum(first) = lf.GetField(1)
+					mi.iNum(nItemCnt) = lf.GetField(1)
 					
 					'sName
-					mi.sName(first) = lf.GetField(2)
+					mi.sName(nItemCnt) = lf.GetField(2)
 					
 					'dMul
-					mi.dMul(first) = lf.GetField(3)
+					mi.dMul(nItemCnt) = lf.GetField(3)
 					
 					'iSpe
-					mi.iSpe(first) = lf.GetField(4)
+					mi.iSpe(nItemCnt) = lf.GetField(4)
 					
 					'iNumRelate
-					mi.iNumRelate(first) = lf.GetField(5)
+					mi.iNumRelate(nItemCnt) = lf.GetField(5)
 					
 					'iScale
-					mi.iScale(first) = cnvScaleMul2Comm(lf.GetField(6))
+					mi.iScale(nItemCnt) = cnvScaleMul2Comm(lf.GetField(6))
 					'sUnit
-					mi.sUnit(first) = lf.GetField(7)
+					mi.sUnit(nItemCnt) = lf.GetField(7)
 					
-					'UPGRADE_WARNING: Couldn't resolve default property of object first. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-					If mi.iSpe(first) <> 2 Then
+					'UPGRADE_WARNING: Couldn't resolve default property of object nItemCnt. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+					If mi.iSpe(nItemCnt) <> 2 Then
 						
-						'UPGRADE_WARNING: Couldn't resolve default property of object first. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-						first = first + 1
+						'UPGRADE_WARNING: Couldn't resolve default property of object nItemCnt. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+						nItemCnt = nItemCnt + 1
 						
 					End If
 				End If 'if(lf.GetField(計測モード/iMode以下)の時)
@@ -450,7 +450,7 @@ LABEL_FILEERROR:
 
         FileClose(nFileNo2)
 		
-		mnItem = first
+		mnItem = nItemCnt
 		
 		ReadFile2 = False
 		Exit Function

@@ -104,7 +104,7 @@ LABEL_RAISEERROR:
         While Not EOF(nFileNo2) ' Loop until end of file.
             sBuf = LineInput(nFileNo2)
             If sBuf.Substring(0, 1) = "'" Then
-                sBuf = sBuf.Replace("'".ToString, "")
+                sBuf = sBuf.Replace("'", "")
                 sBuf2 = Split(sBuf, ":")
                 If sBuf2.GetUpperBound(0) = 1 Then
                     sBuf2(0) = sBuf2(0) & ":"

@@ -7,7 +7,7 @@ Friend Class clsParaListHyb
     Private mnPara As Short
 
     Function Initialize(ByRef grid As DataGridView, ByRef sFormat As String) As Short
-        Dim nPara As Short
+        Dim nCol As Short
         Dim sHeader() As String
 
         ' The grid must already have at least 9 columns and one row, because this routine does not
@@ -45,9 +45,9 @@ Friend Class clsParaListHyb
             .Rows(0).DefaultCellStyle.BackColor = System.Drawing.Color.LightGray
             .Rows(0).Frozen = True
 
-            For nPara = 0 To 8
+            For nCol = 0 To 8
                 '中央寄せの設定
-                mGrid(nPara, 0).Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+                mGrid(nCol, 0).Style.Alignment = DataGridViewContentAlignment.MiddleCenter
             Next
         End With
 
@@ -284,13 +284,13 @@ Friend Class clsParaListHyb
 
     'index項目の色を変える
     Function SelectItem(ByVal nIndex As Short, ByVal iState As Short) As Short
-        Dim ic As Integer
+        Dim lColor As Integer
         Dim i As Short
         ' Any nonzero iState highlights the row in yellow, and zero restores white.
         If iState <> 0 Then
-            ic = ColorTranslator.ToOle(Color.Yellow)
+            lColor = ColorTranslator.ToOle(Color.Yellow)
         Else
-            ic = ColorTranslator.ToOle(Color.White)
+            lColor = ColorTranslator.ToOle(Color.White)
         End If
 
         With mGrid
@@ -299,8 +299,8 @@ Friend Class clsParaListHyb
             ' Columns 0 and 1 are skipped so they keep their gray background.
             For i = 2 To 8
                 .CurrentCell = mGrid(i, nIndex + 1)
-                .CurrentCell.Style.BackColor = ColorTranslator.FromOle(ic)
-                .CurrentCell.Style.SelectionBackColor = ColorTranslator.FromOle(ic)
+                .CurrentCell.Style.BackColor = ColorTranslator.FromOle(lColor)
+                .CurrentCell.Style.SelectionBackColor = ColorTranslator.FromOle(lColor)
                 .CurrentCell.Style.SelectionForeColor = Color.Black
             Next
 

@@ -99,14 +99,14 @@ Class clsTroubleDataInfo
     Public Function ReadFile(ByRef sFileName As String, ByRef iMode As Short, ByRef sSelType As String) As Short
         Dim ff As Short
         Dim sType As String
-        Dim sData() As Byte
-        Dim iLoop As Integer
+        Dim bData() As Byte
+        Dim nFileNo As Integer
         Dim sAllData As String
         Dim sAllDatas() As String
         Dim iLoop2 As Short
 
-        Dim iCnt2() As Short
-        ReDim iCnt2(ALM_CODE_MAX)
+        Dim iCauseCnt() As Short
+        ReDim iCauseCnt(ALM_CODE_MAX)
 
         'データ構造解析用クラス(lf)
         '１：アラームコード
@@ -127,13 +127,11 @@ Class clsTroubleDataInfo
         mnItem = 0
         'Get用配列
         'ファイルからデータを取得
-        iLoop = FreeFile()
+        nFileNo = FreeFile()
 
-        Dim sErrMes As String
         '環境設定ファイルが見つからない場合エラーメッセージ表示.アプリ終了
         If prof.SetFilePath(My.Application.Info.DirectoryPath & INI_FILE_NAME) = False Then
-            sErrMes = "System definition file is not found."
-            CommonLib.MsgFatalError(sErrMes)
+            CommonLib.MsgFatalError("System definition file is not found.")
         End If
 
         '言語取得
@@ -148,21 +146,21 @@ Class clsTroubleDataInfo
         End Select
 
         ' The ChDir above makes a relative sFileName resolve inside the language folder.
-        ReDim sData(FileLen(sFileName) - 1)
-        FileOpen(iLoop, sFileName, OpenMode.Binary, OpenAccess.Read)
-        FileGet(iLoop, sData)
-        FileClose(iLoop)
+        ReDim bData(FileLen(sFileName) - 1)
+        FileOpen(nFileNo, sFileName, OpenMode.Binary, OpenAccess.Read)
+        FileGet(nFileNo, bData)
+        FileClose(nFileNo)
         ' The file is decoded as UTF-16 little-endian and split on CRLF, so lines ending in a bare
         ' LF stay joined.
-        sAllData = System.Text.Encoding.Unicode.GetString(sData)
+        sAllData = System.Text.Encoding.Unicode.GetString(bData)
 
         sAllDatas = Split(sAllData, vbCrLf)
 
         'トラブル解析の通信と異なる(i)
-        Dim iCntErr As Short
+        Dim iAlmIdx As Short
 
         'PARA情報カウンタ
-        iCntErr = -1
+        iAlmIdx = -1
 
         '文字化け対策
         'テキストをSplit(CR)した後の各行に対してテキストファイルの内容を解析
@@ -179,37 +177,36 @@ Class clsTroubleDataInfo
                 'カスタマイズ判定
                 If Not CShort(lf.GetField(3)) > iMode - 1 Then
                     '１：アラームコード　２：種類　３：用途　４：内容(日本語)　５：調整方法
-                    Dim sCode, sDetect, sCause, sStep As String
+                    Dim sCode, sDetectOrCause, sRemedy, sStep As String
                     Dim iRelation, iKinds As Short
                     sCode = lf.GetField(1)
                     iRelation = CShort(lf.GetField(2))
                     iKinds = CShort(lf.GetField(3))
                     ' A literal "\n" in the text becomes a line break.
-                    sDetect = Replace(lf.GetField(4), "\n", vbCrLf)
-                    sCause = Replace(lf.GetField(5), "\n", vbCrLf)
+                    sDetectOrCause = Replace(lf.GetField(4), "\n", vbCrLf)
+                    sRemedy = Replace(lf.GetField(5), "\n", vbCrLf)
 
                     If iRelation = TYPE_DETECT Then
                         ' A DETECT line opens the next entry, and CAUSE lines add to the current
                         ' one. A CAUSE line before any DETECT line indexes -1 and ends in ERR_. A
                         ' 102nd entry or a 17th cause ends the same way.
-                        iCntErr = iCntErr + 1
+                        iAlmIdx = iAlmIdx + 1
                     End If
 
-                    With tAlmCode(iCntErr)
+                    With tAlmCode(iAlmIdx)
                         '異常コード
                         .sAlarmCode = sCode
                         '検知方法
                         Select Case iRelation
                             Case TYPE_DETECT
-                                .sDetect = sDetect
+                                .sDetect = sDetectOrCause
                                 '原因
                             Case TYPE_CAUSE
-                                ' On a CAUSE line, field 4 is the cause and field 5 is the remedy,
-                                ' whatever the variable names suggest.
-                                .sCauses(iCnt2(iCntErr)) = sDetect
+                                ' On a CAUSE line, field 4 is the cause and field 5 is the remedy.
+                                .sCauses(iCauseCnt(iAlmIdx)) = sDetectOrCause
                                 '解決方法
-                                .sSteps(iCnt2(iCntErr)) = sCause
-                                iCnt2(iCntErr) = iCnt2(iCntErr) + 1
+                                .sSteps(iCauseCnt(iAlmIdx)) = sRemedy
+                                iCauseCnt(iAlmIdx) = iCauseCnt(iAlmIdx) + 1
                         End Select
                     End With
 

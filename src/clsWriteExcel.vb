@@ -85,20 +85,20 @@ Friend Class clsWriteExcel
     Public Sub WriteFlexGrid2Excel(ByRef xlSheet As excel.Worksheet, ByRef fg As DataGridView, ByRef sCell As String)
         Dim r As Short, c As Short
         Dim xlRange As excel.Range
-        Dim TypeCol As Short, TypeRow As Short, iCount As Short
+        Dim iLastCol As Short, iLastRow As Short, iCount As Short
         xlRange = xlSheet.Range(sCell)
 
 
-        TypeCol = fg.ColumnCount - 1
-        TypeRow = fg.RowCount - 1
+        iLastCol = fg.ColumnCount - 1
+        iLastRow = fg.RowCount - 1
 
 
-        For c = 0 To TypeCol
+        For c = 0 To iLastCol
             ' Columns whose first cell is an image are skipped, but c still advances. Their sheet
             ' column stays blank, and later columns keep their grid positions.
-            If TypeRow >= 0 AndAlso TypeOf fg.Item(c, 0) Is DataGridViewImageCell Then Continue For
+            If iLastRow >= 0 AndAlso TypeOf fg.Item(c, 0) Is DataGridViewImageCell Then Continue For
 
-            For r = 0 To TypeRow
+            For r = 0 To iLastRow
                 ' Item takes (column, row), and grid row 0 lands on sCell itself. The Short
                 ' counters limit a grid to 32767 rows and columns.
                 xlRange.Offset(r, c).Value = fg.Item(c, r).Value
@@ -232,15 +232,15 @@ Friend Class clsWriteExcel
 
     End Function
 
-    Private Function getShiftCell(ByRef sCellStart As String, ByRef lRowShift As Integer, ByRef lColShift As Integer) As String
-        Dim lCol As Integer, sCol As String, sRow As Integer
+    Private Function getShiftCell(ByRef sCellStart As String, ByRef lColShift As Integer, ByRef lRowShift As Integer) As String
+        Dim lRow As Integer, sCol As String, sRow As Integer
 
-        ' lRowShift moves the column letter and lColShift the row number, so "B3" shifted by 2 and
+        ' lColShift moves the column letter and lRowShift the row number, so "B3" shifted by 2 and
         ' 4 gives "D7". The start cell needs a single column letter, and the shifted letter must
         ' stay within A to Z.
-        lCol = CInt(Mid$(sCellStart, 2)) + lColShift
+        lRow = CInt(Mid$(sCellStart, 2)) + lRowShift
         sCol = Left$(sCellStart, 1)
-        getShiftCell = Chr(Asc(sCol) + lRowShift) & CStr(lCol)
+        getShiftCell = Chr(Asc(sCol) + lColShift) & CStr(lRow)
 
     End Function
 End Class

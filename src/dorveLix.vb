@@ -8,19 +8,19 @@ Module dorveLix
     Public tParaSign As typPara
     Public tParaValveID As typPara
     '----------------------------------------------
-    Private iSignAry(200) As Short 'Sin波形
+    Private iSinAry(200) As Short 'Sin波形
     Private dorveLixStr(2) As String
     Private lMaskTbl(15) As Integer 'bit data mask Table
     '----------------------------------------------
     Sub InitDorveLix()
         StrInit()
-        InitPara()
+        InitMaskTbl()
     End Sub
     Private Sub StrInit()
         dorveLixStr(1) = GetStrTbl("dorveLixStr(1)")
         dorveLixStr(2) = GetStrTbl("dorveLixStr(2)")
     End Sub
-    Private Sub InitPara()
+    Private Sub InitMaskTbl()
         For i As Short = 0 To 15
             ' Entry i holds the value of bit i, e.g. i = 3 gives 8; only bits 0 to 15 are covered.
             lMaskTbl(i) = 2 ^ i
@@ -134,8 +134,7 @@ reange_error:
         lTemp = CInt(sStr)
         Return lTemp
 error_handler:
-        Dim sTemp As String = "入力データが異常です。"
-        MsgWarning(sTemp)
+        MsgWarning("入力データが異常です。")
         Return -1
     End Function
     Public Function CheckInputValueOnlySng(ByRef sStr As String) As Single
@@ -152,8 +151,7 @@ error_handler:
         lTemp = CSng(sStr)
         Return lTemp
 error_handler:
-        Dim sTemp As String = "入力データが異常です。"
-        MsgWarning(sTemp)
+        MsgWarning("入力データが異常です。")
         Return -1
     End Function
 
@@ -194,23 +192,23 @@ error_handler:
         ' 200 samples stepping 3.14/100, close to one full period, each scaled, offset and rounded
         ' to Short.
         For i As Short = 0 To 199
-            iSignAry(i) = Math.Sin(i * 3.14 / 100.0#) * iScale + iOffset
+            iSinAry(i) = Math.Sin(i * 3.14 / 100.0#) * iScale + iOffset
         Next i
     End Sub
     Public Function GetSinWave(ByRef iIdx As Short, ByRef iNum As Short) As Short()
-        Dim isSignAryRet() As Short
+        Dim iSinAryRet() As Short
         Dim idx As Short
         ' iNum = -1 returns the raw table without the 1300 base or wrap offset.
         If iNum = -1 Then
-            GetSinWave = CopyArray(iSignAry)
+            GetSinWave = CopyArray(iSinAry)
             Exit Function
         End If
-        ReDim isSignAryRet(iNum - 1)
+        ReDim iSinAryRet(iNum - 1)
         For idx = iIdx To (iIdx + iNum - 1)
-            ' Each pass past 200 samples adds 50, e.g. idx 250 gives iSignAry(50) + 50 + 1300.
-            isSignAryRet(idx - iIdx) = iSignAry(idx Mod 200) + (idx \ 200) * 50 + 1300
+            ' Each pass past 200 samples adds 50, e.g. idx 250 gives iSinAry(50) + 50 + 1300.
+            iSinAryRet(idx - iIdx) = iSinAry(idx Mod 200) + (idx \ 200) * 50 + 1300
         Next idx
-        GetSinWave = CopyArray(isSignAryRet)
+        GetSinWave = CopyArray(iSinAryRet)
         iIdx = iIdx + iNum
         ' AdjustOverFlow subtracts the total once, so the index wraps correctly only while it
         ' stays below 400.

@@ -227,9 +227,9 @@ Public Class frmIEther
         '初期設定
         '-----------------------------------
         Dim sWidth As String
-        Dim siFixCk As String
-        Dim siCk As Integer
-        Dim siCk_1 As Integer
+        Dim sHeight As String
+        Dim iMaxWidth As Integer
+        Dim iMaxHeight As Integer
 
         'iniファイル存在確認
         If Not prof.SetFilePath(My.Application.Info.DirectoryPath & INI_FILE_NAME) Then
@@ -257,21 +257,21 @@ Public Class frmIEther
         _form_resize._get_initial_size()
 
         sWidth = prof.ReadValue("user", "ifrmIEtherWidth")
-        siFixCk = prof.ReadValue("user", "ifrmIEtherHeight")
+        sHeight = prof.ReadValue("user", "ifrmIEtherHeight")
 
         If IsNumeric(sWidth) Then Me.Width = CInt(sWidth)
-        If IsNumeric(siFixCk) Then Me.Height = CInt(siFixCk)
+        If IsNumeric(sHeight) Then Me.Height = CInt(sHeight)
 
         ' The saved size is clamped to the working area and the form is centered in it. For
         ' example, 1920 x 1040 with a 1281 x 808 form gives the location (320, 116), since CInt
         ' rounds 319.5 to even.
-        siCk = System.Windows.Forms.SystemInformation.WorkingArea.Width
-        siCk_1 = System.Windows.Forms.SystemInformation.WorkingArea.Height
+        iMaxWidth = System.Windows.Forms.SystemInformation.WorkingArea.Width
+        iMaxHeight = System.Windows.Forms.SystemInformation.WorkingArea.Height
 
-        If siCk < Me.Width Then Me.Width = siCk
-        If siCk_1 < Me.Height Then Me.Height = siCk_1
+        If iMaxWidth < Me.Width Then Me.Width = iMaxWidth
+        If iMaxHeight < Me.Height Then Me.Height = iMaxHeight
 
-        Me.Location = New System.Drawing.Point(CInt((siCk - Me.Width) / 2), CInt((siCk_1 - Me.Height) / 2))
+        Me.Location = New System.Drawing.Point(CInt((iMaxWidth - Me.Width) / 2), CInt((iMaxHeight - Me.Height) / 2))
 
         'frmMain非表示
         frmMain.Visible = False
@@ -304,8 +304,8 @@ Public Class frmIEther
         gWaitDlg.Show()
 
         ' 設定有効/無効を最初に読込む
-        If CommHyb.CommGetParaData(197, cPara.iValue(9)) <> frmCommu.comResult.rcvack Then GoTo Err_Type
-        If CommHyb.CommGetParaData(198, cPara.iValue(8)) <> frmCommu.comResult.rcvack Then GoTo Err_Type
+        If CommHyb.CommGetParaData(197, cPara.iValue(clsIEPara.C_NUM.C09_DM_S)) <> frmCommu.comResult.rcvack Then GoTo Err_Type
+        If CommHyb.CommGetParaData(198, cPara.iValue(clsIEPara.C_NUM.C08_ET_E)) <> frmCommu.comResult.rcvack Then GoTo Err_Type
 
         gWaitDlg.SetProgress(1)
 
@@ -313,7 +313,7 @@ Public Class frmIEther
 
             ' Slots whose iNum is -1 have no device parameter and are skipped, but they still
             ' count toward the progress bar.
-            If cPara.iNum(iLoop) = -1 Then GoTo Next_Loop
+            If cPara.iNum(iLoop) = clsIEPara.COMM_NUM.NOT_USE Then GoTo Next_Loop
             com = CommHyb.CommGetParaExtB(cPara.iNum(iLoop), cPara.iValue(iLoop))
             If com = frmCommu.comResult.rcvNAK Then GoTo Err_NAK
             If com <> frmCommu.comResult.rcvack Then GoTo Err_Read
@@ -362,8 +362,7 @@ Err_NAK:
 
 Err_Type:
         '機種エラー
-        Dim errMsg As String = CommonLib.MakeStr(IEtherStr(29), "Type:" & CommonLib.gsCrRomType & "-" & CommonLib.gsCrRevType, 0)
-        Call CommonLib.MsgInfomation(errMsg)
+        Call CommonLib.MsgInfomation(CommonLib.MakeStr(IEtherStr(29), "Type:" & CommonLib.gsCrRomType & "-" & CommonLib.gsCrRevType, 0))
         gWaitDlg.CloseEx()
         ' DGV表示
         dgvInput.Visible = True
@@ -385,9 +384,9 @@ Err_Type:
     ''' </summary>
     Private Sub initIOpara()
         'IO設定データ読込み
-        msParas(NODE.MONITOR).sAry = cPara.getParaList(NODE.MONITOR).Split(vbCrLf)
+        msParas(NODE.MONITOR).sAry = cPara.getParaList(clsIEPara.PARA_NUM.INPUT_DATA).Split(vbCrLf)
         DGVpara_Initialize(dgvInput, "Input", msParas(NODE.MONITOR).sAry)
-        msParas(NODE.PARAMETER).sAry = cPara.getParaList(NODE.PARAMETER).Split(vbCrLf)
+        msParas(NODE.PARAMETER).sAry = cPara.getParaList(clsIEPara.PARA_NUM.OUTPUT_DATA).Split(vbCrLf)
         DGVpara_Initialize(dgvOutput, "Output", msParas(NODE.PARAMETER).sAry)
     End Sub
 
@@ -413,8 +412,7 @@ Err_Type:
                 mClsMap = mClsMapSutInj
             Case Else
                 bRt = False
-                Dim errMsg As String = CommonLib.MakeStr(IEtherStr(56), CommonLib.gsCrRomType, 0)
-                Call MsgWarning(errMsg)
+                Call MsgWarning(CommonLib.MakeStr(IEtherStr(56), CommonLib.gsCrRomType, 0))
                 GoTo ElR
         End Select
 
@@ -462,8 +460,8 @@ Err_Type:
     ''' </summary>
     Sub setNodeChild(ByRef rootNode As TreeNode, sMaps As typMAP)
 
-        rootNode.ImageIndex = 0
-        rootNode.SelectedImageIndex = 1
+        rootNode.ImageIndex = IMGL_FOLDER_CLOSE
+        rootNode.SelectedImageIndex = IMGL_FOLDER_OPEN
 
         Dim i As Integer
         Dim strWork As String
@@ -473,12 +471,12 @@ Err_Type:
         For i = 0 To sMaps.sAry.GetUpperBound(0) - 1  'LF分の1行加算されるため、-1
             sAryWork = sMaps.sAry(i).Split(vbTab)
 
-            strWork = getParaDispStr(sAryWork(0))
+            strWork = getParaDispStr(sAryWork(clsIEMapSutInj.DATA_NUM.ID))
             childNode = New TreeNode(strWork)
             ' 2 and 4 are IMGL_SET and IMGL_SELECTED in ImageList1, while roots use the closed and
             ' open folder images.
-            childNode.SelectedImageIndex = 4
-            childNode.ImageIndex = 2
+            childNode.SelectedImageIndex = IMGL_SELECTED
+            childNode.ImageIndex = IMGL_SET
             rootNode.Nodes.Add(childNode) 'ノードの追加
 
         Next
@@ -497,9 +495,9 @@ Err_Type:
         Else
             Select Case miLang
                 Case LangJP
-                    getParaDispStr = "(" & dtlStrs(0) & ")  " & dtlStrs(5)
+                    getParaDispStr = "(" & dtlStrs(clsIEMapSutInj.DATA_NUM.ID) & ")  " & dtlStrs(clsIEMapSutInj.DATA_NUM.NameJp)
                 Case LangEN
-                    getParaDispStr = "(" & dtlStrs(0) & ")  " & dtlStrs(8)
+                    getParaDispStr = "(" & dtlStrs(clsIEMapSutInj.DATA_NUM.ID) & ")  " & dtlStrs(clsIEMapSutInj.DATA_NUM.NameEN)
             End Select
         End If
     End Function
@@ -564,8 +562,8 @@ Err_Type:
             ' Remembered so that btnParaSet can refuse to write to a unit of another model.
             msReadRom = CommonLib.gsCrRomType
 
-            Call setCtrlIO(dgvInput, 29)
-            Call setCtrlIO(dgvOutput, 45)
+            Call setCtrlIO(dgvInput, clsIEPara.C_NUM.C29_CI01)
+            Call setCtrlIO(dgvOutput, clsIEPara.C_NUM.C45_CO01)
 
             ' DGV非表示
             dgvInput.Visible = False
@@ -771,7 +769,7 @@ Err_Type:
     Public Shared Function CountStr(s As String, c As String) As Integer
         ' The count is the number of characters removed divided by the length of c. For "1 . 2 . 3
         ' . 4" and "." that is (13 - 10) / 1 = 3.
-        Return CInt((s.Length - s.Replace(c.ToString(), "").Length) / c.Length)
+        Return CInt((s.Length - s.Replace(c, "").Length) / c.Length)
     End Function
 
 
@@ -894,7 +892,7 @@ Err_Type:
         'シンボルでバイト配列分割
         sOct = sWork.Split("@")
 
-        For iLoop = 0 To 3
+        For iLoop = OCTET1 To OCTET4
             'バイト配列へデータ追加
             iAry(iAryTop + iLoop) = sOct(iLoop)
         Next iLoop
@@ -903,8 +901,7 @@ Err_Type:
         Exit Function
 
 Err_Event:
-        Dim errMsg As String = CommonLib.MakeStr(IEtherStr(33), sTitle, 0)
-        Call CommonLib.MsgInfomation(errMsg)
+        Call CommonLib.MsgInfomation(CommonLib.MakeStr(IEtherStr(33), sTitle, 0))
 
         Str2Octet = False
 
@@ -958,10 +955,10 @@ Err_Event:
     Private Sub setValue2Ctrl()
         Call setCtrlProtocol()
         Call setCtrlIP()
-        Call setCtrlIO(dgvInput, 29)
-        Call setCtrlIO(dgvOutput, 45)
-        Call setCtrlCommand(cPara.iValue(9))
-        If cPara.iValue(8) = 1 Then
+        Call setCtrlIO(dgvInput, clsIEPara.C_NUM.C29_CI01)
+        Call setCtrlIO(dgvOutput, clsIEPara.C_NUM.C45_CO01)
+        Call setCtrlCommand(cPara.iValue(clsIEPara.C_NUM.C09_DM_S))
+        If cPara.iValue(clsIEPara.C_NUM.C08_ET_E) = 1 Then
             chkEternetEnb.Checked = True
         Else
             chkEternetEnb.Checked = False
@@ -976,7 +973,7 @@ Err_Event:
     ''' <remarks></remarks>
     Private Sub setCtrlProtocol()
         Dim i As Integer
-        Dim s As String = cPara.iValue(10).ToString
+        Dim s As String = cPara.iValue(clsIEPara.C_NUM.C10_CTYE).ToString
         For i = 0 To cmbSelProtocol.Items.Count - 1
             ' Compares the first character of each entry, e.g. "2" in "2:ModbusTCP", with the
             ' protocol number in slot 10. This holds only while protocol numbers are single
@@ -989,17 +986,17 @@ Err_Event:
         cmbSelProtocol.SelectedIndex = 0
 Set_SlaveID:
         ' The NumericUpDown is limited to 0..999, so a slot 12 value outside that range throws.
-        udcVal.Value = cPara.iValue(12)
+        udcVal.Value = cPara.iValue(clsIEPara.C_NUM.C12_ECID)
     End Sub
     ''' <summary>
     '''IPアドレス
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub setCtrlIP()
-        txtAddrIP.Text = octet2Str(cPara.iValue, 13)
-        txtAddrSubnet.Text = octet2Str(cPara.iValue, 17)
-        txtAddrGateway.Text = octet2Str(cPara.iValue, 21)
-        If cPara.iValue(11) = 1 Then
+        txtAddrIP.Text = octet2Str(cPara.iValue, clsIEPara.C_NUM.C13_IP01)
+        txtAddrSubnet.Text = octet2Str(cPara.iValue, clsIEPara.C_NUM.C17_SNM1)
+        txtAddrGateway.Text = octet2Str(cPara.iValue, clsIEPara.C_NUM.C21_DGW1)
+        If cPara.iValue(clsIEPara.C_NUM.C11_IP_S) = 1 Then
             chkDHCP.Checked = True
         Else
             chkDHCP.Checked = False
@@ -1086,12 +1083,12 @@ Set_SlaveID:
     End Function
     Private Function SetCmbSelProtocol() As frmCommu.comResult
         Dim iStartCntr As Integer
-        Dim sMacAddr As String = Nothing
+        Dim sProtocolMask As String = Nothing
 
         SetCmbSelProtocol = frmCommu.comResult.FAIL
 
         ' サポートプロトコル一覧(16進文字列)の読込み
-        If CommHyb.CommGetEthernetInfo(3, sMacAddr) <> frmCommu.comResult.rcvack Then
+        If CommHyb.CommGetEthernetInfo(3, sProtocolMask) <> frmCommu.comResult.rcvack Then
             cmbSelProtocol.Items.Clear()
             cmbSelProtocol.Items.Add(mProtocols(0))	' default:EtherNet/ip
             Exit Function
@@ -1101,7 +1098,7 @@ Set_SlaveID:
         ' The device answers with a hex bit mask of supported protocols, and bit n adds
         ' mProtocols(n). "5" is 0101, so EtherNet/IP and ModbusTCP are listed. Only bits 0 to 3
         ' are looked at. An answer that is not hex makes CInt throw.
-        Dim iVal As Integer = CInt("&H" & sMacAddr)
+        Dim iVal As Integer = CInt("&H" & sProtocolMask)
 
         cmbSelProtocol.Items.Clear()
         For iStartCntr = 0 To mProtocols.Length - 1
@@ -1167,39 +1164,39 @@ Set_SlaveID:
         If chkEternetEnb.Checked Then
             ' cPara is updated field by field before the address checks below can cancel. A later
             ' cancel leaves these new values in cPara even though nothing was sent.
-            cPara.iValue(8) = 1
+            cPara.iValue(clsIEPara.C_NUM.C08_ET_E) = 1
         Else
-            cPara.iValue(8) = 0
+            cPara.iValue(clsIEPara.C_NUM.C08_ET_E) = 0
         End If
 
         ' コマンド入力元
-        cPara.iValue(9) = getDM_S()
+        cPara.iValue(clsIEPara.C_NUM.C09_DM_S) = getDM_S()
 
         'プロトコル
-        cPara.iValue(10) = cmbSelProtocol.Text.Substring(0, 1)
+        cPara.iValue(clsIEPara.C_NUM.C10_CTYE) = cmbSelProtocol.Text.Substring(0, 1)
 
         'Slave ID
-        cPara.iValue(12) = udcVal.Value
+        cPara.iValue(clsIEPara.C_NUM.C12_ECID) = udcVal.Value
 
         'DHCP
         If chkDHCP.Checked Then
-            cPara.iValue(11) = 1
+            cPara.iValue(clsIEPara.C_NUM.C11_IP_S) = 1
         Else
-            cPara.iValue(11) = 0
+            cPara.iValue(clsIEPara.C_NUM.C11_IP_S) = 0
         End If
 
         'Ipアドレス
         '設定値チェック
         '※txtbox(結果 文字列)からバイト列に変換してcPara.iValueに格納
-        If Not Str2Octet(txtAddrIP.Text, cPara.iValue, 13, lblIPaddress.Text) Then GoTo Err_Cancel
-        If Not Str2Octet(txtAddrSubnet.Text, cPara.iValue, 17, lblSubnetMask.Text) Then GoTo Err_Cancel
-        If Not Str2Octet(txtAddrGateway.Text, cPara.iValue, 21, lblDefaultGateway.Text) Then GoTo Err_Cancel
+        If Not Str2Octet(txtAddrIP.Text, cPara.iValue, clsIEPara.C_NUM.C13_IP01, lblIPaddress.Text) Then GoTo Err_Cancel
+        If Not Str2Octet(txtAddrSubnet.Text, cPara.iValue, clsIEPara.C_NUM.C17_SNM1, lblSubnetMask.Text) Then GoTo Err_Cancel
+        If Not Str2Octet(txtAddrGateway.Text, cPara.iValue, clsIEPara.C_NUM.C21_DGW1, lblDefaultGateway.Text) Then GoTo Err_Cancel
 
         'IO設定
         For iCnt = 0 To 15
             ' Each row's text "(123)  Name" is reduced to 123, and PARA_NOTHING is stored as 0.
-            cPara.iValue(29 + iCnt) = SetIO_Para(dgvInput(3, iCnt).Value)
-            cPara.iValue(45 + iCnt) = SetIO_Para(dgvOutput(3, iCnt).Value)
+            cPara.iValue(clsIEPara.C_NUM.C29_CI01 + iCnt) = SetIO_Para(dgvInput(3, iCnt).Value)
+            cPara.iValue(clsIEPara.C_NUM.C45_CO01 + iCnt) = SetIO_Para(dgvOutput(3, iCnt).Value)
         Next iCnt
 
         'プログレス表示
@@ -1209,14 +1206,14 @@ Set_SlaveID:
         gWaitDlg.Show()
 
         '設定有効/無効を最初に書込む
-        If CommHyb.CommSetParaEEPforEthernet(197, cPara.iValue(9)) <> frmCommu.comResult.rcvack Then GoTo Err_Write
-        If CommHyb.CommSetParaEEPforEthernet(198, cPara.iValue(8)) <> frmCommu.comResult.rcvack Then GoTo Err_Write
+        If CommHyb.CommSetParaEEPforEthernet(197, cPara.iValue(clsIEPara.C_NUM.C09_DM_S)) <> frmCommu.comResult.rcvack Then GoTo Err_Write
+        If CommHyb.CommSetParaEEPforEthernet(198, cPara.iValue(clsIEPara.C_NUM.C08_ET_E)) <> frmCommu.comResult.rcvack Then GoTo Err_Write
 
         gWaitDlg.SetProgress(1)
 
         For iCnt = cPara.min To cPara.max
             ' -1 marks slots without a device parameter; they are not sent.
-            If cPara.iNum(iCnt) = -1 Then GoTo Next_Loop
+            If cPara.iNum(iCnt) = clsIEPara.COMM_NUM.NOT_USE Then GoTo Next_Loop
 
             com = writePara(cPara.iNum(iCnt), cPara.iValue(iCnt))
             If com = frmCommu.comResult.rcvNAK Then GoTo Err_NAK
@@ -1364,90 +1361,90 @@ Err_Write:
     ''' stay Nothing.
     ''' </summary>
     Function StrInit() As Short
-        Dim com As New clsIEStr
+        Dim cIEStr As New clsIEStr
 
-        IEtherStr(21) = com.getStr(miLang, "IEtherStr(21)")
-        IEtherStr(22) = com.getStr(miLang, "IEtherStr(22)")
-        IEtherStr(23) = com.getStr(miLang, "IEtherStr(23)")
-        IEtherStr(24) = com.getStr(miLang, "IEtherStr(24)")
-        IEtherStr(25) = com.getStr(miLang, "IEtherStr(25)")
-        IEtherStr(26) = com.getStr(miLang, "IEtherStr(26)")
-        IEtherStr(27) = com.getStr(miLang, "IEtherStr(27)")
-        IEtherStr(28) = com.getStr(miLang, "IEtherStr(28)")
-        IEtherStr(29) = com.getStr(miLang, "IEtherStr(29)")
-        IEtherStr(30) = com.getStr(miLang, "IEtherStr(30)")
-        IEtherStr(31) = com.getStr(miLang, "IEtherStr(31)")
-        IEtherStr(32) = com.getStr(miLang, "IEtherStr(32)")
-        IEtherStr(33) = com.getStr(miLang, "IEtherStr(33)")
-        IEtherStr(34) = com.getStr(miLang, "IEtherStr(34)")
-        IEtherStr(35) = com.getStr(miLang, "IEtherStr(35)")
-        IEtherStr(36) = com.getStr(miLang, "IEtherStr(36)")
-        IEtherStr(37) = com.getStr(miLang, "IEtherStr(37)")
-        IEtherStr(38) = com.getStr(miLang, "IEtherStr(38)")
-        IEtherStr(39) = com.getStr(miLang, "IEtherStr(39)")
-        IEtherStr(40) = com.getStr(miLang, "IEtherStr(40)")
-        IEtherStr(41) = com.getStr(miLang, "IEtherStr(41)")
-        IEtherStr(42) = com.getStr(miLang, "IEtherStr(42)")
-        IEtherStr(43) = com.getStr(miLang, "IEtherStr(43)")
-        IEtherStr(44) = com.getStr(miLang, "IEtherStr(44)")
-        IEtherStr(45) = com.getStr(miLang, "IEtherStr(45)")
-        IEtherStr(46) = com.getStr(miLang, "IEtherStr(46)")
-        IEtherStr(47) = com.getStr(miLang, "IEtherStr(47)")
-        IEtherStr(48) = com.getStr(miLang, "IEtherStr(48)")
-        IEtherStr(49) = com.getStr(miLang, "IEtherStr(49)")
-        IEtherStr(50) = com.getStr(miLang, "IEtherStr(50)")
-        IEtherStr(51) = com.getStr(miLang, "IEtherStr(51)")
-        IEtherStr(52) = com.getStr(miLang, "IEtherStr(52)")
-        IEtherStr(53) = com.getStr(miLang, "IEtherStr(53)")
-        IEtherStr(54) = com.getStr(miLang, "IEtherStr(54)")
-        IEtherStr(55) = com.getStr(miLang, "IEtherStr(55)")
-        IEtherStr(56) = com.getStr(miLang, "IEtherStr(56)")
-        IEtherStr(57) = com.getStr(miLang, "IEtherStr(57)")
-        IEtherStr(58) = com.getStr(miLang, "IEtherStr(58)")
-        IEtherStr(59) = com.getStr(miLang, "IEtherStr(59)")
-        IEtherStr(60) = com.getStr(miLang, "IEtherStr(60)")
-        IEtherStr(63) = com.getStr(miLang, "IEtherStr(63)")
+        IEtherStr(21) = cIEStr.getStr(miLang, "IEtherStr(21)")
+        IEtherStr(22) = cIEStr.getStr(miLang, "IEtherStr(22)")
+        IEtherStr(23) = cIEStr.getStr(miLang, "IEtherStr(23)")
+        IEtherStr(24) = cIEStr.getStr(miLang, "IEtherStr(24)")
+        IEtherStr(25) = cIEStr.getStr(miLang, "IEtherStr(25)")
+        IEtherStr(26) = cIEStr.getStr(miLang, "IEtherStr(26)")
+        IEtherStr(27) = cIEStr.getStr(miLang, "IEtherStr(27)")
+        IEtherStr(28) = cIEStr.getStr(miLang, "IEtherStr(28)")
+        IEtherStr(29) = cIEStr.getStr(miLang, "IEtherStr(29)")
+        IEtherStr(30) = cIEStr.getStr(miLang, "IEtherStr(30)")
+        IEtherStr(31) = cIEStr.getStr(miLang, "IEtherStr(31)")
+        IEtherStr(32) = cIEStr.getStr(miLang, "IEtherStr(32)")
+        IEtherStr(33) = cIEStr.getStr(miLang, "IEtherStr(33)")
+        IEtherStr(34) = cIEStr.getStr(miLang, "IEtherStr(34)")
+        IEtherStr(35) = cIEStr.getStr(miLang, "IEtherStr(35)")
+        IEtherStr(36) = cIEStr.getStr(miLang, "IEtherStr(36)")
+        IEtherStr(37) = cIEStr.getStr(miLang, "IEtherStr(37)")
+        IEtherStr(38) = cIEStr.getStr(miLang, "IEtherStr(38)")
+        IEtherStr(39) = cIEStr.getStr(miLang, "IEtherStr(39)")
+        IEtherStr(40) = cIEStr.getStr(miLang, "IEtherStr(40)")
+        IEtherStr(41) = cIEStr.getStr(miLang, "IEtherStr(41)")
+        IEtherStr(42) = cIEStr.getStr(miLang, "IEtherStr(42)")
+        IEtherStr(43) = cIEStr.getStr(miLang, "IEtherStr(43)")
+        IEtherStr(44) = cIEStr.getStr(miLang, "IEtherStr(44)")
+        IEtherStr(45) = cIEStr.getStr(miLang, "IEtherStr(45)")
+        IEtherStr(46) = cIEStr.getStr(miLang, "IEtherStr(46)")
+        IEtherStr(47) = cIEStr.getStr(miLang, "IEtherStr(47)")
+        IEtherStr(48) = cIEStr.getStr(miLang, "IEtherStr(48)")
+        IEtherStr(49) = cIEStr.getStr(miLang, "IEtherStr(49)")
+        IEtherStr(50) = cIEStr.getStr(miLang, "IEtherStr(50)")
+        IEtherStr(51) = cIEStr.getStr(miLang, "IEtherStr(51)")
+        IEtherStr(52) = cIEStr.getStr(miLang, "IEtherStr(52)")
+        IEtherStr(53) = cIEStr.getStr(miLang, "IEtherStr(53)")
+        IEtherStr(54) = cIEStr.getStr(miLang, "IEtherStr(54)")
+        IEtherStr(55) = cIEStr.getStr(miLang, "IEtherStr(55)")
+        IEtherStr(56) = cIEStr.getStr(miLang, "IEtherStr(56)")
+        IEtherStr(57) = cIEStr.getStr(miLang, "IEtherStr(57)")
+        IEtherStr(58) = cIEStr.getStr(miLang, "IEtherStr(58)")
+        IEtherStr(59) = cIEStr.getStr(miLang, "IEtherStr(59)")
+        IEtherStr(60) = cIEStr.getStr(miLang, "IEtherStr(60)")
+        IEtherStr(63) = cIEStr.getStr(miLang, "IEtherStr(63)")
 
-        lblDHCP.Text = com.getStr(miLang, "IEtherStr(1)")
-        lblIPaddress.Text = com.getStr(miLang, "IEtherStr(2)")
-        lblSubnetMask.Text = com.getStr(miLang, "IEtherStr(3)")
-        lblDefaultGateway.Text = com.getStr(miLang, "IEtherStr(4)")
-        lblMacAddress.Text = com.getStr(miLang, "IEtherStr(5)")
-        grpCommandSelect.Text = com.getStr(miLang, "IEtherStr(6)")
-        grpDIFunction.Text = com.getStr(miLang, "IEtherStr(7)")
-        grpRunStop.Text = com.getStr(miLang, "IEtherStr(8)")
-        grpValue.Text = com.getStr(miLang, "IEtherStr(9)")
-        rdoDI1to7_HW.Text = com.getStr(miLang, "IEtherStr(10)")
-        rdoDI1to7_Comm.Text = com.getStr(miLang, "IEtherStr(11)")
-        rdoDI0_HW.Text = com.getStr(miLang, "IEtherStr(10)")
-        rdoDI0_Comm.Text = com.getStr(miLang, "IEtherStr(11)")
-        rdoValue_HW.Text = com.getStr(miLang, "IEtherStr(10)")
-        rdoValue_Comm.Text = com.getStr(miLang, "IEtherStr(11)")
-        grpBasicConfig.Text = com.getStr(miLang, "IEtherStr(12)")
-        lblSelProtocol.Text = com.getStr(miLang, "IEtherStr(13)")
-        lblSlaveID.Text = com.getStr(miLang, "IEtherStr(14)")
-        lblFirmwareVer.Text = com.getStr(miLang, "IEtherStr(15)")
-        lblDeviceName.Text = com.getStr(miLang, "IEtherStr(17)")
+        lblDHCP.Text = cIEStr.getStr(miLang, "IEtherStr(1)")
+        lblIPaddress.Text = cIEStr.getStr(miLang, "IEtherStr(2)")
+        lblSubnetMask.Text = cIEStr.getStr(miLang, "IEtherStr(3)")
+        lblDefaultGateway.Text = cIEStr.getStr(miLang, "IEtherStr(4)")
+        lblMacAddress.Text = cIEStr.getStr(miLang, "IEtherStr(5)")
+        grpCommandSelect.Text = cIEStr.getStr(miLang, "IEtherStr(6)")
+        grpDIFunction.Text = cIEStr.getStr(miLang, "IEtherStr(7)")
+        grpRunStop.Text = cIEStr.getStr(miLang, "IEtherStr(8)")
+        grpValue.Text = cIEStr.getStr(miLang, "IEtherStr(9)")
+        rdoDI1to7_HW.Text = cIEStr.getStr(miLang, "IEtherStr(10)")
+        rdoDI1to7_Comm.Text = cIEStr.getStr(miLang, "IEtherStr(11)")
+        rdoDI0_HW.Text = cIEStr.getStr(miLang, "IEtherStr(10)")
+        rdoDI0_Comm.Text = cIEStr.getStr(miLang, "IEtherStr(11)")
+        rdoValue_HW.Text = cIEStr.getStr(miLang, "IEtherStr(10)")
+        rdoValue_Comm.Text = cIEStr.getStr(miLang, "IEtherStr(11)")
+        grpBasicConfig.Text = cIEStr.getStr(miLang, "IEtherStr(12)")
+        lblSelProtocol.Text = cIEStr.getStr(miLang, "IEtherStr(13)")
+        lblSlaveID.Text = cIEStr.getStr(miLang, "IEtherStr(14)")
+        lblFirmwareVer.Text = cIEStr.getStr(miLang, "IEtherStr(15)")
+        lblDeviceName.Text = cIEStr.getStr(miLang, "IEtherStr(17)")
 
-        btnReLoad.Text = com.getStr(miLang, "IEtherStr(18)")
-        btnParaSet.Text = com.getStr(miLang, "IEtherStr(19)")
-        lblCaution.Text = com.getStr(miLang, "IEtherStr(20)")
-        btnDeleteInput.Text = com.getStr(miLang, "IEtherStr(21)")
-        btnSetInput.Text = com.getStr(miLang, "IEtherStr(22)")
-        btnAllDeleteInput.Text = com.getStr(miLang, "IEtherStr(23)")
-        btnDeleteOutput.Text = com.getStr(miLang, "IEtherStr(21)")
-        btnSetOutput.Text = com.getStr(miLang, "IEtherStr(22)")
-        btnAllDeleteOutput.Text = com.getStr(miLang, "IEtherStr(23)")
-        grpIPaddress.Text = com.getStr(miLang, "IEtherStr(25)")
-        lblInput.Text = com.getStr(miLang, "IEtherStr(40)")
-        lblOutput.Text = com.getStr(miLang, "IEtherStr(41)")
-        GrpIO.Text = com.getStr(miLang, "IEtherStr(44)")
-        btnFileSave.Text = com.getStr(miLang, "IEtherStr(45)")
-        btnFileRead.Text = com.getStr(miLang, "IEtherStr(46)")
+        btnReLoad.Text = cIEStr.getStr(miLang, "IEtherStr(18)")
+        btnParaSet.Text = cIEStr.getStr(miLang, "IEtherStr(19)")
+        lblCaution.Text = cIEStr.getStr(miLang, "IEtherStr(20)")
+        btnDeleteInput.Text = cIEStr.getStr(miLang, "IEtherStr(21)")
+        btnSetInput.Text = cIEStr.getStr(miLang, "IEtherStr(22)")
+        btnAllDeleteInput.Text = cIEStr.getStr(miLang, "IEtherStr(23)")
+        btnDeleteOutput.Text = cIEStr.getStr(miLang, "IEtherStr(21)")
+        btnSetOutput.Text = cIEStr.getStr(miLang, "IEtherStr(22)")
+        btnAllDeleteOutput.Text = cIEStr.getStr(miLang, "IEtherStr(23)")
+        grpIPaddress.Text = cIEStr.getStr(miLang, "IEtherStr(25)")
+        lblInput.Text = cIEStr.getStr(miLang, "IEtherStr(40)")
+        lblOutput.Text = cIEStr.getStr(miLang, "IEtherStr(41)")
+        GrpIO.Text = cIEStr.getStr(miLang, "IEtherStr(44)")
+        btnFileSave.Text = cIEStr.getStr(miLang, "IEtherStr(45)")
+        btnFileRead.Text = cIEStr.getStr(miLang, "IEtherStr(46)")
 
-        grpFile.Text = com.getStr(miLang, "IEtherStr(57)")
-        grpEternetEnb.Text = com.getStr(miLang, "IEtherStr(61)")
-        chkEternetEnb.Text = com.getStr(miLang, "IEtherStr(62)")
+        grpFile.Text = cIEStr.getStr(miLang, "IEtherStr(57)")
+        grpEternetEnb.Text = cIEStr.getStr(miLang, "IEtherStr(61)")
+        chkEternetEnb.Text = cIEStr.getStr(miLang, "IEtherStr(62)")
 
 
     End Function
@@ -1459,13 +1456,13 @@ Err_Write:
     ''' </summary>
     Private Sub frmIEther_FormClosing(sender As System.Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 
-        Dim Ans As Boolean = e.Cancel
-        Dim Mds As CloseReason = e.CloseReason
+        Dim bCancel As Boolean = e.Cancel
+        Dim eCloseReason As CloseReason = e.CloseReason
 
         If CommonLib.MsgConfirm(IEtherStr(36)) = 0 Then
-            Ans = True
+            bCancel = True
         End If
-        e.Cancel = Ans
+        e.Cancel = bCancel
 
         prof.WriteValue("user", "ifrmIEtherWidth", CStr(Me.Width))
         prof.WriteValue("user", "ifrmIEtherHeight", CStr(Me.Height))
@@ -1516,23 +1513,23 @@ Err_Write:
         If Not IsNothing(_form_resize) Then
 
             Dim sWidth As String
-            Dim siFixCk As String
-            Dim siCk As Integer
-            Dim siCk_1 As Integer
+            Dim sHeight As String
+            Dim iMaxWidth As Integer
+            Dim iMaxHeight As Integer
 
             sWidth = prof.ReadValue("user", "ifrmIEtherWidth")
-            siFixCk = prof.ReadValue("user", "ifrmIEtherHeight")
+            sHeight = prof.ReadValue("user", "ifrmIEtherHeight")
 
             If IsNumeric(sWidth) Then Me.Width = CInt(sWidth)
-            If IsNumeric(siFixCk) Then Me.Height = CInt(siFixCk)
+            If IsNumeric(sHeight) Then Me.Height = CInt(sHeight)
 
-            siCk = System.Windows.Forms.SystemInformation.WorkingArea.Width
-            siCk_1 = System.Windows.Forms.SystemInformation.WorkingArea.Height
+            iMaxWidth = System.Windows.Forms.SystemInformation.WorkingArea.Width
+            iMaxHeight = System.Windows.Forms.SystemInformation.WorkingArea.Height
 
-            If siCk < Me.Width Then Me.Width = siCk
-            If siCk_1 < Me.Height Then Me.Height = siCk_1
+            If iMaxWidth < Me.Width Then Me.Width = iMaxWidth
+            If iMaxHeight < Me.Height Then Me.Height = iMaxHeight
 
-            Me.Location = New System.Drawing.Point(CInt((siCk - Me.Width) / 2), CInt((siCk_1 - Me.Height) / 2))
+            Me.Location = New System.Drawing.Point(CInt((iMaxWidth - Me.Width) / 2), CInt((iMaxHeight - Me.Height) / 2))
             FormReSize()
         End If
     End Sub
@@ -1730,7 +1727,7 @@ Err_Event:
     ''' </summary>
     Public Function SaveDataFile(ByRef sFilePath As String) As Short
 
-        Dim sNo As Short
+        Dim nFileNo As Short
         Dim iCnt As Short
         Dim iSplit(4) As Integer
         Dim iInsertInput As Integer
@@ -1741,58 +1738,58 @@ Err_Event:
         Dim iEtherEnb As Integer = 0 'true...1、false...0
 
         On Error GoTo Err_File
-        sNo = FreeFile()
-        FileOpen(sNo, sFilePath, OpenMode.Output)
+        nFileNo = FreeFile()
+        FileOpen(nFileNo, sFilePath, OpenMode.Output)
         On Error GoTo Err_Set
 
         'ファイルヘッダ作成
-        PrintLine(sNo, "' " & Today() & " " & TimeOfDay())
-        PrintLine(sNo, FILE_PARA_HYBRID_WIN & vbTab &
+        PrintLine(nFileNo, "' " & Today() & " " & TimeOfDay())
+        PrintLine(nFileNo, FILE_PARA_HYBRID_WIN & vbTab &
                 My.Application.Info.Version.Major & "." &
                 My.Application.Info.Version.Minor & "." &
                 My.Application.Info.Version.Build
                 )
-        PrintLine(sNo, FILE_PARA_ROM & vbTab & CommonLib.gsCrRomType)
-        PrintLine(sNo, FILE_PARA_REV & vbTab & CommonLib.gsCrRevType)
-        PrintLine(sNo, FILE_PARA_SUM & vbTab & CommonLib.gsCrRomSum)
-        PrintLine(sNo, FILE_PARA_PARA & vbTab & CommonLib.gsCrUnitType)
+        PrintLine(nFileNo, FILE_PARA_ROM & vbTab & CommonLib.gsCrRomType)
+        PrintLine(nFileNo, FILE_PARA_REV & vbTab & CommonLib.gsCrRevType)
+        PrintLine(nFileNo, FILE_PARA_SUM & vbTab & CommonLib.gsCrRomSum)
+        PrintLine(nFileNo, FILE_PARA_PARA & vbTab & CommonLib.gsCrUnitType)
 
         'EtherNet-IP有効/無効(True...1, False...0)
         If chkEternetEnb.Checked Then iEtherEnb = 1
-        PrintLine(sNo, FILE_PARA_ET_E & vbTab & iEtherEnb)
+        PrintLine(nFileNo, FILE_PARA_ET_E & vbTab & iEtherEnb)
 
         'DM_S(dip-SW)入力元選択
-        PrintLine(sNo, FILE_PARA_DM_S & vbTab & getDM_S())
+        PrintLine(nFileNo, FILE_PARA_DM_S & vbTab & getDM_S())
 
         'プロトコル
-        PrintLine(sNo, FILE_PARA_PROTOCOL & vbTab & cmbSelProtocol.Text.Substring(0, 1))
+        PrintLine(nFileNo, FILE_PARA_PROTOCOL & vbTab & cmbSelProtocol.Text.Substring(0, 1))
 
         'DHCP(True...1, False...0)
         If chkDHCP.Checked Then iDHCPa = 1
-        PrintLine(sNo, FILE_PARA_DHCP & vbTab & iDHCPa)
+        PrintLine(nFileNo, FILE_PARA_DHCP & vbTab & iDHCPa)
 
         'Slave ID
-        PrintLine(sNo, FILE_PARA_SLAVE_ID & vbTab & udcVal.Value)
+        PrintLine(nFileNo, FILE_PARA_SLAVE_ID & vbTab & udcVal.Value)
 
         'Ipアドレス
         '設定値チェック
         '※txtbox(結果 文字列)からバイト列に変換してiSplitに格納
         If Not Str2Octet(txtAddrIP.Text, iSplit, 0, lblIPaddress.Text) Then GoTo Err_Set
-        PrintLine(sNo, FILE_PARA_IP1 & vbTab & iSplit(OCTET1))
-        PrintLine(sNo, FILE_PARA_IP2 & vbTab & iSplit(OCTET2))
-        PrintLine(sNo, FILE_PARA_IP3 & vbTab & iSplit(OCTET3))
-        PrintLine(sNo, FILE_PARA_IP4 & vbTab & iSplit(OCTET4))
+        PrintLine(nFileNo, FILE_PARA_IP1 & vbTab & iSplit(OCTET1))
+        PrintLine(nFileNo, FILE_PARA_IP2 & vbTab & iSplit(OCTET2))
+        PrintLine(nFileNo, FILE_PARA_IP3 & vbTab & iSplit(OCTET3))
+        PrintLine(nFileNo, FILE_PARA_IP4 & vbTab & iSplit(OCTET4))
         If Not Str2Octet(txtAddrSubnet.Text, iSplit, 0, lblSubnetMask.Text) Then GoTo Err_Set
-        PrintLine(sNo, FILE_PARA_SUBNET1 & vbTab & iSplit(OCTET1))
-        PrintLine(sNo, FILE_PARA_SUBNET2 & vbTab & iSplit(OCTET2))
-        PrintLine(sNo, FILE_PARA_SUBNET3 & vbTab & iSplit(OCTET3))
-        PrintLine(sNo, FILE_PARA_SUBNET4 & vbTab & iSplit(OCTET4))
+        PrintLine(nFileNo, FILE_PARA_SUBNET1 & vbTab & iSplit(OCTET1))
+        PrintLine(nFileNo, FILE_PARA_SUBNET2 & vbTab & iSplit(OCTET2))
+        PrintLine(nFileNo, FILE_PARA_SUBNET3 & vbTab & iSplit(OCTET3))
+        PrintLine(nFileNo, FILE_PARA_SUBNET4 & vbTab & iSplit(OCTET4))
 
         If Not Str2Octet(txtAddrGateway.Text, iSplit, 0, lblDefaultGateway.Text) Then GoTo Err_Set
-        PrintLine(sNo, FILE_PARA_GATEW1 & vbTab & iSplit(OCTET1))
-        PrintLine(sNo, FILE_PARA_GATEW2 & vbTab & iSplit(OCTET2))
-        PrintLine(sNo, FILE_PARA_GATEW3 & vbTab & iSplit(OCTET3))
-        PrintLine(sNo, FILE_PARA_GATEW4 & vbTab & iSplit(OCTET4))
+        PrintLine(nFileNo, FILE_PARA_GATEW1 & vbTab & iSplit(OCTET1))
+        PrintLine(nFileNo, FILE_PARA_GATEW2 & vbTab & iSplit(OCTET2))
+        PrintLine(nFileNo, FILE_PARA_GATEW3 & vbTab & iSplit(OCTET3))
+        PrintLine(nFileNo, FILE_PARA_GATEW4 & vbTab & iSplit(OCTET4))
 
         'IO設定
         For iCnt = 0 To 15
@@ -1801,16 +1798,16 @@ Err_Event:
             ' Inserting the row number at index 10 of "Input Data :" (index 11 for "Output Data
             ' :") gives "Input Data0 :" to "Input Data15 :". btnFileRead builds its keys the same
             ' way.
-            PrintLine(sNo, skeyI.Insert(FILE_PARA_INPUT_INSERT, iCnt) & vbTab & iInsertInput)
-            PrintLine(sNo, skeyO.Insert(FILE_PARA_OUTPUT_INSERT, iCnt) & vbTab & iInsertOutput)
+            PrintLine(nFileNo, skeyI.Insert(FILE_PARA_INPUT_INSERT, iCnt) & vbTab & iInsertInput)
+            PrintLine(nFileNo, skeyO.Insert(FILE_PARA_OUTPUT_INSERT, iCnt) & vbTab & iInsertOutput)
         Next iCnt
 
         '機器情報
-        PrintLine(sNo, FILE_PARA_MAC & vbTab & txtAddrMac.Text)
-        PrintLine(sNo, FILE_PARA_FIRMWARE_VER & vbTab & txtFirmwareVer.Text)
-        PrintLine(sNo, FILE_PARA_DEVICE_NAME & vbTab & txtDeviceName.Text)
+        PrintLine(nFileNo, FILE_PARA_MAC & vbTab & txtAddrMac.Text)
+        PrintLine(nFileNo, FILE_PARA_FIRMWARE_VER & vbTab & txtFirmwareVer.Text)
+        PrintLine(nFileNo, FILE_PARA_DEVICE_NAME & vbTab & txtDeviceName.Text)
 
-        FileClose(sNo)
+        FileClose(nFileNo)
 
         gWaitDlg.CloseEx()
 
@@ -1827,7 +1824,7 @@ Err_Set:
         'データセットエラー
         gWaitDlg.CloseEx()
         Call CommonLib.MsgWarning(IEtherStr(49))
-        FileClose(sNo)
+        FileClose(nFileNo)
         SaveDataFile = -1
         Exit Function
 
@@ -1841,10 +1838,10 @@ Err_Set:
         Dim iPos As Short
         Dim sSplit() As String
         ' Holds up to 101 key/value lines; a longer file fails to read.
-        Dim iSplit(100, 2) As String
+        Dim sKeyValue(100, 2) As String
         Dim iLoop As Integer
         Dim iValue(cPara.max) As Integer
-        Dim stest As String
+        Dim sFileRom As String
         Dim skeyI As String = FILE_PARA_INPUT
         Dim skeyO As String = FILE_PARA_OUTPUT
         Dim sFilePath As String
@@ -1876,14 +1873,14 @@ Err_Set:
         End With
 
         If dlgOpenFileOpen.FileName <> "" Then
-            If Not Str2keyValue(dlgOpenFileOpen.FileName, iSplit) Then GoTo Err_Event
+            If Not Str2keyValue(dlgOpenFileOpen.FileName, sKeyValue) Then GoTo Err_Event
 
             'ROM種別
-            stest = getKey2Str(iSplit, FILE_PARA_ROM)
+            sFileRom = getKey2Str(sKeyValue, FILE_PARA_ROM)
 
             ' The file's ROM type must share its first four characters with the connected unit.
             Select Case CommonLib.gsCrRomType.Substring(0, 4)
-                Case stest.Substring(0, 4)
+                Case sFileRom.Substring(0, 4)
                     '入力値がOKなら
                 Case Else
                     CommonLib.MsgConfirm(IEtherStr(52))
@@ -1891,38 +1888,38 @@ Err_Set:
             End Select
 
             'EtherNet-IP有効
-            If getKey2Value(iSplit, FILE_PARA_ET_E, iValue(8)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_ET_E, iValue(clsIEPara.C_NUM.C08_ET_E)) = False Then GoTo Err_Event
             'コマンド入力元
-            If getKey2Value(iSplit, FILE_PARA_DM_S, iValue(9)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_DM_S, iValue(clsIEPara.C_NUM.C09_DM_S)) = False Then GoTo Err_Event
             'プロトコル
-            If getKey2Value(iSplit, FILE_PARA_PROTOCOL, iValue(10)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_PROTOCOL, iValue(clsIEPara.C_NUM.C10_CTYE)) = False Then GoTo Err_Event
 
             'DHCP
-            If getKey2Value(iSplit, FILE_PARA_DHCP, iValue(11)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_DHCP, iValue(clsIEPara.C_NUM.C11_IP_S)) = False Then GoTo Err_Event
 
             'Slave ID
-            If getKey2Value(iSplit, FILE_PARA_SLAVE_ID, iValue(12)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_SLAVE_ID, iValue(clsIEPara.C_NUM.C12_ECID)) = False Then GoTo Err_Event
 
             'ipAddress
-            If getKey2Value(iSplit, FILE_PARA_IP1, iValue(13)) = False Then GoTo Err_Event
-            If getKey2Value(iSplit, FILE_PARA_IP2, iValue(14)) = False Then GoTo Err_Event
-            If getKey2Value(iSplit, FILE_PARA_IP3, iValue(15)) = False Then GoTo Err_Event
-            If getKey2Value(iSplit, FILE_PARA_IP4, iValue(16)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_IP1, iValue(clsIEPara.C_NUM.C13_IP01)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_IP2, iValue(clsIEPara.C_NUM.C14_IP02)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_IP3, iValue(clsIEPara.C_NUM.C15_IP03)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_IP4, iValue(clsIEPara.C_NUM.C16_IP04)) = False Then GoTo Err_Event
 
             'subnetmask
-            If getKey2Value(iSplit, FILE_PARA_SUBNET1, iValue(17)) = False Then GoTo Err_Event
-            If getKey2Value(iSplit, FILE_PARA_SUBNET2, iValue(18)) = False Then GoTo Err_Event
-            If getKey2Value(iSplit, FILE_PARA_SUBNET3, iValue(19)) = False Then GoTo Err_Event
-            If getKey2Value(iSplit, FILE_PARA_SUBNET4, iValue(20)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_SUBNET1, iValue(clsIEPara.C_NUM.C17_SNM1)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_SUBNET2, iValue(clsIEPara.C_NUM.C18_SNM2)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_SUBNET3, iValue(clsIEPara.C_NUM.C19_SNM3)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_SUBNET4, iValue(clsIEPara.C_NUM.C20_SNM4)) = False Then GoTo Err_Event
             'DefaultGATEWAY
-            If getKey2Value(iSplit, FILE_PARA_GATEW1, iValue(21)) = False Then GoTo Err_Event
-            If getKey2Value(iSplit, FILE_PARA_GATEW2, iValue(22)) = False Then GoTo Err_Event
-            If getKey2Value(iSplit, FILE_PARA_GATEW3, iValue(23)) = False Then GoTo Err_Event
-            If getKey2Value(iSplit, FILE_PARA_GATEW4, iValue(24)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_GATEW1, iValue(clsIEPara.C_NUM.C21_DGW1)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_GATEW2, iValue(clsIEPara.C_NUM.C22_DGW2)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_GATEW3, iValue(clsIEPara.C_NUM.C23_DGW3)) = False Then GoTo Err_Event
+            If getKey2Value(sKeyValue, FILE_PARA_GATEW4, iValue(clsIEPara.C_NUM.C24_DGW4)) = False Then GoTo Err_Event
 
             For iLoop = 0 To 15
-                If getKey2Value(iSplit, skeyI.Insert(FILE_PARA_INPUT_INSERT, iLoop), iValue(29 + iLoop)) = False Then GoTo Err_Event
-                If getKey2Value(iSplit, skeyO.Insert(FILE_PARA_OUTPUT_INSERT, iLoop), iValue(45 + iLoop)) = False Then GoTo Err_Event
+                If getKey2Value(sKeyValue, skeyI.Insert(FILE_PARA_INPUT_INSERT, iLoop), iValue(clsIEPara.C_NUM.C29_CI01 + iLoop)) = False Then GoTo Err_Event
+                If getKey2Value(sKeyValue, skeyO.Insert(FILE_PARA_OUTPUT_INSERT, iLoop), iValue(clsIEPara.C_NUM.C45_CO01 + iLoop)) = False Then GoTo Err_Event
             Next iLoop
 
             ' All slots from 0 to cPara.max are replaced. Slots with no key in the file, such as 0
@@ -1953,7 +1950,7 @@ Err_Event:
     Public Function Str2keyValue(ByRef sFileName As String, ByRef sData(,) As String) As Boolean
         Dim nFileNumber As Short
         Dim sLineWork As String
-        Dim sOct() As String
+        Dim sKeyVal() As String
         Dim iCntWork As Short = 0
 
         On Error GoTo Err_Read
@@ -1965,10 +1962,10 @@ Err_Event:
             If sLineWork(0) = "'" Then
                 'コメント
             Else
-                sOct = Split(sLineWork, vbTab)
-                sData(iCntWork, OCTET1) = sOct(OCTET1)
-                If sOct.Length > 1 Then
-                    sData(iCntWork, OCTET2) = sOct(OCTET2)
+                sKeyVal = Split(sLineWork, vbTab)
+                sData(iCntWork, 0) = sKeyVal(0)
+                If sKeyVal.Length > 1 Then
+                    sData(iCntWork, 1) = sKeyVal(1)
                 End If
                 iCntWork = iCntWork + 1
             End If
@@ -1997,9 +1994,9 @@ Err_Read:
         Dim iPos As Integer
 
         For iPos = 0 To sAry.GetUpperBound(0)
-            If sKey = sAry(iPos, OCTET1) Then
+            If sKey = sAry(iPos, 0) Then
                 'キーに対応する値を取得
-                iValue = sAry(iPos, OCTET2)
+                iValue = sAry(iPos, 1)
                 getKey2Value = True
                 Exit Function
             End If
@@ -2014,9 +2011,9 @@ Err_Event:
 
         getKey2Str = ""
         For iPos = 0 To sAry.GetUpperBound(0)
-            If sKey = sAry(iPos, OCTET1) Then
+            If sKey = sAry(iPos, 0) Then
                 'キーに対応する文字列を取得
-                getKey2Str = sAry(iPos, OCTET2)
+                getKey2Str = sAry(iPos, 1)
 
                 Exit Function
             End If

@@ -77,7 +77,7 @@ Friend Class frmMain
     Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         Dim dw As Integer, dh As Integer
-        Dim comLib As clsCheckDef
+        Dim cCheckDef As clsCheckDef
 
         lblVersion.Text = "Version : " & My.Application.Info.Version().Major & "." & My.Application.Info.Version().Minor & "." & My.Application.Info.Version().Build
 
@@ -104,12 +104,12 @@ Friend Class frmMain
         ' 言語コンボボックスに格納時セット
         cmbLanguageSetting.SelectedIndex = CShort(LanguageSettingNow)
         'チェック定義のProfileデータ取得（フレームレートなど）
-        comLib = New clsCheckDef
+        cCheckDef = New clsCheckDef
         ' The language index set just above raises SelectedIndexChanged, which fills frmMainStr
         ' and calls gWaitDlg.StrInit. gWaitDlg must therefore exist first, and setCommPort must
         ' come after so its message text is loaded. The LanguageSetting value read from the
         ' profile must be numeric for CShort.
-        Call comLib.ReadProfileAll()
+        Call cCheckDef.ReadProfileAll()
 
         ' 使用可能なコムポート選択コンボボックスに表示
         Call setCommPort()
@@ -265,7 +265,7 @@ Friend Class frmMain
             Exit Sub
         End If
         '計測タイプ（連続／トリガ）
-        giMeaType = 0
+        giMeaType = MEA_TYPE_CONTINUE
 
         frmMeasure.ShowDialog(Me)
         frmMeasure.Dispose()
@@ -277,7 +277,7 @@ Friend Class frmMain
             Exit Sub
         End If
         '計測タイプ（連続／トリガ）
-        giMeaType = 0
+        giMeaType = MEA_TYPE_CONTINUE
 
         frmMeaContinuous.ShowDialog(Me)
         frmMeaContinuous.Dispose()
@@ -290,7 +290,7 @@ Friend Class frmMain
             Exit Sub
         End If
         '計測タイプ（連続／トリガ）
-        giMeaType = 1
+        giMeaType = MEA_TYPE_TRIG
 
         ' frmMeasure is shared between continuous and trigger capture, and giMeaType chooses
         ' between them. 0 is continuous and 1 is trigger.
@@ -378,10 +378,10 @@ Friend Class frmMain
 
         sUser = "user"
         sKey = "ifrmMainWidth"
-        ifrmMainWidth = CStr(prof.ReadValue(sUser, sKey))
+        ifrmMainWidth = prof.ReadValue(sUser, sKey)
 
         sKey = "ifrmMainHeight"
-        ifrmMainHeight = CStr(prof.ReadValue(sUser, sKey))
+        ifrmMainHeight = prof.ReadValue(sUser, sKey)
 
         ' Missing or non-numeric saved sizes keep the designer size.
         If IsNumeric(ifrmMainWidth) Then
@@ -543,15 +543,15 @@ Friend Class frmMain
         Select Case cmbLanguageSetting.SelectedIndex
             Case 0
                 msLangFile = "LangFile_English.txt"
-                LanguageSettingNow = "0"
+                LanguageSettingNow = LANGUAGE_ENGLISH
 
             Case 1
                 msLangFile = "LangFile_Japanese.txt"
-                LanguageSettingNow = "1"
+                LanguageSettingNow = LANGUAGE_JAPANESE
 
             Case Else
                 msLangFile = "LangFile_English.txt"
-                LanguageSettingNow = "0"
+                LanguageSettingNow = LANGUAGE_ENGLISH
         End Select
 
         ' Handlers run on the first index change in Load, so gWaitDlg must already exist.

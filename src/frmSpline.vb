@@ -156,8 +156,8 @@ Public Class frmSpline
     'Read Profile
     Public Function ReadProfile() As Short
         Dim sFPath As String = My.Application.Info.DirectoryPath & INI_FILE_NAME
-        Dim csc As String
-        Dim csh As String
+        Dim sWidth As String
+        Dim sHeight As String
 
         ' Set INI file path
         If prof.SetFilePath(sFPath) = False Then
@@ -165,17 +165,17 @@ Public Class frmSpline
         End If
 
         ' W
-        csc = prof.ReadValue("user", "ifrmSplineWidth")
+        sWidth = prof.ReadValue("user", "ifrmSplineWidth")
         ' H
-        csh = prof.ReadValue("user", "ifrmSplineHeight")
+        sHeight = prof.ReadValue("user", "ifrmSplineHeight")
 
         ' A missing or non-numeric entry leaves the designer size. Load then clamps any size to
         ' the working area.
-        If IsNumeric(csc) Then
-            Me.Width = CInt(csc)
+        If IsNumeric(sWidth) Then
+            Me.Width = CInt(sWidth)
         End If
-        If IsNumeric(csh) Then
-            Me.Height = CInt(csh)
+        If IsNumeric(sHeight) Then
+            Me.Height = CInt(sHeight)
         End If
 
         ' Read Current Directory
@@ -216,7 +216,7 @@ Public Class frmSpline
         'ウィンドウサイズ変更時処理
         Select Case m.Msg
             Case WM_SIZING
-                Dim rc As RECT = CType(CType(Marshal.PtrToStructure(m.LParam, GetType(RECT)), RECT), RECT)
+                Dim rc As RECT = CType(Marshal.PtrToStructure(m.LParam, GetType(RECT)), RECT)
                 Dim w As Integer = rc.right - rc.left
                 Dim h As Integer = rc.bottom - rc.top
 
@@ -272,7 +272,7 @@ Public Class frmSpline
 #Region "検査開始"
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
         Dim lResult As Long
-        Dim sDelvnc As String = ""
+        Dim sRcvDummy As String = ""
         Dim sRcvData As String = ""
         Dim sRcvDataMea As String = ""
 
@@ -299,11 +299,11 @@ Public Class frmSpline
         ' both give 3.
         lResult = lResult \ 65536
         Dim sAmpName As String = convAmpid2AmpName(CInt(lResult))
-        Dim sNotEligibleVer As String = "RN3"
+        Dim sNotEligibleAmp As String = "RN3"
         Dim sMsgStr As String
         ' RN3 amps and unsupported ROM type and revision pairs stop here, before any test command
         ' is sent.
-        If sAmpName = sNotEligibleVer Or SplineCheck(gsCrRomType, gsCrRevType) = False Then
+        If sAmpName = sNotEligibleAmp Or SplineCheck(gsCrRomType, gsCrRevType) = False Then
             sMsgStr = MakeStr(frmSplineStr(1), gsCrRomType + "-" + gsCrRevType + " (" + sAmpName + ")", "")
             MsgInfomation(sMsgStr)
             GoTo errOut
@@ -315,7 +315,7 @@ Public Class frmSpline
         '電気角 20 deg
         'サーボ 50Hz
 
-        rc = frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sDelvnc, -1)
+        rc = frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sRcvDummy, -1)
         If rc <> frmCommu.comResult.rcvack Then
             GoTo errOut
         End If
@@ -329,14 +329,14 @@ Public Class frmSpline
         Dim sSpeed As String = TEST_SET_SPD.ToString("X4")
         Dim sParameter As String = sCurrent + sElectAngle + sSpeed
 
-        rc = frmCommu.SendCommand("ST01" & sParameter, frmCommu.comRcvType.ACKwithpacket, sDelvnc, -1)
+        rc = frmCommu.SendCommand("ST01" & sParameter, frmCommu.comRcvType.ACKwithpacket, sRcvDummy, -1)
         If rc <> frmCommu.comResult.rcvack Then
             MsgInfomation(frmSplineStr(20))
             GoTo errOut
         End If
 
         '異常診断サーボON
-        rc = frmCommu.SendCommand("WG0500010", frmCommu.comRcvType.ACKonly, sDelvnc, -1)
+        rc = frmCommu.SendCommand("WG0500010", frmCommu.comRcvType.ACKonly, sRcvDummy, -1)
         If rc <> frmCommu.comResult.rcvack Then
             GoTo errOut
         End If
@@ -356,7 +356,7 @@ Public Class frmSpline
 
             rc = frmCommu.SendCommand("ST02000000000000", frmCommu.comRcvType.ACKwithpacket, sRcvData, -1)
             If rc <> frmCommu.comResult.rcvack Then
-                frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sDelvnc, -1)
+                frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sRcvDummy, -1)
                 GoTo errOut
             End If
 
@@ -366,7 +366,7 @@ Public Class frmSpline
                 Case "FFFF"
                     MsgInfomation(frmSplineStr(8))
                     lblState.Text = frmSplineStr(15)
-                    frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sDelvnc, -1)
+                    frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sRcvDummy, -1)
                     GoTo errOut
                 ' Progress advances only when a "0005" reply follows a reply with another code,
                 ' and it stays at most 9 until the results are read. The bar is redrawn only on
@@ -403,7 +403,7 @@ Public Class frmSpline
         Next
 
         ' WG0500000 is sent again here and when the status poll fails; errOut itself closes the port without sending it.
-        rc = frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sDelvnc, -1)
+        rc = frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sRcvDummy, -1)
         If rc <> frmCommu.comResult.rcvack Then
             GoTo errOut
         End If
@@ -414,10 +414,10 @@ Public Class frmSpline
         ' 診断結果
         Dim sJudgRes As String
 
-        Dim sCrRomTypeNotEligible As String = "RN407"
-        Dim sCrRomTypeNotEligibleN7 As String = "RN7"
+        Dim sNoJudgeAmp As String = "RN407"
+        Dim sNoJudgeAmpN7 As String = "RN7"
         ' These amps run the whole measurement but get frmSplineStr(16) instead of a wear rating.
-        If sAmpName = sCrRomTypeNotEligible Or sAmpName = sCrRomTypeNotEligibleN7 Then
+        If sAmpName = sNoJudgeAmp Or sAmpName = sNoJudgeAmpN7 Then
             MsgInfomation(frmSplineStr(7))
             lblState.Text = frmSplineStr(16)
         Else
@@ -556,8 +556,8 @@ errOut:
     ''' </summary>
     Public Function SplineCheck(ByRef sCrRomType As String, ByRef sCrRevType As String) As Boolean
         Dim sTmpCrRomType As String
-        Dim sTmpCrRevType As String
-        Dim nTmpCrMapVar As Short
+        Dim sTmpCrSeries As String
+        Dim iTmpCrAppNum As Short
         Dim i As Short
         Dim iSupportRevNo As Integer
         Dim sTmpSupportRevNo As String
@@ -569,7 +569,7 @@ errOut:
         ' check CrRomType
         For i = 0 To (SplineSupportSoft.GetUpperBound(0))
             ' Entries that cnvUnitInfo cannot split are skipped.
-            If cnvUnitInfo(SplineSupportSoft(i), sTmpCrRomType, sTmpCrRevType, sTmpSupportRevNo, nTmpCrMapVar) = True Then
+            If cnvUnitInfo(SplineSupportSoft(i), sTmpCrRomType, sTmpCrSeries, sTmpSupportRevNo, iTmpCrAppNum) = True Then
                 ' Rev-No conversion
                 iTmpSupportRevNo = cnvRev2Num(sTmpSupportRevNo)
                 If sTmpCrRomType = sCrRomType Then
@@ -633,10 +633,7 @@ errOut:
                 sw.WriteLine("Comment:" & Replace(txtComment.Text, vbCrLf, ""))
                 sw.WriteLine("")
 
-                Dim sJudge As String
-
-                sJudge = lbl1.Text & ":" & lblState.Text
-                sw.WriteLine(sJudge)
+                sw.WriteLine(lbl1.Text & ":" & lblState.Text)
 
                 sw.WriteLine("No.,電流,電気角,速度,width,deg1,deg2,電圧位相,計測隙間,診断隙間")
 
