@@ -402,7 +402,8 @@ Public Class frmSpline
             mMeaData(cnt).Vphase = Int32.Parse(Mid(sRcvData, 17, 4), NumberStyles.HexNumber) / 10
         Next
 
-        ' WG0500000 is sent again here and when the status poll fails; errOut itself closes the port without sending it.
+        ' WG0500000 is sent again here and when the status poll fails; errOut itself closes the
+        ' port without sending it.
         rc = frmCommu.SendCommand("WG0500000", frmCommu.comRcvType.ACKonly, sRcvDummy, -1)
         If rc <> frmCommu.comResult.rcvack Then
             GoTo errOut
