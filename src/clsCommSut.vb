@@ -634,8 +634,8 @@ Friend Class clsCommSut
                 iStatBuf = qp.signed(mystr.BaseToNum(Mid$(sRcvStr, 1, 4), 16))
                 ' For example, 1203 gives iStat(0) = 1, iStat(1) = 2 and iStat(2) = 3. iStat(2)
                 ' takes the last two digits.
-                iStat(0) = iStatBuf / 1000
-                iStat(1) = iStatBuf / 100 Mod 10
+                iStat(0) = iStatBuf \ 1000
+                iStat(1) = iStatBuf \ 100 Mod 10
                 iStat(2) = iStatBuf Mod 100
             End If
 
@@ -1195,15 +1195,15 @@ Friend Class clsCommSut
     ' RCV    '0xxxABxxxxxxxx3333............................'
 
     Private Function convShortPacket2Data(ByRef retPacket As String) As String
-        ' A "Z0" or "ZF" reply stands for a block filled with that digit and is expanded to 128
-        ' repeated characters. Any other reply is cut to 256 characters, which is 64 words of four
-        ' hex digits.
+        ' A "Z0" or "ZF" reply stands for a block filled with that digit and is expanded to 256
+        ' repeated characters, as any other reply is cut to 256 characters, which is 64 words of
+        ' four hex digits.
         Select Case Left(retPacket, 2)
             Case "Z0"
-                convShortPacket2Data = New String("0"c, 128)
+                convShortPacket2Data = New String("0"c, 256)
                 Exit Function
             Case "ZF"
-                convShortPacket2Data = New String("F"c, 128)
+                convShortPacket2Data = New String("F"c, 256)
                 Exit Function
             Case Else
         End Select
@@ -1287,7 +1287,8 @@ Friend Class clsCommSut
                 '停止コマンド確認
 
                 '----- Measure read and set data -----
-                If setMeaContinue(iDataState, iDataBlk) = frmCommu.comResult.rcvack Then
+                Ret = setMeaContinue(iDataState, iDataBlk)
+                If Ret = frmCommu.comResult.rcvack Then
                     '----- Captured measure data -----
                     If iDataState = 1 Then
                         ' A new block number means the previous block is complete. That block is
@@ -1303,6 +1304,7 @@ Friend Class clsCommSut
                                     & mystr.NumToBase(DATA_BLOCK_SIZE, 16, 2)
                                     Ret = CommHyb.CommRespPacket(sSendData, sRcvData)
                                     If Ret <> frmCommu.comResult.rcvack Then
+                                        bStatMeaContinue = False
                                         setMeaContinueStart = Ret
                                         Exit Function
                                     End If
@@ -1340,6 +1342,7 @@ Friend Class clsCommSut
                         iLastDataNum = iDataBlk
                     End If
                 Else
+                    bStatMeaContinue = False
                     setMeaContinueStart = Ret
                     Exit Function
                 End If

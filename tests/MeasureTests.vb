@@ -404,6 +404,19 @@ Public Class MeasureTests
                       CommStopWhenIdle(m))
                 m.cmdCommStart.PerformClick()
             End Sub)
+        ' then one whose block read the unit refuses, which ends the communication
+        RunMeasure("sut --nak RM", False,
+            Sub(m As frmMeasure, unit As UnitLink)
+                Steps(Abort(m), WhenConnected(m, Sub()
+                                                     m._optSaveFileType_1.Checked = True
+                                                     m.txtSaveFolder.Text = NewFolder()
+                                                     m.txtSaveFileName.Text = "refused"
+                                                     m._cmbMeaData_0.SelectedIndex = 1
+                                                     m.cmdMeasureStart.PerformClick()
+                                                 End Sub),
+                      Function() m.cmdCommStart.Enabled)
+                m.cmdCommStart.PerformClick()
+            End Sub)
         Dim sentSettings, refused As Boolean, state As String = Nothing, emptyLevel As String = Nothing
         Dim texts As List(Of String) = RunMeasure("sut", True,
             Sub(m As frmMeasure, unit As UnitLink)
