@@ -444,8 +444,8 @@ L2:
 
         Select Case iFtype
             Case 1 To 47
-                ' Polls every 1.5 s until one batch holds more than 30 frames; there is no
-                ' timeout.
+                ' Polls every 1.5 s until one batch holds more than 30 frames, or until the wait
+                ' dialog is cancelled.
                 While True
                     Call ApiDeclare.Sleep(1500)
 
@@ -453,6 +453,8 @@ L2:
                     If IsNothing(tData) = False AndAlso tData.Length > 30 Then
                         Exit While
                     End If
+                    System.Windows.Forms.Application.DoEvents()
+                    If gWaitDlg.miState <> 0 Then Return False
                 End While
 
                 ' Type 4 is AKZ_WARN_HIS and sets the model without the flag check.
@@ -521,6 +523,8 @@ L2:
                     If VlcSutSetInfo(iNums, lValues, iPtrMC_SUT_CM_S) = True Then
                         Exit Do
                     End If
+                    System.Windows.Forms.Application.DoEvents()
+                    If gWaitDlg.miState <> 0 Then Return False
                 Loop
             Case Else
                 readProductForAlarmHistory = False
@@ -552,6 +556,8 @@ L2:
                     If IsNothing(tData) = False AndAlso tData.Length > 30 Then
                         Exit While
                     End If
+                    System.Windows.Forms.Application.DoEvents()
+                    If gWaitDlg.miState <> 0 Then Return False
                 End While
 
                 '----- Verno, GasSensor蛻､譁ｭ縺ｮ縺溘ａ Frame 10-15 縺ｮ蜿門ｾ・-----
@@ -607,6 +613,8 @@ L2:
                     If VlcSutSetInfo(iNums, lValues, iPtrMC_SUT_CM_S) = True Then
                         Exit Do
                     End If
+                    System.Windows.Forms.Application.DoEvents()
+                    If gWaitDlg.miState <> 0 Then Return False
                 Loop
             Case Else
                 readProductForAlarmMeasure = False
