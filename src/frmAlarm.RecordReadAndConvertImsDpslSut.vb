@@ -184,7 +184,7 @@ Partial Friend Class frmAlarm
 		
 		sAll(0) = CStr(lData(0))
 		sAll(1) = Strings.Left(cAlarmDef.getTypeAlarmIMS(giCrAppNum, gsCrRevType, CShort(sAll(0))), 3)
-		sAll(4) = VB6.Format(CShort(lData(9) And &HFFFF) / 1000, "0.0")
+		sAll(4) = VB6.Format(util.signed(lData(9)) / 1000, "0.0")
 		sAll(5) = CStr(util.signed(lData(10)))
 		sAll(3) = lData(12) And &HFFFF
 		sAll(6) = VB6.Format(lData(6) / 10, "0.0")
