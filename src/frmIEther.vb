@@ -639,6 +639,8 @@ Err_Type:
             'コマンド入力先
             dgv(3, iCrRow).Value = sSelNode
 
+            ' The checked row is the target, also when the arrow keys have moved the current row.
+            dgv.CurrentCell = dgv(3, iCrRow)
             Call btnSetIO_Str(sSelNode, dgv)
         End If
 

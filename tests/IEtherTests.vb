@@ -128,6 +128,8 @@ Public Class IEtherTests
                     f.cmbSelProtocol.SelectedIndex = 1
                     f.udcVal.Value = 7
                     ClickRow(f.dgvInput, 2)
+                    ' the arrow keys move the current row, the check stays on row 2
+                    f.dgvInput.CurrentCell = f.dgvInput(3, 1)
                     f.treeInput.SelectedNode = f.treeInput.Nodes(0).Nodes(3)
                     f.btnSetInput.PerformClick()
                     f.btnParaSet.PerformClick()
