@@ -196,6 +196,9 @@ Partial Friend Class frmStrage
 							Call picGraph_DrawLine(wkLine, lYstart, idat2, CShort(lIdxData - ptGraph.sPointInterval) + sOffset2, GetScalingData(lIdxDataY2))   ' 描画
 							Call picGraph_DrawLine(wkLine, CShort(lIdxData - ptGraph.sPointInterval) + sOffset2, GetScalingData(lIdxDataY2), CShort(lIdxData) + sOffset2, GetScalingData(idat))   ' 描画
 							lIdxDataY2 = idat
+							' The next flat piece starts at this step.
+							lYstart = CShort(lIdxData) + sOffset2
+							idat2 = GetScalingData(idat)
 						End If
 						lDataMax = lDataMax + ptGraph.sTimeInterval
 					Next lIdxData
@@ -204,8 +207,8 @@ Partial Friend Class frmStrage
 					If dorveLix.CmpBit(CInt(.iData(lDataMax - ptGraph.sTimeInterval)), CShort(iDioVisible)) = True Then
 						idat = iSpanDio
 					End If
-					' This closes the trace with a flat piece at the last sample's level.
-					Call picGraph_DrawLine(wkLine, CShort(lIdxData - 1) + sOffset2, GetScalingData(idat), CShort(lIdxData - ptGraph.sPointInterval) + sOffset2, GetScalingData(idat))  ' 描画
+					' A flat piece at the last sample's level closes the trace from the last step.
+					Call picGraph_DrawLine(wkLine, lYstart, idat2, CShort(lIdxData - ptGraph.sPointInterval) + sOffset2, GetScalingData(idat))  ' 描画
 				End With
 			End If
 		Next iDioVisible
