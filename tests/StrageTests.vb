@@ -25,7 +25,7 @@ Public Class StrageTests
                     tmr.Stop()
                     Try
                         If sw.ElapsedMilliseconds > 60000 Then Throw New TimeoutException("step " & (steps.Length - todo.Count + 1) & " never came true")
-                        If todo.Peek()(f) Then todo.Dequeue()
+                        If todo.Peek()(f) Then todo.Dequeue() : sw.Restart()
                     Catch ex As Exception
                         failure = ex
                         todo.Clear()

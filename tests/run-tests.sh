@@ -7,8 +7,10 @@ dotnet build tests/HybridWin.Tests.vbproj -nologo -v q || exit 1
 nuget=$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: *//')
 out=tests/bin/Debug/net48
 # the tests start the unit stand-in's link themselves (stubs/unit-link.sh); the program opens the pty
-export MONO_IOMAP=all XDG_CONFIG_HOME LD_PRELOAD=$PWD/stubs/Unit/bin/Debug/net48/libptyshim.so
+export MONO_IOMAP=all XDG_CONFIG_HOME XDG_DESKTOP_DIR LD_PRELOAD=$PWD/stubs/Unit/bin/Debug/net48/libptyshim.so
 XDG_CONFIG_HOME=$(mktemp -d)
+# Mono's file dialogs open in the desktop folder when no folder is set, and a bare machine has none
+XDG_DESKTOP_DIR=$XDG_CONFIG_HOME
 log=$(mktemp)
 # a run that hangs (a native crash of Mono waits in its crash reporter) ends after 20 minutes
 (cd "$out" && xvfb-run -a -s "-screen 0 1280x1024x24" timeout -k 10 1200 mono "$nuget/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
