@@ -88,10 +88,10 @@ Public Class StrageTests
             Function(f) f.btnSampleStart.Enabled}
     End Function
 
-    ''' <summary>Steps that stop communication and leave with Exit.</summary>
+    ''' <summary>Steps that stop communication and leave with Exit (Stop once a file action has enabled it again).</summary>
     Private Shared Function Leave() As Func(Of frmStrage, Boolean)()
         Return {
-            Function(f) Click(f.btnCommStop),
+            Function(f) f.btnCommStop.Enabled AndAlso Click(f.btnCommStop),
             Function(f) f.btnCommStart.Enabled AndAlso Click(f.btnExit)}
     End Function
 
